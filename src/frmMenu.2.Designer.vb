@@ -1,0 +1,49 @@
+Partial Class frmMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents mnsMenu As System.Windows.Forms.MenuStrip
+    Friend WithEvents ClientesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ProdutosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PedidosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FaturamentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AdministraçãoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PerfisToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PendênciasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClassificaçõesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TiposDePedidoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TiposDeNotaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CFOPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GruposDeLojaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents QlikViewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MasterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents lblUsuario As System.Windows.Forms.Label
+    Friend WithEvents TabelasAgrupMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConsultaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportaçãoMileniumToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CadastrosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ColeçõesToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CoresToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DepartamentosToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MarcasToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NúcleosToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TamanhosToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TiposToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UnidadesDeMedidaToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RelatórioFaturamentoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UsuáriosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblChamadoPendente As System.Windows.Forms.Label
+    Friend WithEvents tmrAvisaChamado As System.Windows.Forms.Timer
+    Friend WithEvents tmrPiscaChamado As System.Windows.Forms.Timer
+    Friend WithEvents SuporteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AlterarSenhaToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChamadosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LicençasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LicenciadosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LicenciadosEmAprovaçãoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RegraDeRoyaltiesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConsultaItensDeNotaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConsultaPedidosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SubcategoriaToolStripMenuItem As ToolStripMenuItem
+End Class
