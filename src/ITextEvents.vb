@@ -145,9 +145,9 @@ Public Class ITextEvents
     End Sub
     Public Sub OnEndPage2(writer As PdfWriter, document As Document)
 
-        Dim font18 As iTextSharp.text.Font = New iTextSharp.text.Font(Font.FontFamily.HELVETICA, 6, Font.NORMAL, BaseColor.BLACK)
+        Dim font18 As iTextSharp.text.Font = New iTextSharp.text.Font(Font.HELVETICA, 6, Font.NORMAL, BaseColor.BLACK)
 
-        Dim font8 As iTextSharp.text.Font = New iTextSharp.text.Font(Font.FontFamily.HELVETICA, 6, Font.BOLD, BaseColor.BLACK)
+        Dim font8 As iTextSharp.text.Font = New iTextSharp.text.Font(Font.HELVETICA, 6, Font.BOLD, BaseColor.BLACK)
 
         Dim PrintHeader__1 As New iTextSharp.text.Phrase(Header, font18)
 

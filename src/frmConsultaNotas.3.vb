@@ -5,7 +5,6 @@ Partial Public Class frmConsultaNotas
     Inherits System.Windows.Forms.Form
 
 #Region "ShortCut Close Form"
-    Private Declare Function RegisterHotKey Lib "user32" (ByVal handle As IntPtr, ByVal ID As Integer, ByVal fsModifiers As Integer, ByVal vk As Integer) As Boolean
     Public Function RegisterHotKey(ByVal ID As Integer, ByVal Modifiers As HotKeyModifiers, ByVal KeyCombo As Int32) As Boolean
         ' The Win32 call fails if the combination is already registered elsewhere. The ID is
         ' recorded only on success, so closing releases only hotkeys this form owns.

@@ -289,7 +289,7 @@ Partial Public Class frmConsultaNotas
                     strSQL &= "AND inv.bonificacao_autorizada='f'" & vbCrLf
                 End If
                 If Not txtReferencia.Text = "" Then
-                    strSQL &= " AND (SELECT COUNT(invitem.id) FROM invoice_item invitem LEFT JOIN product prod ON invitem.product_id=prod.id WHERE invitem.invoice_id=inv.id AND UPPER(prod.reference) LIKE '%" & UCase(txtReferencia.Text).Replace("'", "''") & "%')>0"
+                    strSQL &= " AND (SELECT COUNT(invitem.id) FROM invoice_item invitem LEFT JOIN product prod ON invitem.product_id=prod.id WHERE invitem.invoice_id=inv.id AND UPPER(prod.reference) LIKE '%" & UCase(txtReferencia.Text).Replace("'", "''") & "%')>0" & vbCrLf
                 End If
             Else
                 strSQL &= filtroPainel & vbCrLf

@@ -1147,7 +1147,7 @@ Public Class frmExportacaoMillenium
 
                 If Me.dtgProdutos.Item("PRODUTO", ii).Value > 990000000 Then
                     Dim DataAtu As String = Month(Today).ToString.PadLeft(2, "0") & "-" & _
-                        Day(Today).ToString.PadLeft(2, "0") & "-" & _
+                        Today.Day.ToString.PadLeft(2, "0") & "-" & _
                         Year(Today) & " " & Now.TimeOfDay.ToString.Substring(0, 12)
 
                     ' inclui produtos inexistentes
@@ -1471,7 +1471,7 @@ Public Class frmExportacaoMillenium
 
             For Each prod As String In dicPRODUTOS
                 Dim DataAtu As String = Month(Today).ToString.PadLeft(2, "0") & "-" & _
-                    Day(Today).ToString.PadLeft(2, "0") & "-" & _
+                    Today.Day.ToString.PadLeft(2, "0") & "-" & _
                     Year(Today) & " " & Now.TimeOfDay.ToString.Substring(0, 12)
 
                 strSQL = "UPDATE PRODUTOS SET DATA_ATUALIZACAO = " & GalrovioMod.cSQLString(DataAtu)

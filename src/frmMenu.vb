@@ -28,8 +28,6 @@ Partial Public Class frmMenu
     ''' </summary>
     Private Declare Function ReleaseDC Lib "user32.dll" (ByVal hwnd As IntPtr, ByVal hdc As IntPtr) As Integer
 
-    Private _imageLocation As New Point
-
     ''' <summary>
     ''' In VB.NET one As clause types every name in the list, so both fields are String and are
     ''' Nothing until assigned.
@@ -47,12 +45,6 @@ Partial Public Class frmMenu
     ''' </summary>
     Dim strSQL As String
 
-    ''' <summary>
-    ''' Auto-properties start as Nothing.
-    ''' </summary>
-    Public Property frmConsultaNotasText As String
-
-    Public Property frmConsultaPedidosText As String
 
     Private Const WM_PAINT As Integer = &H85
 

@@ -86,7 +86,7 @@ Namespace SimMasterIntegration
             Dim retVal As SIM_Galrovio.SimMasterIntegration.syncronizeConfigurationsResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).syncronizeConfigurations(inValue)
             ' The payload arrives in the wrapper's return member. If the reply omits it, the
             ' caller receives Nothing, not an empty object.
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -191,7 +191,7 @@ Namespace SimMasterIntegration
             Dim retVal As SIM_Galrovio.SimMasterIntegration.loadCancellationReasonResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).loadCancellationReason(inValue)
             ' The array can be Nothing when the reply carries no elements, so check it before
             ' iterating or reading Length.
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -221,7 +221,7 @@ Namespace SimMasterIntegration
             inValue.token = token
             inValue.products = products
             Dim retVal As SIM_Galrovio.SimMasterIntegration.syncronizeFapProductsResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).syncronizeFapProducts(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -281,7 +281,7 @@ Namespace SimMasterIntegration
             Dim inValue As SIM_Galrovio.SimMasterIntegration.loadCategoriesRequest = New SIM_Galrovio.SimMasterIntegration.loadCategoriesRequest()
             inValue.token = token
             Dim retVal As SIM_Galrovio.SimMasterIntegration.loadCategoriesResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).loadCategories(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -308,7 +308,7 @@ Namespace SimMasterIntegration
             Dim inValue As SIM_Galrovio.SimMasterIntegration.loadInvoiceTypesRequest = New SIM_Galrovio.SimMasterIntegration.loadInvoiceTypesRequest()
             inValue.token = token
             Dim retVal As SIM_Galrovio.SimMasterIntegration.loadInvoiceTypesResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).loadInvoiceTypes(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -331,7 +331,7 @@ Namespace SimMasterIntegration
             Dim inValue As SIM_Galrovio.SimMasterIntegration.loadMeasureUnitsRequest = New SIM_Galrovio.SimMasterIntegration.loadMeasureUnitsRequest()
             inValue.token = token
             Dim retVal As SIM_Galrovio.SimMasterIntegration.loadMeasureUnitsResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).loadMeasureUnits(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -359,7 +359,7 @@ Namespace SimMasterIntegration
             inValue.token = token
             inValue.clients = clients
             Dim retVal As SIM_Galrovio.SimMasterIntegration.syncronizeClientsResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).syncronizeClients(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -392,7 +392,7 @@ Namespace SimMasterIntegration
             inValue.token = token
             inValue.ean = ean
             Dim retVal As SIM_Galrovio.SimMasterIntegration.findProductByEanResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).findProductByEan(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -416,7 +416,7 @@ Namespace SimMasterIntegration
             Dim inValue As SIM_Galrovio.SimMasterIntegration.loadDepartamentsRequest = New SIM_Galrovio.SimMasterIntegration.loadDepartamentsRequest()
             inValue.token = token
             Dim retVal As SIM_Galrovio.SimMasterIntegration.loadDepartamentsResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).loadDepartaments(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -445,7 +445,7 @@ Namespace SimMasterIntegration
             inValue.token = token
             inValue.invoices = invoices
             Dim retVal As SIM_Galrovio.SimMasterIntegration.syncronizeInvoicesResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).syncronizeInvoices(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -473,7 +473,7 @@ Namespace SimMasterIntegration
             Dim inValue As SIM_Galrovio.SimMasterIntegration.loadClientClassificationRequest = New SIM_Galrovio.SimMasterIntegration.loadClientClassificationRequest()
             inValue.token = token
             Dim retVal As SIM_Galrovio.SimMasterIntegration.loadClientClassificationResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).loadClientClassification(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -502,7 +502,7 @@ Namespace SimMasterIntegration
             inValue.token = token
             inValue.orders = orders
             Dim retVal As SIM_Galrovio.SimMasterIntegration.syncronizeOrdersResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).syncronizeOrders(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -530,7 +530,7 @@ Namespace SimMasterIntegration
             Dim inValue As SIM_Galrovio.SimMasterIntegration.loadCollectionsRequest = New SIM_Galrovio.SimMasterIntegration.loadCollectionsRequest()
             inValue.token = token
             Dim retVal As SIM_Galrovio.SimMasterIntegration.loadCollectionsResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).loadCollections(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -553,7 +553,7 @@ Namespace SimMasterIntegration
             Dim inValue As SIM_Galrovio.SimMasterIntegration.loadColorsRequest = New SIM_Galrovio.SimMasterIntegration.loadColorsRequest()
             inValue.token = token
             Dim retVal As SIM_Galrovio.SimMasterIntegration.loadColorsResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).loadColors(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -576,7 +576,7 @@ Namespace SimMasterIntegration
             Dim inValue As SIM_Galrovio.SimMasterIntegration.loadSizesRequest = New SIM_Galrovio.SimMasterIntegration.loadSizesRequest()
             inValue.token = token
             Dim retVal As SIM_Galrovio.SimMasterIntegration.loadSizesResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).loadSizes(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -599,7 +599,7 @@ Namespace SimMasterIntegration
             Dim inValue As SIM_Galrovio.SimMasterIntegration.loadBrandsRequest = New SIM_Galrovio.SimMasterIntegration.loadBrandsRequest()
             inValue.token = token
             Dim retVal As SIM_Galrovio.SimMasterIntegration.loadBrandsResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).loadBrands(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -627,7 +627,7 @@ Namespace SimMasterIntegration
             Dim inValue As SIM_Galrovio.SimMasterIntegration.loadCommandRequest = New SIM_Galrovio.SimMasterIntegration.loadCommandRequest()
             inValue.token = token
             Dim retVal As SIM_Galrovio.SimMasterIntegration.loadCommandResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).loadCommand(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -650,7 +650,7 @@ Namespace SimMasterIntegration
             Dim inValue As SIM_Galrovio.SimMasterIntegration.loadCoresRequest = New SIM_Galrovio.SimMasterIntegration.loadCoresRequest()
             inValue.token = token
             Dim retVal As SIM_Galrovio.SimMasterIntegration.loadCoresResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).loadCores(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -673,7 +673,7 @@ Namespace SimMasterIntegration
             Dim inValue As SIM_Galrovio.SimMasterIntegration.loadTypesRequest = New SIM_Galrovio.SimMasterIntegration.loadTypesRequest()
             inValue.token = token
             Dim retVal As SIM_Galrovio.SimMasterIntegration.loadTypesResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).loadTypes(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -732,7 +732,7 @@ Namespace SimMasterIntegration
             Dim inValue As SIM_Galrovio.SimMasterIntegration.loadInvoiceCancellationReasonsRequest = New SIM_Galrovio.SimMasterIntegration.loadInvoiceCancellationReasonsRequest()
             inValue.token = token
             Dim retVal As SIM_Galrovio.SimMasterIntegration.loadInvoiceCancellationReasonsResponse = CType(Me, SIM_Galrovio.SimMasterIntegration.Integration).loadInvoiceCancellationReasons(inValue)
-            Return retVal.@return
+            Return retVal.[return]
         End Function
         
         <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _

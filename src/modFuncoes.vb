@@ -1,0 +1,19 @@
+''' <summary>
+''' Batch helpers of the client screens.
+''' </summary>
+Module modFuncoes
+    ''' <summary>
+    ''' Runs getDadosReceitaLocal for each entry (key: CNPJ/CPF digits, value: client id), going on
+    ''' after a failure. Returns "" when all succeeded, otherwise one "cnpjCpf: error" line per failure.
+    ''' </summary>
+    Public Function getDadosReceitaLocalMassivo(clientes As Dictionary(Of String, String)) As String
+        Dim erros As String = ""
+        For Each cliente In clientes
+            Dim erro As String = getDadosReceitaLocal(cliente.Key, CInt(cliente.Value))
+            If erro <> "" Then
+                erros &= cliente.Key & ": " & erro & vbCrLf
+            End If
+        Next
+        Return erros
+    End Function
+End Module

@@ -1,0 +1,49 @@
+#!/usr/bin/env bash
+# Starts the stand-in servers (StubServer.exe: SIM Master SOAP 18081, CNPJ API 18082, Millennium
+# API 18083, SMTP sink 18025, FTP 18021, all on 127.0.0.1) in the background. Builds the program
+# first when it is missing or older than its sources, waits until every port answers and writes
+# the pid to $STUB_DIR/stubserver.pid (stop it with: kill "$(cat "$STUB_DIR/stubserver.pid")").
+# Does nothing when the pid in that file is still running.
+#   STUB_DIR    where the stand-ins keep what they receive (default /tmp/simgalrovio-stubs):
+#               simmaster.log, mail/*.eml, millennium/*.json, ftp/ (the FTP root); the program's
+#               output goes to stubserver.out. STUB_SIMMASTER_LOG, STUB_MAIL_DIR, STUB_MILLENNIUM_DIR
+#               and STUB_FTP_ROOT move single parts.
+set -euo pipefail
+
+DIR="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)"
+export STUB_DIR="${STUB_DIR:-/tmp/simgalrovio-stubs}"
+PIDFILE="$STUB_DIR/stubserver.pid"
+EXE="$DIR/bin/Release/net48/StubServer.exe"
+PORTS="18081 18082 18083 18025 18021"
+
+mkdir -p "$STUB_DIR"
+if [ -f "$PIDFILE" ] && kill -0 "$(cat "$PIDFILE")" 2>/dev/null; then
+    echo "stubs/Server/start.sh: already running (pid $(cat "$PIDFILE"))"
+    exit 0
+fi
+
+if [ ! -f "$EXE" ] || [ -n "$(find "$DIR" -maxdepth 1 \( -name '*.vb' -o -name '*.vbproj' -o -name 'cnpj.json' \) -newer "$EXE")" ]; then
+    dotnet build "$DIR/StubServer.vbproj" -c Release -nologo -v q
+fi
+
+nohup mono "$EXE" >"$STUB_DIR/stubserver.out" 2>&1 &
+PID=$!
+echo "$PID" >"$PIDFILE"
+
+for port in $PORTS; do
+    for _ in $(seq 1 150); do
+        if ! kill -0 "$PID" 2>/dev/null; then
+            echo "stubs/Server/start.sh: StubServer exited; its output:" >&2
+            cat "$STUB_DIR/stubserver.out" >&2
+            rm -f "$PIDFILE"
+            exit 1
+        fi
+        if (exec 3<>"/dev/tcp/127.0.0.1/$port") 2>/dev/null; then
+            continue 2
+        fi
+        sleep 0.2
+    done
+    echo "stubs/Server/start.sh: port $port does not answer after 30 s" >&2
+    exit 1
+done
+echo "stubs/Server/start.sh: stand-ins running (pid $PID), data in $STUB_DIR"
