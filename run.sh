@@ -11,6 +11,7 @@ command -v mono >/dev/null || need+=(mono-complete)
 command -v xvfb-run >/dev/null || need+=(xvfb xauth)
 dpkg -s libgdiplus >/dev/null 2>&1 || need+=(libgdiplus)
 dpkg -s locales >/dev/null 2>&1 || need+=(locales)
+command -v soffice >/dev/null || need+=(libreoffice-calc-nogui)
 if [ ${#need[@]} -gt 0 ]; then
   apt-get update -qq
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null
@@ -23,11 +24,22 @@ export LANG=pt_BR.UTF-8 MONO_IOMAP=all
 if [ "$MODE" = test ]; then
   dotnet build tests/SIMGalrovio.Tests.vbproj -c Release -nologo -v q
   bash db/setup.sh --reset
+  bash stubs/firebird/setup.sh
+  bash stubs/Server/start.sh
   RUNNER="$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3" -name xunit.console.exe -path '*net472*' | head -1)"
-  xvfb-run -a mono "$RUNNER" tests/bin/Release/net48/SIMGalrovio.Tests.dll -parallel none -noshadow
+  rc=0
+  xvfb-run -a mono "$RUNNER" tests/bin/Release/net48/SIMGalrovio.Tests.dll -parallel none -noshadow -xml tests/bin/resultados.xml || rc=$?
+  python3 - <<'PY'
+import xml.etree.ElementTree as ET
+a = ET.parse("tests/bin/resultados.xml").getroot().find("assembly")
+print("%s passed, %s failed, %s skipped" % (a.get("passed"), int(a.get("failed")) + int(a.get("errors")), a.get("skipped")))
+PY
+  exit $rc
 else
   dotnet build src/SIMGalrovio.vbproj -c Release -nologo -v q
   bash db/setup.sh
+  bash stubs/firebird/setup.sh
+  bash stubs/Server/start.sh
   cd src/bin/Release/net48
   if [ -n "${DISPLAY:-}" ]; then mono SIM_Galrovio.exe; else xvfb-run -a mono SIM_Galrovio.exe; fi
 fi

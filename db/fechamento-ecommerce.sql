@@ -9,6 +9,6 @@ CREATE TABLE lojas_marketplace (id serial PRIMARY KEY, ativo boolean, base_comis
 CREATE TABLE lojas_marketplace_comissoes_valores (id serial PRIMARY KEY, valor_percentual numeric);
 CREATE TABLE marketplace (id_mkt serial PRIMARY KEY, ativo boolean, cod text, data_fechamento integer, descricao text); -- data_fechamento: closing day of the month
 CREATE TABLE pedidos (id serial PRIMARY KEY, cliente text, cnpj_loja text, cod_pedido text, cpf text, data_emissao_nf date, desconto numeric, frete numeric, id_sistema_pagamento integer, id_tipo integer, ipi numeric, nota text, operacao text);
-CREATE TABLE pedidos_manuais (id serial PRIMARY KEY, cod_pedido text, cpf text, data date, data_emissao_nf date, desconto numeric, frete numeric, id_loja integer, nota text, total_produtos numeric);
+CREATE TABLE pedidos_manuais (id serial PRIMARY KEY, cod_pedido text, cpf text, data date, data_emissao_nf date DEFAULT CURRENT_DATE, desconto numeric, frete numeric, id_loja integer, nota text, total_produtos numeric); -- data_emissao_nf: frmCadastrarPedidoManualEcommerce does not write it, and confirming a closing (frmFechamentoPrevia) needs a date on every order
 CREATE TABLE relacoes_lojas_marketplace_comissoes (id_comissao integer, id_loja_marketplace integer);
 CREATE TABLE sistemas_pagamento (id serial PRIMARY KEY, desconto_fixo numeric, desconto_percentual numeric, descricao text);

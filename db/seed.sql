@@ -21,4 +21,4 @@ INSERT INTO acesso_controle (token) VALUES ('0');
 -- frmCfgEmailsRelaatorios only updates these rows (one per report the code sends); the addresses are set on that screen.
 INSERT INTO cfg_relatorios_emails (relatorio) VALUES ('ALTERACAO FRANQUIA'), ('ALTERACAO LICENCIADO'), ('FECHAMENTO REALIZADO'), ('MINIMOS GARANTIDOS');
 -- GalrovioMod.enviarEmail takes its SMTP server from here (the last row): a local server, plain on port 25, SSL on 465.
-INSERT INTO cfg_email_envio (email_de, senha, host, porta_sem_ssl, porta_com_ssl) VALUES ('sim@simgalrovio.local', '', '127.0.0.1', '25', '465');
+INSERT INTO cfg_email_envio (email_de, senha, host, porta_sem_ssl, porta_com_ssl) VALUES ('sim@simgalrovio.local', '', '127.0.0.1', '18025', '18025');

@@ -21,7 +21,7 @@ Module clsBanco
             Dim url As String = ConfigurationManager.AppSettings("UrlApiCnpj") & "?xml&cnpj=" & inscricao & "&token=" & ConfigurationManager.AppSettings("TokenApiCnpj")
             Dim retorno As String
             Using resposta As WebResponse = WebRequest.Create(url).GetResponse()
-                Using leitor As New StreamReader(resposta.GetResponseStream(), Text.Encoding.UTF8)
+                Using leitor As New StreamReader(resposta.GetResponseStream(), System.Text.Encoding.UTF8)
                     retorno = leitor.ReadToEnd()
                 End Using
             End Using

@@ -148,11 +148,11 @@ Public Class frmAtualizaProdutoMillennium
         ' The service receives an array holding this single product: {"PRODUTOS":[{...}]}.
         produtoJson = "{" & """PRODUTOS""" & ":[" & produtoJson & "]}"
         MsgBox(produtoJson)
-        Dim httpReq As HttpWebRequest = TryCast(WebRequest.Create("http://192.168.0.41:888/api/millenium_eco/produtos/atualiza"), HttpWebRequest)
+        Dim httpReq As HttpWebRequest = TryCast(WebRequest.Create(System.Configuration.ConfigurationManager.AppSettings("UrlApiMillennium")), HttpWebRequest)
         Dim cookieContainer As CookieContainer = New CookieContainer()
         httpReq.CookieContainer = cookieContainer
 
-        Dim Url As Uri = New Uri("http://192.168.0.41:888/api/millenium_eco/produtos/atualiza")
+        Dim Url As Uri = New Uri(System.Configuration.ConfigurationManager.AppSettings("UrlApiMillennium"))
 
         Dim netCred As NetworkCredential
 

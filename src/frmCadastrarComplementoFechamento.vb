@@ -161,8 +161,8 @@ Public Class frmCadastrarComplementoFechamento
                     txtEmailRep.Text = returnEmptyIfNothing(dr.Item("email_rep"))
                     ' The date pickers are hidden. Saving always writes Now() on the server, so
                     ' these values are only shown, never stored.
-                    dtpDataModificacao.Text = dr.Item("modificationdate")
-                    dtpDataRegistro.Text = dr.Item("registrationdate")
+                    dtpDataModificacao.Value = CDate(dr.Item("modificationdate"))
+                    dtpDataRegistro.Value = CDate(dr.Item("registrationdate"))
                     ' Appending "" turns a DBNull into an empty string.
                     txtNomeNota.Text = dr.Item("nome_nota") & ""
                     If (Not IsDBNull(dr.Item("cliente"))) Then
@@ -199,8 +199,8 @@ Public Class frmCadastrarComplementoFechamento
                     txtVencPrt.Text = returnEmptyIfNothing(dr.Item("venc_prt"))
                     txtVencRep.Text = returnEmptyIfNothing(dr.Item("venc_rep"))
                     ' Null loan dates show as the current date.
-                    dtpEmpMesInicial.Text = returnNowDateIfNothing(dr.Item("emp_mes_inicio"))
-                    dtpEmpMesFinal.Text = returnNowDateIfNothing(dr.Item("emp_mes_fim"))
+                    dtpEmpMesInicial.Value = CDate(returnNowDateIfNothing(dr.Item("emp_mes_inicio")))
+                    dtpEmpMesFinal.Value = CDate(returnNowDateIfNothing(dr.Item("emp_mes_fim")))
                     txtValorMensal.Text = returnEmptyIfNothing(dr.Item("emp_valor_mensal"))
 
                 End While
@@ -415,8 +415,8 @@ Public Class frmCadastrarComplementoFechamento
         txtEmailMkt.Text = String.Empty
         txtEmailPrt.Text = String.Empty
         txtEmailRep.Text = String.Empty
-        dtpDataModificacao.Text = Now()
-        dtpDataRegistro.Text = Now()
+        dtpDataModificacao.Value = Now()
+        dtpDataRegistro.Value = Now()
         txtPlanoDeContas.Text = String.Empty
         txtCodCliente.Text = String.Empty
         txtNomeNota.Text = String.Empty
@@ -424,8 +424,8 @@ Public Class frmCadastrarComplementoFechamento
         txtVencMkt.Text = String.Empty
         txtVencPrt.Text = String.Empty
         txtVencRep.Text = String.Empty
-        dtpEmpMesInicial.Text = Now()
-        dtpEmpMesFinal.Text = Now()
+        dtpEmpMesInicial.Value = Now()
+        dtpEmpMesFinal.Value = Now()
         txtValorMensal.Text = String.Empty
         cbxTipo.SelectedIndex = 0
         cbxParcela.SelectedIndex = 0

@@ -374,8 +374,8 @@ Public Class frmCadastrarComplementoFranquia
 
                     ' A null date is shown as today. The date is written and parsed back with the
                     ' current culture.
-                    dtpEmpMesInicial.Text = returnNowDateIfNothing(reader("emp_mes_inicio"))
-                    dtpEmpMesFinal.Text = returnNowDateIfNothing(reader("emp_mes_fim"))
+                    dtpEmpMesInicial.Value = CDate(returnNowDateIfNothing(reader("emp_mes_inicio")))
+                    dtpEmpMesFinal.Value = CDate(returnNowDateIfNothing(reader("emp_mes_fim")))
                     txtValorMensal.Text = returnEmptyIfNothing(reader("emp_valor_mensal"))
 
                     ' The lookup is tried at most twice. count starts at 0 and a success adds 2,

@@ -293,7 +293,7 @@ Partial Public Class frmCadastrarProduto
         ' Lets the form repaint after the database reads, before the uploads hold the UI thread.
         Application.DoEvents()
         '------------------------------IMPORTACAO FTP
-        Dim FTP As String = "ftp://203.0.113.10"
+        Dim FTP As String = New CfgFTP().ftp
         Dim diretorioremoto As String = "/galrovio/"
         Dim reflist As New List(Of String)
         For Each item In imgbyte
@@ -304,7 +304,7 @@ Partial Public Class frmCadastrarProduto
             For k = 1 To 5
                 Dim binary As FtpWebRequest = FtpWebRequest.Create(FTP & diretorioremoto & item.Key & "-" & k & ".jpg")
                 binary.Method = "DELE"
-                binary.Credentials = New NetworkCredential("galrovio", "<FTP_PASSWORD>")
+                binary.Credentials = New NetworkCredential(New CfgFTP().ftpLogin, New CfgFTP().ftpPass)
                 Try
                     Dim resp As FtpWebResponse = binary.GetResponse()
                 Catch ex As Exception
@@ -320,7 +320,7 @@ Partial Public Class frmCadastrarProduto
                 Try
                     Dim binary As FtpWebRequest = FtpWebRequest.Create(FTP & diretorioremoto & item.Key & "-" & count & ".jpg")
                     binary.Method = "STOR"
-                    binary.Credentials = New NetworkCredential("galrovio", "<FTP_PASSWORD>")
+                    binary.Credentials = New NetworkCredential(New CfgFTP().ftpLogin, New CfgFTP().ftpPass)
                     ' The declared length must equal the bytes written below.
                     binary.ContentLength = byt.Length
                     binary.UsePassive = True

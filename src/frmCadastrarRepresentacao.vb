@@ -277,12 +277,12 @@ Public Class frmCadastrarRepresentacao
                     '*********************************
                     'PRAZO INCIAL
                     '*********************************
-                    dtpPrazoInicial.Text = returnNowDateIfNothing(reader("prazo_inicial"))
+                    dtpPrazoInicial.Value = CDate(returnNowDateIfNothing(reader("prazo_inicial")))
 
                     '*********************************
                     'PRAZO FIMAL
                     '*********************************
-                    dtpPrazoFinal.Text = returnNowDateIfNothing(reader("prazo_final"))
+                    dtpPrazoFinal.Value = CDate(returnNowDateIfNothing(reader("prazo_final")))
 
                     '*********************************
                     'ATIVO

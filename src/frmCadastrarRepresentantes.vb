@@ -462,7 +462,7 @@ Public Class frmCadastrarRepresentantes
         Dim CnpjCpf As String = Me.txtCnpjCpf.Text
         Try
             Dim Token As String = "YOUR_API_TOKEN"
-            Dim url As String = "http://203.0.113.10/v2/cnpj/?xml&cnpj=" & Me.cnpj & "&token=" & Token
+            Dim url As String = System.Configuration.ConfigurationManager.AppSettings("UrlApiCnpj") & "?xml&cnpj=" & Me.cnpj & "&token=" & Token
             ' The checkbox adds ignore_db=true. Load turns it on by default.
             If Me.chkConsultarReceita.Checked Then
                 url = url & "&ignore_db=true"

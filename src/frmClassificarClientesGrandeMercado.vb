@@ -193,7 +193,7 @@ Public Class frmClassificarClientesGrandeMercado
 
             Try
                 Dim token As String = "YOUR_API_TOKEN"
-                Dim url As String = "http://203.0.113.10/v2/cnpj/?xml&cnpj=" & cliente.Value & "&token=" & token
+                Dim url As String = System.Configuration.ConfigurationManager.AppSettings("UrlApiCnpj") & "?xml&cnpj=" & cliente.Value & "&token=" & token
                 url &= "&ignore_db=true"
 
                 Dim req As System.Net.HttpWebRequest = TryCast(System.Net.WebRequest.Create(url), System.Net.HttpWebRequest)

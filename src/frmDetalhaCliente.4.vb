@@ -211,7 +211,7 @@ Partial Public Class frmDetalhaCliente
             Dim token As String = "YOUR_CNPJ_API_TOKEN"
 
             ' ignore_db=true is sent only when chkConsultarReceita is checked.
-            Dim url As String = "http://203.0.113.10/v2/cnpj/?xml&cnpj=" & cnpj & "&token=" & token
+            Dim url As String = System.Configuration.ConfigurationManager.AppSettings("UrlApiCnpj") & "?xml&cnpj=" & cnpj & "&token=" & token
             If chkConsultarReceita.Checked Then
                 url = url & "&ignore_db=true"
             End If

@@ -13,10 +13,10 @@ Public Class frmImportaTemp
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim conexaoOriginal As New NpgsqlConnection
-        conexaoOriginal.ConnectionString = "User ID=Galrovio;Password=<password>;Host=192.168.10.246;Port=5432;Database=sim-master"
+        conexaoOriginal.ConnectionString = "User ID=Galrovio;Password=<password>;Host=" & System.Configuration.ConfigurationManager.AppSettings("ImportaTempHost") & ";Port=5432;Database=sim-master"
         conexaoOriginal.Open()
         Dim conexaoBackup As New NpgsqlConnection
-        conexaoBackup.ConnectionString = "User ID=Galrovio;Password=<password>;Host=192.168.10.246;Port=5432;Database=backup"
+        conexaoBackup.ConnectionString = "User ID=Galrovio;Password=<password>;Host=" & System.Configuration.ConfigurationManager.AppSettings("ImportaTempHost") & ";Port=5432;Database=backup"
         conexaoBackup.Open()
 
         strSQL = "SELECT licensed_id, document, extension, attach FROM licensed_documents WHERE licensed_id IN (7)"
@@ -69,9 +69,9 @@ Public Class frmImportaTemp
     End Sub
 
     Private Sub frmImportaTemp_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        conexaoGalrovio.ConnectionString = "User ID=Galrovio;Password=<password>;Host=192.168.10.246;Port=5432;Database=sim-master;Timeout=1024"
+        conexaoGalrovio.ConnectionString = "User ID=Galrovio;Password=<password>;Host=" & System.Configuration.ConfigurationManager.AppSettings("ImportaTempHost") & ";Port=5432;Database=sim-master;Timeout=1024"
         conexaoGalrovio.Open()
-        conexaoTeste.ConnectionString = "User ID=postgres;Password=<password>;Host=192.168.0.22;Port=5432;Database=sim-master;Timeout=1024"
+        conexaoTeste.ConnectionString = "User ID=postgres;Password=<password>;Host=" & System.Configuration.ConfigurationManager.AppSettings("ImportaTempHostTeste") & ";Port=5432;Database=sim-master;Timeout=1024"
         conexaoTeste.Open()
     End Sub
 

@@ -25,6 +25,18 @@ Partial Public Class frmMenu
         abrirGuia(New frmPendencias, PendênciasToolStripMenuItem.Text)
     End Sub
 
+    Private Sub ConsultaPedidoTempToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConsultaPedidoTempToolStripMenuItem.Click
+        abrirGuia(frmConsultaPedidos, ConsultaPedidoTempToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub RelatórioFaturamentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RelatórioFaturamentoToolStripMenuItem.Click
+        abrirGuia(frmConsultaNotas, RelatórioFaturamentoToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub PainelConferenciaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PainelConferenciaToolStripMenuItem.Click
+        abrirGuia(frmPainelConferencia, PainelConferenciaToolStripMenuItem.Text)
+    End Sub
+
     ''' <summary>Licensees with price-table items waiting for import.</summary>
     Private Sub carregaTabelasPrecoPendentes()
         Using conn As NpgsqlConnection = ConexaoDB.GetConnection("")

@@ -40,7 +40,7 @@ Public Class ConsultaClienteClassificacaoTests
             frm.dtgDados.Rows.Add("55666777000199", "Outro Cliente")
             frm.btnExportarExcel.PerformClick()
         End Using
-        Using livro As New XLWorkbook(arquivo)
+        Using arquivoLido = IO.File.OpenRead(arquivo), livro As New XLWorkbook(arquivoLido)
             Dim planilha = livro.Worksheet(1)
             Assert.Equal("Cpf/Cnpj", planilha.Cell(1, 1).GetString())
             Assert.Equal("0012345678901", planilha.Cell(2, 1).GetString())

@@ -35,7 +35,7 @@ Friend Class Mensagens
     Private Sub relogio_Tick(sender As Object, e As EventArgs) Handles relogio.Tick
         For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
             If frm.GetType.Name = "MessageBoxForm" Then
-                Textos.Add(String.Join(" ", frm.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                Textos.Add(CStr(frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)))
                 frm.Close()
             End If
         Next

@@ -6,6 +6,10 @@
 ' operation TAB token TAB id (integrationId, or customerCpfCnpj for the customer operation).
 ' What the real service does with them is not known here, so nothing else happens. Any other
 ' operation gets a SOAP fault.
+' Mono's WCF (6.8) does not pair the proxy's Task-based XAsync members with their operation: it
+' sends the same request but with the parts qualified by the service namespace, and then reads
+' the reply through a wrapper named XAsyncResponse. A request with qualified parts is therefore
+' answered with that wrapper, so the Async buttons complete under Mono (the call returns Nothing).
 Module SimMasterService
     Private Const SoapEnv As String = "http://schemas.xmlsoap.org/soap/envelope/"
     Private Const Ns As String = "http://webservice.master.sim.galrovio.com/"
@@ -43,9 +47,10 @@ Module SimMasterService
         End SyncLock
         Program.Log("simmaster", operacao & " token=" & token & " id=" & id)
 
+        Dim formaAsync As Boolean = chamada.Elements().Any(Function(x) x.Name.NamespaceName = Ns)
         Responder(ctx, 200, "text/xml; charset=utf-8",
                   "<?xml version=""1.0"" encoding=""UTF-8""?><S:Envelope xmlns:S=""" & SoapEnv & """><S:Body>" &
-                  "<ns2:" & operacao & "Response xmlns:ns2=""" & Ns & """/></S:Body></S:Envelope>")
+                  "<ns2:" & operacao & If(formaAsync, "AsyncResponse", "Response") & " xmlns:ns2=""" & Ns & """/></S:Body></S:Envelope>")
     End Sub
 
     ''' <summary>The parts are unqualified elements (XmlElement Form:=Unqualified in the proxy).</summary>

@@ -1,0 +1,23 @@
+''' <summary>Clientes menu: each item opens its screen's default instance as a tab titled with the item's text.</summary>
+Partial Public Class frmMenu
+
+    Private Sub ConsultaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConsultaToolStripMenuItem.Click
+        abrirGuia(frmClientes, ConsultaToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub FranquiasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FranquiasToolStripMenuItem.Click
+        abrirGuia(frmFranquias, FranquiasToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub AtualizarReceitaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AtualizarReceitaToolStripMenuItem.Click
+        abrirGuia(frmClientesReceita, AtualizarReceitaToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub ConsultaAtualizaClassificaçõesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConsultaAtualizaClassificaçõesToolStripMenuItem.Click
+        abrirGuia(frmConsultaClienteClassificacao, ConsultaAtualizaClassificaçõesToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub ClassificarGrandeMercadoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClassificarGrandeMercadoToolStripMenuItem.Click
+        abrirGuia(frmClassificarClientesGrandeMercado, ClassificarGrandeMercadoToolStripMenuItem.Text)
+    End Sub
+End Class
