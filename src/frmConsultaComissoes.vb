@@ -208,7 +208,7 @@ Public Class frmConsultaComissoes
                     dtgDados.Item("mes", dtgDados.RowCount - 1).Tag = Ultis.mCInt(dr.Item("id_fechamento"))
                     dtgDados.Item("cFaturado", dtgDados.RowCount - 1).Value = Ultis.mCDec(dr.Item("Faturamento"))
                     dtgDados.Item("cDevolucao", dtgDados.RowCount - 1).Value = Ultis.mCDec(dr.Item("Devolucao"))
-                    dtgDados.Item("cROyalties", dtgDados.RowCount - 1).Value = Ultis.mCDec(dr.Item("royalties"))
+                    dtgDados.Item("cRoyalties", dtgDados.RowCount - 1).Value = Ultis.mCDec(dr.Item("royalties"))
                     dtgDados.Item("cTipo", dtgDados.RowCount - 1).Value = dr.Item("Tipo") & ""
                     dtgDados.Item("cNota", dtgDados.RowCount - 1).Value = dr.Item("Nota") & ""
                     dtgDados.Item("cObsComissao", dtgDados.RowCount - 1).Value = dr.Item("observacao") & ""

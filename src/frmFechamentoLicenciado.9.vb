@@ -72,8 +72,8 @@ Partial Public Class frmFechamentoLicenciado
                 dicValue.Add("user_id", frmMenu.usuarioLogadoID)
                 dicValue.Add("data_hora_fechamento", cTimeStampSQL(Now))
 
-                dicValue.Add("valor_faturado", cSQLNumber(mCDec(dtgResumo("Faturado", 3).Value)))
-                dicValue.Add("valor_devolucao", cSQLNumber(mCDec(dtgResumo("Devolvido", 3).Value)))
+                dicValue.Add("valor_faturado", cSQLNumber(mCDec(dtgResumo("faturado", 3).Value)))
+                dicValue.Add("valor_devolucao", cSQLNumber(mCDec(dtgResumo("devolvido", 3).Value)))
                 dicValue.Add("base_calculo", cSQLNumber(mCDec(dtgResumo("base", 3).Value)))
                 dicValue.Add("royalties_gerado", cSQLNumber(mCDec(dtgResumo("royaltiesFat", 3).Value)))
                 dicValue.Add("royalties_devolvido", cSQLNumber(mCDec(dtgResumo("royaltiesDev", 3).Value)))

@@ -1379,7 +1379,7 @@ Partial Class frmFechamentoLicenciado
         'dRoyCob
         '
         Me.dRoyCob.HeaderText = "Roy COB"
-        Me.dRoyCob.Name = "dRoyCob"
+        Me.dRoyCob.Name = "dRoyCOB"
         Me.dRoyCob.ReadOnly = True
         '
         'dMedia

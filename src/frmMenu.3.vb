@@ -71,7 +71,8 @@ Partial Public Class frmMenu
         Return ConfigurationManager.AppSettings("UrlSimControleWeb") & page
     End Function
 
+    ''' <summary>Closing the menu ends the program (the hidden login is the application's main form).</summary>
     Private Sub frmMenu_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        Application.Exit()
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 End Class

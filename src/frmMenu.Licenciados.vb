@@ -1,0 +1,12 @@
+''' <summary>Licenças menu: the licensee lists, each opened on its default instance as a tab titled with the item's text.</summary>
+Partial Public Class frmMenu
+
+    Private Sub LicenciadosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LicenciadosToolStripMenuItem.Click
+        abrirGuia(frmLicenciados, LicenciadosToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub LicenciadosEmAprovaçãoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LicenciadosEmAprovaçãoToolStripMenuItem.Click
+        abrirGuia(frmLicenciadosTemp, LicenciadosEmAprovaçãoToolStripMenuItem.Text)
+    End Sub
+
+End Class
