@@ -27,6 +27,8 @@ Friend Class Mensagens
     Implements IDisposable
     Private WithEvents relogio As New Timer With {.Interval = 50}
     Friend ReadOnly Textos As New List(Of String)
+    ''' <summary>Also closes any other modal dialog a screen opens.</summary>
+    Friend Property FecharDialogos As Boolean
 
     Friend Sub New()
         relogio.Start()
@@ -36,6 +38,8 @@ Friend Class Mensagens
         For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
             If frm.GetType.Name = "MessageBoxForm" Then
                 Textos.Add(CStr(frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)))
+                frm.Close()
+            ElseIf FecharDialogos AndAlso frm.Modal Then
                 frm.Close()
             End If
         Next

@@ -1,0 +1,29 @@
+Imports System.Resources
+
+''' <summary>Every screen in the build opens with its resources (images, icons, ImageLists, OcxState).</summary>
+Public Class RecursosTests
+    <Fact>
+    Public Sub CadaTelaAbreSemErroDeRecurso()
+        SIM_Galrovio.My.MyProject.Forms.frmMenu.usuarioLogadoID = 1
+        Dim falhas As New List(Of String)
+        Dim telas = GetType(SIM_Galrovio.frmMenu).Assembly.GetTypes().Where(Function(t) GetType(Form).IsAssignableFrom(t) AndAlso Not t.IsAbstract AndAlso t.GetConstructor(Type.EmptyTypes) IsNot Nothing)
+        Using msgs As New Mensagens With {.FecharDialogos = True}
+            For Each tela In telas
+                Try
+                    Using frm = DirectCast(Activator.CreateInstance(tela), Form)
+                        frm.Show()
+                        frm.Close()
+                    End Using
+                Catch ex As Exception
+                    Dim causa = ex
+                    While causa.InnerException IsNot Nothing
+                        causa = causa.InnerException
+                    End While
+                    If TypeOf causa Is MissingManifestResourceException OrElse causa.StackTrace & "" Like "*ResourceManager*" Then falhas.Add(tela.Name & ": " & causa.Message)
+                End Try
+            Next
+        End Using
+        Assert.Empty(falhas)
+        Assert.NotNull(SIM_Galrovio.My.MyProject.Forms.frmMenu.ImageList1.Images("Cross.png"))
+    End Sub
+End Class
