@@ -115,9 +115,10 @@ CREATE TABLE log_alteracao_ean (data timestamp, ean_anterior text, ean_novo text
 CREATE TABLE logerros (id serial PRIMARY KEY, baixado boolean, datahora timestamp, excecao text, observacao text, rotina text);
 CREATE TABLE measure_unit (id serial PRIMARY KEY, description text, name text);
 CREATE TABLE order_item (id serial PRIMARY KEY, amount numeric, cancelationreason text, deliverydate date, discount numeric, ipi numeric, order_id integer, orderitemidentifier text, price numeric, product_id integer, producteanonclient text, referencia text);
+CREATE TABLE order_item_aud (id integer, rev integer, revtype smallint, amount numeric, cancelationreason text, deliverydate date, discount numeric, ipi numeric, order_id integer, orderitemidentifier text, price numeric, product_id integer, producteanonclient text, referencia text); -- audit copy per revision (Envers style); frmDetalhaItensPedido shows the items of the order's previous revision
 CREATE TABLE order_type (id serial PRIMARY KEY, name text);
-CREATE TABLE order_validation (order_id integer);
-CREATE TABLE orders (id serial PRIMARY KEY, clientinscriptiononclient text, code text, condpgto text, emissiondate date, integrationid text, licensed_id integer, paymentconditionnameonclient text, representante text, responsableinscriptiononclient text, type_id integer, validated boolean, versionnumber text);
+CREATE TABLE order_validation (fieldname text, message text, order_id integer);
+CREATE TABLE orders (id serial PRIMARY KEY, clientinscriptiononclient text, code text, condpgto text, conferred boolean, emissiondate date, information text, integrationid text, licensed_id integer, paymentconditionnameonclient text, representante text, responsableinscriptiononclient text, type_id integer, validated boolean, versionnumber text);
 CREATE TABLE orders_aud (id integer, rev integer, revtype smallint, clientinscriptiononclient text, code text, condpgto text, emissiondate date, integrationid text, licensed_id integer, paymentconditionnameonclient text, representante text, responsableinscriptiononclient text, type_id integer, validated boolean, versionnumber text); -- audit copy per revision (Envers style)
 CREATE TABLE palavras_proibidas_fap (palavra text);
 CREATE TABLE planejamento (id serial PRIMARY KEY, ano integer, licensed_id integer, mes text, seqmes integer, valor numeric, UNIQUE (licensed_id, ano, mes)); -- mes: first three letters of the month column (jan, fev, ...); saving inserts and updates on a duplicate key
@@ -185,7 +186,7 @@ CREATE TABLE sim_tabela_preco (id serial PRIMARY KEY, licensed_id integer, sim_a
 CREATE TABLE sim_tabela_preco_ean (sim_licensed_id integer);
 CREATE TABLE sim_tabela_preco_itens (id serial PRIMARY KEY, rev integer, sim_active boolean, sim_preco numeric, sim_preco_12 numeric, sim_preco_17 numeric, sim_preco_7 numeric, sim_preco_distribuidor numeric, sim_preco_ecom numeric, sim_preco_franquia numeric, sim_product_id integer, sim_product_integrationid text, sim_tabela_id integer, sim_usuario_id integer);
 CREATE TABLE sim_tabela_preco_itens_aud (id integer, rev integer, revtype smallint, sim_active boolean, sim_preco numeric, sim_preco_12 numeric, sim_preco_17 numeric, sim_preco_7 numeric, sim_preco_distribuidor numeric, sim_preco_ecom numeric, sim_preco_franquia numeric, sim_product_id integer, sim_product_integrationid text, sim_tabela_id integer, sim_usuario_id integer); -- audit copy per revision (Envers style)
-CREATE TABLE sim_tabela_preco_temp (sim_product_integrationid text);
+CREATE TABLE sim_tabela_preco_temp (sim_preco numeric, sim_preco_12 numeric, sim_preco_17 numeric, sim_preco_7 numeric, sim_preco_distribuidor numeric, sim_preco_ecom numeric, sim_preco_franquia numeric, sim_product_integrationid text); -- items waiting for a price table, with their prices (frmItensPendentesTabelaPreco)
 CREATE TABLE sim_tipo_nota (id serial PRIMARY KEY, sim_cobra_royalties boolean, sim_desconta_royalties text, sim_descricao text, sim_royalties numeric, sim_tipo text, sim_tipo_movimento text);
 CREATE TABLE sim_tipo_pedido (id serial PRIMARY KEY, sim_descricao text, sim_royalties numeric, sim_tipo text);
 CREATE TABLE sim_wf_regra_clientes (data timestamp, regra_id integer, texto text, user_id integer);
@@ -211,7 +212,7 @@ CREATE VIEW licensed_qvw AS SELECT l.id AS licensed_id, DATE '2017-01-01' AS dat
 CREATE VIEW vw_pedidos_saldos AS SELECT o.licensed_id, o.clientinscriptiononclient, o.code, o.emissiondate, t.name AS ordertype, oi.price,
   CASE WHEN COALESCE(oi.cancelationreason, '') = '' THEN oi.amount ELSE 0 END AS qtd_vendida,
   (SELECT SUM(ii.amount) FROM invoice_item_order_item x JOIN invoice_item ii ON ii.id = x.invoice_item_id JOIN invoice inv ON inv.id = ii.invoice_id WHERE x.orderitems_id = oi.id AND inv.cancelled IS NOT TRUE) AS qtd_fat,
-  CASE WHEN COALESCE(oi.cancelationreason, '') <> '' THEN oi.amount ELSE 0 END AS qtd_cancelado, o.validated
+  CASE WHEN COALESCE(oi.cancelationreason, '') <> '' THEN oi.amount ELSE 0 END AS qtd_cancelado, o.validated, oi.product_id, oi.producteanonclient
   FROM orders o JOIN order_item oi ON oi.order_id = o.id LEFT JOIN order_type t ON t.id = o.type_id;
 -- SQL functions the code calls. Their production bodies are not in the code; these do what the names and the callers say.
 -- frmDetalhaItensNota, after saving an item's value, amount, discount or note type: base = (unit value - unit discount) * amount,

@@ -1,4 +1,6 @@
 Imports System.Configuration
+Imports System.Reflection
+Imports System.Runtime.CompilerServices
 Imports Npgsql
 Imports FirebirdSql.Data.FirebirdClient
 
@@ -7,6 +9,21 @@ Imports FirebirdSql.Data.FirebirdClient
 ''' the connections they get.
 ''' </summary>
 Module ConexaoDB
+    ''' <summary>
+    ''' Under Mono, the first use of System.Web's HttpRuntime replaces the configuration system with
+    ''' ASP.NET's, which does not read App.config. FirebirdClient reaches it when it opens a connection
+    ''' after a web-service client has loaded System.Web. Its constructor is run here once, and the
+    ''' application's configuration system is put back.
+    ''' </summary>
+    Sub New()
+        Dim httpRuntime = Type.GetType("System.Web.HttpRuntime, System.Web, Version=4.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a")
+        If httpRuntime Is Nothing OrElse Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
+        Dim campo = GetType(ConfigurationManager).GetField("configSystem", BindingFlags.NonPublic Or BindingFlags.Static)
+        Dim sistema = campo.GetValue(Nothing)
+        RuntimeHelpers.RunClassConstructor(httpRuntime.TypeHandle)
+        campo.SetValue(Nothing, sistema)
+    End Sub
+
     ''' <summary>
     ''' The main database (sim-master). tipo names the connection string of App.config to use; by
     ''' default the environment's (GetAmbiente), which the login also puts in frmMenu.tipoConexao.

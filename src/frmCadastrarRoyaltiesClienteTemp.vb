@@ -111,7 +111,7 @@ Public Class frmCadastrarRoyaltiesClienteTemp
                 dtgRegraClientes.Rows.Add()
                 dtgRegraClientes("id", dtgRegraClientes.RowCount - 1).Value = Ultis.mCInt(dd("sim_client_id"))
                 dtgRegraClientes("integrationid", dtgRegraClientes.RowCount - 1).Value = dd("sim_client_integrationid") & ""
-                dtgRegraClientes("nome", dtgRegraClientes.RowCount - 1).Value = "" & dd("tradename")
+                dtgRegraClientes("Nome", dtgRegraClientes.RowCount - 1).Value = "" & dd("tradename")
                 dtgRegraClientes("royalties", dtgRegraClientes.RowCount - 1).Value = Ultis.mCDec(dd("sim_royalties"))
                 ' The active flag is compared as text. Any value other than "True" leaves the
                 ' checkbox unchecked.
@@ -449,7 +449,7 @@ Public Class frmCadastrarRoyaltiesClienteTemp
                 dd = GalrovioMod.getReader(n, strSQL)
                 While dd.Read
                     dtgClientes.Rows.Add()
-                    dtgClientes("cliId", dtgClientes.RowCount - 1).Value = Ultis.mCInt(dd("id"))
+                    dtgClientes("cliID", dtgClientes.RowCount - 1).Value = Ultis.mCInt(dd("id"))
                     dtgClientes("cliintegrationid", dtgClientes.RowCount - 1).Value = dd("integrationid") & ""
                     dtgClientes("cliNome", dtgClientes.RowCount - 1).Value = "" & dd("tradename")
                 End While

@@ -164,12 +164,12 @@ Partial Public Class frmConsultaNotas
         Dim cms = New ContextMenuStrip()
         cms.Items.Add("Selecionar Todos")
         AddHandler cms.Items(cms.Items.Count - 1).Click, Sub(a, b) selecionarTodos()
-        CType(dtgDados.Columns("chkdeletarnotainvalida"), DataGridViewColumn).ContextMenuStrip = cms
+        CType(dtgDados.Columns("chkDeletarNotaInvalida"), DataGridViewColumn).ContextMenuStrip = cms
         cms.Items.Add("Deselecionar Todos")
         AddHandler cms.Items(cms.Items.Count - 1).Click, Sub(a, b) deselecionarTodos()
         ' This is the same strip object, so the item added after the first assignment also
         ' appears.
-        CType(dtgDados.Columns("chkdeletarnotainvalida"), DataGridViewColumn).ContextMenuStrip = cms
+        CType(dtgDados.Columns("chkDeletarNotaInvalida"), DataGridViewColumn).ContextMenuStrip = cms
 
         Dim cms1 = New ContextMenuStrip()
         cms1.Items.Add("Pesquisar esta célula.")

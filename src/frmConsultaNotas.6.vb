@@ -258,7 +258,7 @@ Partial Public Class frmConsultaNotas
 
             If podeSalvar Then
 
-                linha.Cells("chkdeletarnotainvalida").Value = True
+                linha.Cells("chkDeletarNotaInvalida").Value = True
 
             End If
 
@@ -271,7 +271,7 @@ Partial Public Class frmConsultaNotas
         habilitaBotaoExluirNota(False)
 
         For Each linha As DataGridViewRow In dtgDados.Rows
-            linha.Cells("chkdeletarnotainvalida").Value = False
+            linha.Cells("chkDeletarNotaInvalida").Value = False
         Next
 
     End Sub
@@ -283,7 +283,7 @@ Partial Public Class frmConsultaNotas
 
             ' Stops at the first checked row. The buttons are enabled only when at least one row
             ' is checked.
-            If linha.Cells("chkdeletarnotainvalida").Value = True Then
+            If linha.Cells("chkDeletarNotaInvalida").Value = True Then
                 habilitaBotaoExluirNota(True)
                 Return True
             End If
@@ -426,7 +426,7 @@ Partial Public Class frmConsultaNotas
         ElseIf dtgDados.Columns(e.ColumnIndex).Name.ToLower.Equals("chkdeletarnotainvalida".ToLower) Then
 
 
-            Dim marcado As Boolean = dtgDados.Item("chkdeletarnotainvalida", e.RowIndex).Value
+            Dim marcado As Boolean = dtgDados.Item("chkDeletarNotaInvalida", e.RowIndex).Value
 
             ' Rows that fail validaNota are forced unchecked, whatever their previous state.
             Dim podeSalvar As Boolean = ValidaDataAlteracaoNota.validaNota(CInt(dtgDados.Item("licensed_id", e.RowIndex).Value), CDate(dtgDados.Item("data", e.RowIndex).Value))
@@ -434,14 +434,14 @@ Partial Public Class frmConsultaNotas
             If podeSalvar Then
 
                 If marcado = False Then
-                    dtgDados.Item("chkdeletarnotainvalida", e.RowIndex).Value = True
+                    dtgDados.Item("chkDeletarNotaInvalida", e.RowIndex).Value = True
                 Else
-                    dtgDados.Item("chkdeletarnotainvalida", e.RowIndex).Value = False
+                    dtgDados.Item("chkDeletarNotaInvalida", e.RowIndex).Value = False
 
                 End If
 
             Else
-                dtgDados.Item("chkdeletarnotainvalida", e.RowIndex).Value = False
+                dtgDados.Item("chkDeletarNotaInvalida", e.RowIndex).Value = False
             End If
 
             ' Button state is recomputed after every toggle.

@@ -74,7 +74,7 @@ Partial Public Class frmConsultaNotas
 
         For Each row As DataGridViewRow In dtgDados.Rows
             ' Rows with a nonzero fechamentoid are skipped even when checked.
-            If row.Cells("chkdeletarnotainvalida").Value = True And mCInt(row.Cells("fechamentoid").Value) = 0 Then
+            If row.Cells("chkDeletarNotaInvalida").Value = True And mCInt(row.Cells("fechamentoid").Value) = 0 Then
 
                 ' Keeps the earliest date among the processed rows. Nothing means no date has been
                 ' taken yet, which is why the caller resets dataRecarga first.
@@ -110,7 +110,7 @@ Partial Public Class frmConsultaNotas
     Private Sub btnCancelar_Click(sender As Object, e As EventArgs) Handles btnCancelar.Click
 
         For Each row As DataGridViewRow In dtgDados.Rows
-            If row.Cells("chkdeletarnotainvalida").Value = True Then
+            If row.Cells("chkDeletarNotaInvalida").Value = True Then
                 Using conn As NpgsqlConnection = GetConnection("")
                     conn.Open()
                     ' Only checked rows are changed. Restoring clears the reason again.
@@ -126,7 +126,7 @@ Partial Public Class frmConsultaNotas
     Private Sub btnDesCancelar_Click(sender As Object, e As EventArgs) Handles btnDescancelar.Click
 
         For Each row As DataGridViewRow In dtgDados.Rows
-            If row.Cells("chkdeletarnotainvalida").Value = True Then
+            If row.Cells("chkDeletarNotaInvalida").Value = True Then
                 Using conn As NpgsqlConnection = GetConnection("")
                     conn.Open()
                     Dim Sql As Object = " UPDATE invoice set cancelled='f', cancellationreason=NULL where id=@id"
@@ -307,14 +307,14 @@ Partial Public Class frmConsultaNotas
                 Me.btnRevalidarAsync.Visible = True
                 Me.btnReprocessarXML.Visible = True
             End If
-            dtgDados.Columns("chkdeletarnotainvalida").Visible = True
+            dtgDados.Columns("chkDeletarNotaInvalida").Visible = True
         Else
             Me.btnExcluirCarregarInvalidos.Visible = False
             Me.btnExcluirInvalidos.Visible = False
             Me.btnReavaliar.Visible = False
             Me.btnRevalidarAsync.Visible = False
             Me.btnReprocessarXML.Visible = False
-            dtgDados.Columns("chkdeletarnotainvalida").Visible = False
+            dtgDados.Columns("chkDeletarNotaInvalida").Visible = False
         End If
 
         getFiliais()
@@ -376,7 +376,7 @@ Partial Public Class frmConsultaNotas
     Private Sub btnReprocessarXML_Click(sender As Object, e As EventArgs) Handles btnReprocessarXML.Click
 
         For Each row As DataGridViewRow In dtgDados.Rows
-            If row.Cells("chkdeletarnotainvalida").Value = True Then
+            If row.Cells("chkDeletarNotaInvalida").Value = True Then
                 Dim inscriptiononclient = row.Cells("clientinscriptiononclient").Value
                 Using conn As NpgsqlConnection = GetConnection("")
                     conn.Open()

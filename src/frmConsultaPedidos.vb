@@ -91,7 +91,7 @@ Public Class frmConsultaPedidos
         frmDetalhaItensPedido.licenciado = CInt(Split(dtgDados.Item("licenciado", e.RowIndex).Value, "-")(0))
         frmDetalhaItensPedido.numeroPedido = dtgDados.Item("pedido", e.RowIndex).Value
         frmDetalhaItensPedido.dataPedido = dtgDados.Item("data", e.RowIndex).Value
-        frmDetalhaItensPedido.nomeCliente = dtgDados.Item("cliente", e.RowIndex).Value
+        frmDetalhaItensPedido.nomeCliente = dtgDados.Item("tradename", e.RowIndex).Value
         frmDetalhaItensPedido.tradename = dtgDados.Item("tradename", e.RowIndex).Value
         frmDetalhaItensPedido.idTipoPedido = mCInt(dtgDados.Item("type_id", e.RowIndex).Value)
         frmDetalhaItensPedido.linhaSelecionada = e.RowIndex

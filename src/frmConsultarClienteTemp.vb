@@ -160,9 +160,9 @@ Public Class frmConsultarClienteTemp
         Dim clientesAdd As String = ""
         For I As Integer = 0 To dtgClientes.RowCount - 1
             If clientesAdd = "" Then
-                clientesAdd = dtgClientes("cliId", I).Value
+                clientesAdd = dtgClientes("cliID", I).Value
             Else
-                clientesAdd = CStr(clientesAdd & "," & dtgClientes("cliId", I).Value)
+                clientesAdd = CStr(clientesAdd & "," & dtgClientes("cliID", I).Value)
             End If
         Next
 
@@ -215,7 +215,7 @@ Public Class frmConsultarClienteTemp
                     Dim dr = cmd.ExecuteReader()
                     While dr.Read
                         dtgClientes.Rows.Add()
-                        dtgClientes("cliId", (dtgClientes.RowCount - 1)).Value = Ultis.mCInt(dr("id"))
+                        dtgClientes("cliID", (dtgClientes.RowCount - 1)).Value = Ultis.mCInt(dr("id"))
                         dtgClientes("cliNome", (dtgClientes.RowCount - 1)).Value = "" & dr("tradename")
 
                         ' A row is greyed when validated is false, and separately when active is

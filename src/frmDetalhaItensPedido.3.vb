@@ -210,23 +210,23 @@ Partial Public Class frmDetalhaItensPedido
 
         ' The summary grid gets a single highlighted, read-only totals row.
         dtgDadosSum.Rows.Add()
-        dtgDadosSum.Rows(dtgDados.RowCount - 1).DefaultCellStyle.BackColor = Color.LightGreen
-        dtgDadosSum.Rows(dtgDados.RowCount - 1).DefaultCellStyle.Font = New Font("Trebuchet MS", 8, FontStyle.Bold)
-        dtgDadosSum.Rows(dtgDados.RowCount - 1).ReadOnly = True
-        dtgDadosSum("referencia", dtgDados.RowCount - 1).Value = "TOTAL:"
-        dtgDadosSum("desconto", dtgDados.RowCount - 1).Value = Format(_mValorDesconto, "N2")
-        dtgDadosSum("ipi", dtgDados.RowCount - 1).Value = Format(_mtotalIPI, "N2")
-        dtgDadosSum("totalIPI", dtgDados.RowCount - 1).Value = Format(_mtotalJunto - _somaDescontoTotal, "N2")
-        dtgDadosSum("valorTotal", dtgDados.RowCount - 1).Value = Format(_mtotal - _somaDescontoTotal, "N2")
-        dtgDadosSum("qtdeCancelada", dtgDados.RowCount - 1).Value = Format(qtdeCancel, "N2")
-        dtgDadosSum("qtde", dtgDados.RowCount - 1).Value = Format(_somaQtde, "N2")
-        dtgDadosSum("saldo", dtgDados.RowCount - 1).Value = Format(_somaSaldo, "N2")
-        dtgDadosSum("descontototal", dtgDados.RowCount - 1).Value = Format(_somaDescontoTotal, "N2")
+        dtgDadosSum.Rows(0).DefaultCellStyle.BackColor = Color.LightGreen
+        dtgDadosSum.Rows(0).DefaultCellStyle.Font = New Font("Trebuchet MS", 8, FontStyle.Bold)
+        dtgDadosSum.Rows(0).ReadOnly = True
+        dtgDadosSum("referenciaSum", 0).Value = "TOTAL:"
+        dtgDadosSum("descontoSum", 0).Value = Format(_mValorDesconto, "N2")
+        dtgDadosSum("ipiSum", 0).Value = Format(_mtotalIPI, "N2")
+        dtgDadosSum("totalIPISum", 0).Value = Format(_mtotalJunto - _somaDescontoTotal, "N2")
+        dtgDadosSum("valorTotalSum", 0).Value = Format(_mtotal - _somaDescontoTotal, "N2")
+        dtgDadosSum("qtdeCanceladaSum", 0).Value = Format(qtdeCancel, "N2")
+        dtgDadosSum("qtdeSum", 0).Value = Format(_somaQtde, "N2")
+        dtgDadosSum("saldoSum", 0).Value = Format(_somaSaldo, "N2")
+        dtgDadosSum("descontototalSum", 0).Value = Format(_somaDescontoTotal, "N2")
 
         ' A negative total quantity is shown in orange-red on the quantity and value cells.
         If _somaQtde < 0 Then
-            dtgDadosSum("qtde", dtgDados.RowCount - 1).Style.ForeColor = Color.OrangeRed
-            dtgDadosSum("valorTotal", dtgDados.RowCount - 1).Style.ForeColor = Color.OrangeRed
+            dtgDadosSum("qtdeSum", 0).Style.ForeColor = Color.OrangeRed
+            dtgDadosSum("valorTotalSum", 0).Style.ForeColor = Color.OrangeRed
         End If
 
     End Sub

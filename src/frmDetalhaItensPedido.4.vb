@@ -43,7 +43,7 @@ Partial Public Class frmDetalhaItensPedido
 
     End Sub
 
-    Private Sub btnGerarRelatorio_Click(sender As Object, e As EventArgs)
+    Private Sub btnGerarRelatorio_Click(sender As Object, e As EventArgs) Handles btnGerarRelatorio.Click
         Dim relatorio As New RelatorioItensPedido
 
         Dim cabecalho As New CabecalhoRelPedido
@@ -150,7 +150,7 @@ Partial Public Class frmDetalhaItensPedido
     ''' <summary>
     ''' Both fields stay read-only unless editing is enabled.
     ''' </summary>
-    Private Sub chkHabilitarEdicao_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chkHabilitarEdicao_CheckedChanged(sender As Object, e As EventArgs) Handles chkHabilitarEdicao.CheckedChanged
         If chkHabilitarEdicao.Checked Then
             txtCondPgto.ReadOnly = False
             txtRepresentante.ReadOnly = False

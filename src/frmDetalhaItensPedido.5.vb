@@ -11,6 +11,7 @@ Partial Public Class frmDetalhaItensPedido
             dtgDadosSum.Rows.Clear()
             cbxTipoPedido.Items.Clear()
             qtdeCancel = 0
+            list.Clear()
             consultaItensPedido2()
             verificaValidatedOrdes()
         End If

@@ -20,4 +20,12 @@ Partial Public Class frmMenu
     Private Sub ClassificarGrandeMercadoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClassificarGrandeMercadoToolStripMenuItem.Click
         abrirGuia(frmClassificarClientesGrandeMercado, ClassificarGrandeMercadoToolStripMenuItem.Text)
     End Sub
+
+    Private Sub GruposDeLojaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GruposDeLojaToolStripMenuItem.Click
+        abrirGuia(frmGruposLoja, GruposDeLojaToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub VendasExclusivasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VendasExclusivasToolStripMenuItem.Click
+        abrirGuia(frmProdutosExclusivos, VendasExclusivasToolStripMenuItem.Text)
+    End Sub
 End Class

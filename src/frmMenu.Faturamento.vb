@@ -6,4 +6,12 @@ Partial Public Class frmMenu
         abrirGuia(frmControleBonificacoes, BonificaçõesToolStripMenuItem.Text)
     End Sub
 
+    Private Sub CFOPToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CFOPToolStripMenuItem.Click
+        abrirGuia(frmCFOPs, CFOPToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub ConsultaItensDeNotaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConsultaItensDeNotaToolStripMenuItem.Click
+        abrirGuia(frmConsultaItensNota, ConsultaItensDeNotaToolStripMenuItem.Text)
+    End Sub
+
 End Class

@@ -35,8 +35,8 @@ Public Class FechamentosTests
     ''' <summary>A sale of 2 units at 500 (base 1000, royalties 50), or with origem the return of 1 of them 6 days later (25 of royalties back).</summary>
     Private Shared Function NovaNota(licenciado As Integer, numero As String, cliente As String, Optional origem As String = Nothing) As Integer
         Dim venda = origem Is Nothing
-        Dim tipo = Sql("INSERT INTO sim_tipo_nota (sim_descricao, sim_tipo_movimento, sim_cobra_royalties, sim_desconta_royalties) VALUES ('Teste', @p0, @p1, 'DEVOLVE') RETURNING id",
-                       If(venda, "SAIDA", "ENTRADA"), venda)
+        Dim tipo = Sql("INSERT INTO sim_tipo_nota (sim_tipo, sim_descricao, sim_tipo_movimento, sim_cobra_royalties, sim_desconta_royalties) VALUES (@p2, 'Teste', @p0, @p1, 'DEVOLVE') RETURNING id",
+                       If(venda, "SAIDA", "ENTRADA"), venda, If(venda, "VENDA ", "DEVOLUCAO ") & numero)
         Dim id = CInt(Sql("INSERT INTO invoice (licensed_id, number, serie, date, clientinscriptiononclient, cancelled, validated, freightvalue) VALUES (@p0, @p1, '1', @p2, @p3, FALSE, TRUE, 0) RETURNING id",
                           licenciado, numero, Mes.AddDays(If(venda, 4, 10)), cliente))
         Dim qtde = If(venda, 2, 1)

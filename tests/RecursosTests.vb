@@ -6,7 +6,8 @@ Public Class RecursosTests
     Public Sub CadaTelaAbreSemErroDeRecurso()
         SIM_Galrovio.My.MyProject.Forms.frmMenu.usuarioLogadoID = 1
         Dim falhas As New List(Of String)
-        Dim telas = GetType(SIM_Galrovio.frmMenu).Assembly.GetTypes().Where(Function(t) GetType(Form).IsAssignableFrom(t) AndAlso Not t.IsAbstract AndAlso t.GetConstructor(Type.EmptyTypes) IsNot Nothing)
+        ' frmMenu is left out: closing it ends the program (Application.Exit); it is shown below.
+        Dim telas = GetType(SIM_Galrovio.frmMenu).Assembly.GetTypes().Where(Function(t) GetType(Form).IsAssignableFrom(t) AndAlso Not t.IsAbstract AndAlso t.GetConstructor(Type.EmptyTypes) IsNot Nothing AndAlso t IsNot GetType(SIM_Galrovio.frmMenu))
         Using msgs As New Mensagens With {.FecharDialogos = True}
             For Each tela In telas
                 Try
@@ -24,6 +25,10 @@ Public Class RecursosTests
             Next
         End Using
         Assert.Empty(falhas)
-        Assert.NotNull(SIM_Galrovio.My.MyProject.Forms.frmMenu.ImageList1.Images("Cross.png"))
+        Using msgs As New Mensagens
+            SIM_Galrovio.My.MyProject.Forms.frmMenu.Show()
+            Assert.NotNull(SIM_Galrovio.My.MyProject.Forms.frmMenu.ImageList1.Images("Cross.png"))
+            SIM_Galrovio.My.MyProject.Forms.frmMenu = Nothing
+        End Using
     End Sub
 End Class

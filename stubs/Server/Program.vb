@@ -18,7 +18,7 @@ Module Program
         SimMasterService.Start(SimMasterPort, Setting("STUB_SIMMASTER_LOG", Path.Combine(dir, "simmaster.log")))
         CnpjApi.Start(CnpjApiPort, Setting("STUB_CNPJ_FILE", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cnpj.json")))
         MillenniumApi.Start(MillenniumPort, Setting("STUB_MILLENNIUM_DIR", Path.Combine(dir, "millennium")))
-        SmtpSink.Start(SmtpPort, Setting("STUB_MAIL_DIR", Path.Combine(dir, "mail")))
+        SmtpSink.Start(SmtpPort, Setting("STUB_MAIL_DIR", Path.Combine(dir, "mail")), Setting("STUB_SMTP_PFX", Path.Combine(dir, "tls", "smtp.pfx")))
         FtpServer.Start(FtpPort, Setting("STUB_FTP_ROOT", Path.Combine(dir, "ftp")),
                         Setting("STUB_FTP_USER", "galrovio"), Setting("STUB_FTP_PASS", "galrovio"))
 

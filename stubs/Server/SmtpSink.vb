@@ -1,15 +1,22 @@
 ' Stand-in for the mail server of cfg_email_envio (GalrovioMod.enviarEmail): an SMTP sink that speaks
 ' what System.Net.Mail.SmtpClient sends in plain text (EHLO/HELO, AUTH LOGIN or PLAIN with any
-' user and password, MAIL, RCPT, DATA, RSET, NOOP, QUIT). It offers no TLS, so a send with
-' EnableSsl = True (enviarEmail's ssl argument, enviarEmail2) is refused by the client itself.
+' user and password, MAIL, RCPT, DATA, RSET, NOOP, QUIT), plus STARTTLS with the certificate of the
+' .pfx file given to Start (start.sh makes it and has the machine trust it), for sends with
+' EnableSsl = True (enviarEmail's ssl argument, enviarEmail2). Without that file STARTTLS is refused.
 ' Each message is written, as received, to its own <time>-<n>.eml file in the folder, after
 ' X-Stub-Mail-From, X-Stub-Rcpt-To (one per recipient) and X-Stub-Auth-User header lines.
+Imports System.Net.Security
+Imports System.Security.Authentication
+Imports System.Security.Cryptography.X509Certificates
+
 Module SmtpSink
     Private pasta As String
+    Private certificado As X509Certificate2
     Private ReadOnly latin1 As Encoding = Encoding.GetEncoding(28591)
 
-    Public Sub Start(porta As Integer, pastaMensagens As String)
+    Public Sub Start(porta As Integer, pastaMensagens As String, arquivoPfx As String)
         pasta = pastaMensagens
+        If File.Exists(arquivoPfx) Then certificado = New X509Certificate2(arquivoPfx)
         Directory.CreateDirectory(pasta)
         Dim listener As New TcpListener(IPAddress.Loopback, porta)
         listener.Start()
@@ -23,13 +30,13 @@ Module SmtpSink
                             End Sub)
         t.IsBackground = True
         t.Start()
-        Program.Log("smtp", "listening on 127.0.0.1:" & porta)
+        Program.Log("smtp", "listening on 127.0.0.1:" & porta & If(certificado Is Nothing, " (no STARTTLS: " & arquivoPfx & " missing)", " (STARTTLS)"))
     End Sub
 
     Private Sub Atender(cliente As TcpClient)
         Try
             Using cliente
-                Dim rede As NetworkStream = cliente.GetStream()
+                Dim rede As Stream = cliente.GetStream()
                 Dim leitor As New StreamReader(rede, latin1)
                 Dim escritor As New StreamWriter(rede, latin1) With {.NewLine = vbCrLf, .AutoFlush = True}
                 Dim de As String = ""
@@ -46,6 +53,7 @@ Module SmtpSink
                     Select Case verbo
                         Case "EHLO"
                             escritor.WriteLine("250-127.0.0.1")
+                            If certificado IsNot Nothing AndAlso TypeOf rede IsNot SslStream Then escritor.WriteLine("250-STARTTLS")
                             escritor.WriteLine("250-AUTH LOGIN PLAIN")
                             escritor.WriteLine("250-8BITMIME")
                             escritor.WriteLine("250 OK")
@@ -110,7 +118,19 @@ Module SmtpSink
                         Case "VRFY"
                             escritor.WriteLine("252 2.0.0 Cannot verify")
                         Case "STARTTLS"
-                            escritor.WriteLine("454 4.7.0 TLS not available")
+                            If certificado Is Nothing OrElse TypeOf rede Is SslStream Then
+                                escritor.WriteLine("454 4.7.0 TLS not available")
+                            Else
+                                escritor.WriteLine("220 2.0.0 Ready to start TLS")
+                                Dim tls As New SslStream(rede, False)
+                                tls.AuthenticateAsServer(certificado, False, SslProtocols.Tls Or SslProtocols.Tls11 Or SslProtocols.Tls12, False)
+                                rede = tls
+                                leitor = New StreamReader(rede, latin1)
+                                escritor = New StreamWriter(rede, latin1) With {.NewLine = vbCrLf, .AutoFlush = True}
+                                de = ""
+                                para.Clear()
+                                usuario = ""
+                            End If
                         Case "QUIT"
                             escritor.WriteLine("221 2.0.0 Bye")
                             Exit Do

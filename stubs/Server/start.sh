@@ -4,10 +4,13 @@
 # first when it is missing or older than its sources, waits until every port answers and writes
 # the pid to $STUB_DIR/stubserver.pid (stop it with: kill "$(cat "$STUB_DIR/stubserver.pid")").
 # Does nothing when the pid in that file is still running.
+# The SMTP sink's STARTTLS certificate (self-signed, for 127.0.0.1 and localhost) is made in
+# $STUB_DIR/tls when missing and added to the machine's CA store and Mono's (needs root; otherwise
+# to the user's Mono store), so SmtpClient with EnableSsl = True accepts it.
 #   STUB_DIR    where the stand-ins keep what they receive (default /tmp/simgalrovio-stubs):
 #               simmaster.log, mail/*.eml, millennium/*.json, ftp/ (the FTP root); the program's
-#               output goes to stubserver.out. STUB_SIMMASTER_LOG, STUB_MAIL_DIR, STUB_MILLENNIUM_DIR
-#               and STUB_FTP_ROOT move single parts.
+#               output goes to stubserver.out. STUB_SIMMASTER_LOG, STUB_MAIL_DIR, STUB_MILLENNIUM_DIR,
+#               STUB_FTP_ROOT and STUB_SMTP_PFX (default $STUB_DIR/tls/smtp.pfx) move single parts.
 set -euo pipefail
 
 DIR="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)"
@@ -20,6 +23,28 @@ mkdir -p "$STUB_DIR"
 if [ -f "$PIDFILE" ] && kill -0 "$(cat "$PIDFILE")" 2>/dev/null; then
     echo "stubs/Server/start.sh: already running (pid $(cat "$PIDFILE"))"
     exit 0
+fi
+
+export STUB_SMTP_PFX="${STUB_SMTP_PFX:-$STUB_DIR/tls/smtp.pfx}"
+CRT="${STUB_SMTP_PFX%.pfx}.crt"
+if [ ! -f "$STUB_SMTP_PFX" ]; then
+    mkdir -p "$(dirname "$STUB_SMTP_PFX")"
+    openssl req -x509 -newkey rsa:2048 -nodes -days 3650 -subj "/CN=SIM Galrovio SMTP sink $(date +%Y%m%d%H%M%S)" \
+        -addext "subjectAltName=IP:127.0.0.1,DNS:127.0.0.1,DNS:localhost" -keyout "${CRT%.crt}.key" -out "$CRT" 2>/dev/null
+    # Mono reads only the older PKCS#12 encryption, not OpenSSL 3's default.
+    openssl pkcs12 -export -in "$CRT" -inkey "${CRT%.crt}.key" -out "$STUB_SMTP_PFX" -passout pass: \
+        -keypbe PBE-SHA1-3DES -certpbe PBE-SHA1-3DES -macalg sha1
+fi
+# Mono (BoringSSL) checks against its own store, filled by cert-sync: /usr/share/.mono/new-certs
+# for the machine, ~/.config/.mono/new-certs for the user.
+if ! grep -rqsF "$(sed -n 2p "$CRT")" /usr/share/.mono/new-certs/Trust ~/.config/.mono/new-certs/Trust; then
+    if [ "$(id -u)" = 0 ]; then
+        cp "$CRT" /usr/local/share/ca-certificates/simgalrovio-stub-smtp.crt
+        update-ca-certificates >/dev/null
+        cert-sync --quiet /etc/ssl/certs/ca-certificates.crt
+    else
+        cert-sync --quiet --user "$CRT"
+    fi
 fi
 
 if [ ! -f "$EXE" ] || [ -n "$(find "$DIR" -maxdepth 1 \( -name '*.vb' -o -name '*.vbproj' -o -name 'cnpj.json' \) -newer "$EXE")" ]; then
