@@ -148,10 +148,10 @@ Public Class frmCadastrarGrupoLoja
                 dtgGrupoClientes.Rows.Add()
                 dtgGrupoClientes.Item("cnpj", dtgGrupoClientes.RowCount - 1).Value = DbReader("inscription") & ""
                 If mCInt(DbReader("id")) = 0 Then
-                    dtgGrupoClientes.Item("nome", dtgGrupoClientes.RowCount - 1).Value = "Cpf/Cnpj não existente na base de dados."
+                    dtgGrupoClientes.Item("Nome", dtgGrupoClientes.RowCount - 1).Value = "Cpf/Cnpj não existente na base de dados."
                     dtgGrupoClientes.Rows(dtgGrupoClientes.RowCount - 1).DefaultCellStyle.ForeColor = Color.OrangeRed
                 Else
-                    dtgGrupoClientes.Item("nome", dtgGrupoClientes.RowCount - 1).Value = "" & DbReader("corporatename")
+                    dtgGrupoClientes.Item("Nome", dtgGrupoClientes.RowCount - 1).Value = "" & DbReader("corporatename")
                 End If
                 dtgGrupoClientes.Item("desconto", dtgGrupoClientes.RowCount - 1).Value = mCDec(DbReader("sim_desconto"))
                 ' sim_active is compared as text. When it is not "True", the cell is left unset
@@ -207,7 +207,7 @@ Public Class frmCadastrarGrupoLoja
                             ' Any count above zero blocks the whole save.
                             If mCInt(DbReader(0)) > 0 Then
                                 podeContinuar = False
-                                MsgBox("O cliente " & dtgGrupoClientes.Item("nome", i).Value & " já está ativo em outro grupo para o mesmo licenciado.", MsgBoxStyle.Critical, "Erro")
+                                MsgBox("O cliente " & dtgGrupoClientes.Item("Nome", i).Value & " já está ativo em outro grupo para o mesmo licenciado.", MsgBoxStyle.Critical, "Erro")
                             End If
                         Loop
                         DbReader.Close()
@@ -314,7 +314,7 @@ Public Class frmCadastrarGrupoLoja
             If dtgClientes.Rows(e.RowIndex).DefaultCellStyle.ForeColor <> Color.Silver Then
                 dtgGrupoClientes.Rows.Add()
                 dtgGrupoClientes.Item("cnpj", dtgGrupoClientes.RowCount - 1).Value = dtgClientes.Item("clicnpj", e.RowIndex).Value
-                dtgGrupoClientes.Item("nome", dtgGrupoClientes.RowCount - 1).Value = dtgClientes.Item("cliNome", e.RowIndex).Value
+                dtgGrupoClientes.Item("Nome", dtgGrupoClientes.RowCount - 1).Value = dtgClientes.Item("cliNome", e.RowIndex).Value
                 dtgGrupoClientes.Item("ativo", dtgGrupoClientes.RowCount - 1).Value = True
                 ' Removing the row from the search list keeps it from being added twice from the
                 ' same search.
@@ -345,13 +345,13 @@ Public Class frmCadastrarGrupoLoja
         Dim i As Integer
         For i = 0 To dtgGrupoClientes.RowCount - 1
             If txtFiltro1Cnpj.Text <> "" And txtFiltro1Nome.Text <> "" Then
-                dtgGrupoClientes.Rows.Item(i).Visible = (UCase(dtgGrupoClientes.Item("cnpj", i).Value & "") Like "*" & UCase(txtFiltro1Cnpj.Text & "*")) And (UCase(dtgGrupoClientes.Item("nome", i).Value & "") Like "*" & UCase(txtFiltro1Nome.Text & "*"))
+                dtgGrupoClientes.Rows.Item(i).Visible = (UCase(dtgGrupoClientes.Item("cnpj", i).Value & "") Like "*" & UCase(txtFiltro1Cnpj.Text & "*")) And (UCase(dtgGrupoClientes.Item("Nome", i).Value & "") Like "*" & UCase(txtFiltro1Nome.Text & "*"))
             End If
             If txtFiltro1Cnpj.Text <> "" And txtFiltro1Nome.Text = "" Then
                 dtgGrupoClientes.Rows.Item(i).Visible = (UCase(dtgGrupoClientes.Item("cnpj", i).Value & "") Like "*" & UCase(txtFiltro1Cnpj.Text & "*"))
             End If
             If txtFiltro1Cnpj.Text = "" And txtFiltro1Nome.Text <> "" Then
-                dtgGrupoClientes.Rows.Item(i).Visible = (UCase(dtgGrupoClientes.Item("nome", i).Value & "") Like "*" & UCase(txtFiltro1Nome.Text & "*"))
+                dtgGrupoClientes.Rows.Item(i).Visible = (UCase(dtgGrupoClientes.Item("Nome", i).Value & "") Like "*" & UCase(txtFiltro1Nome.Text & "*"))
             End If
             If txtFiltro1Cnpj.Text = "" And txtFiltro1Nome.Text = "" Then
                 dtgGrupoClientes.Rows.Item(i).Visible = True
@@ -368,13 +368,13 @@ Public Class frmCadastrarGrupoLoja
         Dim i As Integer
         For i = 0 To dtgClientes.RowCount - 1
             If txtFiltro2Cnpj.Text <> "" And txtFiltro2Nome.Text <> "" Then
-                dtgClientes.Rows.Item(i).Visible = (UCase(dtgClientes.Item("clicnpj", i).Value & "") Like "*" & UCase(txtFiltro2Cnpj.Text & "*")) And (UCase(dtgClientes.Item("clinome", i).Value & "") Like "*" & UCase(txtFiltro2Nome.Text & "*"))
+                dtgClientes.Rows.Item(i).Visible = (UCase(dtgClientes.Item("clicnpj", i).Value & "") Like "*" & UCase(txtFiltro2Cnpj.Text & "*")) And (UCase(dtgClientes.Item("cliNome", i).Value & "") Like "*" & UCase(txtFiltro2Nome.Text & "*"))
             End If
             If txtFiltro2Cnpj.Text <> "" And txtFiltro2Nome.Text = "" Then
                 dtgClientes.Rows.Item(i).Visible = (UCase(dtgClientes.Item("clicnpj", i).Value & "") Like "*" & UCase(txtFiltro2Cnpj.Text & "*"))
             End If
             If txtFiltro2Cnpj.Text = "" And txtFiltro2Nome.Text <> "" Then
-                dtgClientes.Rows.Item(i).Visible = (UCase(dtgClientes.Item("clinome", i).Value & "") Like "*" & UCase(txtFiltro2Nome.Text & "*"))
+                dtgClientes.Rows.Item(i).Visible = (UCase(dtgClientes.Item("cliNome", i).Value & "") Like "*" & UCase(txtFiltro2Nome.Text & "*"))
             End If
             If txtFiltro2Cnpj.Text = "" And txtFiltro2Nome.Text = "" Then
                 dtgClientes.Rows.Item(i).Visible = True
@@ -515,7 +515,7 @@ Public Class frmCadastrarGrupoLoja
                     ' A CNPJ already in the grid is skipped. The row counter is advanced before
                     ' the jump because the GoTo passes over the increment below.
                     For i As Integer = 0 To dtgGrupoClientes.RowCount - 1
-                        If (dtgGrupoClientes.Item("CNPJ", i).Value & "") = cnpj Then
+                        If (dtgGrupoClientes.Item("cnpj", i).Value & "") = cnpj Then
                             contaLinhas += 1
                             GoTo proximoPaciente
                         End If
@@ -523,11 +523,11 @@ Public Class frmCadastrarGrupoLoja
 
                     dtgGrupoClientes.Rows.Add()
                     dtgGrupoClientes.Item("Nome", dtgGrupoClientes.RowCount - 1).Value = descricao
-                    dtgGrupoClientes.Item("CNPJ", dtgGrupoClientes.RowCount - 1).Value = cnpj
+                    dtgGrupoClientes.Item("cnpj", dtgGrupoClientes.RowCount - 1).Value = cnpj
                     ' Imported values are stored as read, without the 0–100 limit that Replicar
                     ' applies.
-                    dtgGrupoClientes.Item("Desconto", dtgGrupoClientes.RowCount - 1).Value = IIf(desconto = Decimal.MinValue, "", desconto)
-                    dtgGrupoClientes.Item("Ativo", dtgGrupoClientes.RowCount - 1).Value = True
+                    dtgGrupoClientes.Item("desconto", dtgGrupoClientes.RowCount - 1).Value = IIf(desconto = Decimal.MinValue, "", desconto)
+                    dtgGrupoClientes.Item("ativo", dtgGrupoClientes.RowCount - 1).Value = True
 
                     ' Code 2 (invalid CPF/CNPJ) colours the row Red so the save skips it. Code 1
                     ' (not found in client) colours it OrangeRed and it is still saved.
@@ -561,7 +561,7 @@ proximoPaciente:
         If (textDesconto.Text & "") <> "" And IsNumeric(textDesconto.Text) Then
             If CDbl(textDesconto.Text) >= 0 And CDbl(textDesconto.Text) <= 100 Then
                 For linha = 0 To dtgGrupoClientes.RowCount - 1
-                    dtgGrupoClientes.Item("Desconto", linha).Value = textDesconto.Text
+                    dtgGrupoClientes.Item("desconto", linha).Value = textDesconto.Text
                 Next
             End If
         End If

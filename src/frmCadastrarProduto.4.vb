@@ -445,7 +445,7 @@ Partial Public Class frmCadastrarProduto
 
             ' Grade columns are looked up by these names ("cOr", "tamanho", "ean"). Renaming a
             ' grid column breaks the export.
-            sheet.Cells(linha, 14).Value = dtgGrade.Item("cOr", i).Value
+            sheet.Cells(linha, 14).Value = dtgGrade.Item("cor", i).Value
 
             If linha Mod 2 = 0 Then
                 sheet.Cells(linha, 14).SetStyle(styleTextoNewFrame)
@@ -609,8 +609,8 @@ Partial Public Class frmCadastrarProduto
             ' later.
             dtgAnexos.Rows.Add()
 
-            dtgAnexos.Item("nomearquivo", dtgAnexos.RowCount - 1).Tag = arquivoBytes
-            dtgAnexos.Item("nomearquivo", dtgAnexos.RowCount - 1).Value = infoArquivo.Name
+            dtgAnexos.Item("nomeArquivo", dtgAnexos.RowCount - 1).Tag = arquivoBytes
+            dtgAnexos.Item("nomeArquivo", dtgAnexos.RowCount - 1).Value = infoArquivo.Name
             dtgAnexos.Item("extensao", dtgAnexos.RowCount - 1).Value = extFile
             dtgAnexos.Item("fonte", dtgAnexos.RowCount - 1).Value = "MANUAL"
             dtgAnexos.Item("fonte", dtgAnexos.RowCount - 1).Tag = codigo

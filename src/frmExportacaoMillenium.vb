@@ -638,7 +638,7 @@ Public Class frmExportacaoMillenium
                     End If
 
                     ' Trata o tamanho
-                    strSQL = "SELECT TAMANHO FROM TAMANHOS WHERE UPPER(TRIM(tamanho))=" & GalrovioMod.cSQLString(UCase(Trim(Me.dtgProdutos.Item("descTamanho", ii).Value & "")))
+                    strSQL = "SELECT TAMANHO FROM TAMANHOS WHERE UPPER(TRIM(tamanho))=" & GalrovioMod.cSQLString(UCase(Trim(Me.dtgProdutos.Item("descTAMANHO", ii).Value & "")))
                     Me.dtgProdutos.Item("TAMANHO", ii).Value = ""
                     drr = GalrovioMod.getReaderFB(Me.conexaoMillenium, strSQL)
                     While drr.Read
@@ -649,12 +649,12 @@ Public Class frmExportacaoMillenium
                         Me.dtgProdutos.Item("TAMANHO", ii).Style().BackColor = Color.Tomato
                         strSQL = "INSERT INTO TAMANHOS (CTAMANHO, TAMANHO, DESC_TAMANHO, GRADE) VALUES " & _
                                     "(" & Me.MAX_TAMANHO & "," & _
-                                    GalrovioMod.cSQLString(Me.dtgProdutos.Item("descTamanho", ii).Value) & ", " & _
-                                    GalrovioMod.cSQLString(Me.dtgProdutos.Item("descTamanho", ii).Value) & ", " & _
-                                    Me.dtgProdutos.Item("grade", ii).Value & ")"
+                                    GalrovioMod.cSQLString(Me.dtgProdutos.Item("descTAMANHO", ii).Value) & ", " & _
+                                    GalrovioMod.cSQLString(Me.dtgProdutos.Item("descTAMANHO", ii).Value) & ", " & _
+                                    Me.dtgProdutos.Item("GRADE", ii).Value & ")"
                         ctrl.CommandText = strSQL
                         ctrl.ExecuteNonQuery()
-                        Me.dtgProdutos.Item("TAMANHO", ii).Value = Me.dtgProdutos.Item("descTamanho", ii).Value
+                        Me.dtgProdutos.Item("TAMANHO", ii).Value = Me.dtgProdutos.Item("descTAMANHO", ii).Value
                         Me.MAX_TAMANHO += 1
                     End If
 

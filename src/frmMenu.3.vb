@@ -20,6 +20,13 @@ Partial Public Class frmMenu
         tbcGuias.Visible = True
     End Sub
 
+    ''' <summary>Closing a tab closes the screen it holds, so the menu opens that screen anew.</summary>
+    Private Sub tbcGuias_FechaTela(sender As Object, e As ControlEventArgs) Handles tbcGuias.ControlRemoved
+        For Each frm In e.Control.Controls.OfType(Of Form).ToList()
+            frm.Dispose()
+        Next
+    End Sub
+
     ''' <summary>Opens the logged user's open pending items.</summary>
     Private Sub PendênciasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PendênciasToolStripMenuItem.Click
         abrirGuia(New frmPendencias, PendênciasToolStripMenuItem.Text)
@@ -73,6 +80,6 @@ Partial Public Class frmMenu
 
     ''' <summary>Closing the menu ends the program (the hidden login is the application's main form).</summary>
     Private Sub frmMenu_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
+        If e.CloseReason <> CloseReason.ApplicationExitCall AndAlso Application.MessageLoop Then Application.Exit()
     End Sub
 End Class
