@@ -80,6 +80,6 @@ Partial Public Class frmMenu
 
     ''' <summary>Closing the menu ends the program (the hidden login is the application's main form).</summary>
     Private Sub frmMenu_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If e.CloseReason <> CloseReason.ApplicationExitCall AndAlso Application.MessageLoop Then Application.Exit()
+        If e.CloseReason <> CloseReason.ApplicationExitCall AndAlso My.Application.MainForm IsNot Nothing Then Application.Exit()
     End Sub
 End Class
