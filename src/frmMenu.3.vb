@@ -78,8 +78,10 @@ Partial Public Class frmMenu
         Return ConfigurationManager.AppSettings("UrlSimControleWeb") & page
     End Function
 
-    ''' <summary>Closing the menu ends the program (the hidden login is the application's main form).</summary>
+    ''' <summary>Closing the menu ends the program: it closes the hidden login, the application's main form.</summary>
     Private Sub frmMenu_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If e.CloseReason <> CloseReason.ApplicationExitCall AndAlso My.Application.MainForm IsNot Nothing Then Application.Exit()
+        For Each login In Application.OpenForms.OfType(Of frmLogin).ToList()
+            login.Close()
+        Next
     End Sub
 End Class
