@@ -12,6 +12,7 @@ command -v xvfb-run >/dev/null || need+=(xvfb xauth)
 dpkg -s libgdiplus >/dev/null 2>&1 || need+=(libgdiplus)
 dpkg -s locales >/dev/null 2>&1 || need+=(locales)
 command -v soffice >/dev/null || need+=(libreoffice-calc-nogui)
+command -v pdftotext >/dev/null || need+=(poppler-utils)
 if [ ${#need[@]} -gt 0 ]; then
   apt-get update -qq
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null

@@ -1,0 +1,197 @@
+Imports System.IO
+Imports System.Reflection
+Imports SIM_Galrovio
+
+''' <summary>
+''' The outside services as the program reaches them, through the stand-ins of stubs/Server: the
+''' Receita lookup of a client (CNPJ API), e-mail (SMTP sink), client attachments (FTP), and the
+''' client sheet printed to PDF from modeloCliente.xlsx. Clients are opened as the program opens
+''' them: the Clientes > Consulta list, a double-click on the row.
+''' </summary>
+Public Class ServicosTests
+    ''' <summary>A company of stubs/Server/cnpj.json that no other test uses.</summary>
+    Private Const CnpjConhecido As String = "45678901000175"
+
+    Private Shared ReadOnly Property Forms As SIM_Galrovio.My.MyProject.MyForms
+        Get
+            Return SIM_Galrovio.My.MyProject.Forms
+        End Get
+    End Property
+
+    Private Shared ReadOnly Property StubDir As String
+        Get
+            Return If(Environment.GetEnvironmentVariable("STUB_DIR"), "/tmp/simgalrovio-stubs")
+        End Get
+    End Property
+
+    Private Shared Function Unico() As String
+        Return Guid.NewGuid.ToString("N").Substring(0, 10).ToUpper
+    End Function
+
+    ''' <summary>A 14-digit inscription no other row holds and the CNPJ stand-in doesn't know.</summary>
+    Private Shared Function NovaInscricao() As String
+        Return "9" & (DateTime.Now.Ticks Mod 10000000000000L).ToString("0000000000000")
+    End Function
+
+    Private Shared Sub Clicar(grade As DataGridView, linha As Integer, Optional duplo As Boolean = False)
+        GetType(DataGridView).GetMethod(If(duplo, "OnCellDoubleClick", "OnCellClick"), BindingFlags.NonPublic Or BindingFlags.Instance).
+            Invoke(grade, {New DataGridViewCellEventArgs(0, linha)})
+    End Sub
+
+    ''' <summary>Finds the client in Clientes > Consulta by its inscription and double-clicks its row.</summary>
+    Private Shared Function AbrirCliente(inscricao As String, id As Integer) As frmDetalhaCliente
+        Forms.frmMenu = Nothing
+        Forms.frmMenu.usuarioLogadoID = 1
+        Forms.frmMenu.Show()
+        Forms.frmMenu.ConsultaToolStripMenuItem.PerformClick()
+        Dim lista = Forms.frmClientes
+        lista.txtCnpjCpf.Text = inscricao
+        lista.btnConsultar.PerformClick()
+        Clicar(lista.dtgDados, lista.dtgDados.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("cnpjCpf").Tag) = id).Index, duplo:=True)
+        Return Forms.frmDetalhaCliente
+    End Function
+
+    <Fact>
+    Public Sub ReceitaPreencheOClienteComOsDadosDoCnpj()
+        Dim id = CInt(Sql("INSERT INTO client (inscription, corporatename) VALUES (@p0, 'Nome Anterior') RETURNING id", CnpjConhecido))
+        Using r As New Respostas
+            AbrirCliente(CnpjConhecido, id).btnConsultarReceita.PerformClick()
+            Assert.Contains("Consulta na Receita Federal realizada e cliente salvo com sucesso.", r.Textos)
+        End Using
+        Assert.Equal("PASSO CERTO COMERCIO DE CALCADOS EIRELI|PASSO CERTO|AVENIDA BRASIL, 2500|CENTRO|RIO DE JANEIRO|RJ|20040-002|ATIVA",
+                     Sql("SELECT concat_ws('|', corporatename, tradename, street, neighborhood, city, state, zipcode, situacao_receita) FROM client WHERE id=@p0", id))
+    End Sub
+
+    <Fact>
+    Public Sub ReceitaDeCnpjDesconhecidoAvisaEDeixaOClienteComoEstava()
+        Dim cnpj = NovaInscricao()
+        Dim id = CInt(Sql("INSERT INTO client (inscription, corporatename, city) VALUES (@p0, 'Sem Receita', 'Santos') RETURNING id", cnpj))
+        Using r As New Respostas
+            Dim detalhe = AbrirCliente(cnpj, id)
+            detalhe.btnConsultarReceita.PerformClick()
+            Assert.Contains("Erro ao salvar cliente.", r.Textos)
+            Assert.True(detalhe.Visible)
+            detalhe.Close()
+        End Using
+        Assert.Equal("Sem Receita|Santos", Sql("SELECT concat_ws('|', corporatename, city) FROM client WHERE id=@p0 AND modificationdate IS NULL", id))
+    End Sub
+
+    <Fact>
+    Public Sub ReceitaSemCnpjDevolveOErroDaConsulta()
+        Dim id = CInt(Sql("INSERT INTO client (inscription, corporatename) VALUES ('', 'Sem Cnpj') RETURNING id"))
+        Assert.Equal("A consulta não retornou dados: CNPJ inválido.", getDadosReceitaLocal("", id))
+        Assert.Equal("Sem Cnpj", Sql("SELECT corporatename FROM client WHERE id=@p0 AND externalupdatedate IS NULL", id))
+    End Sub
+
+    <Fact>
+    Public Sub FechamentoConfirmadoEnviaOEmailAoDestinatarioConfigurado()
+        Dim para = "fechamento-" & Unico().ToLower & "@simgalrovio.local"
+        Dim nome = "Licenciado Email " & Unico()
+        Dim lic = CInt(Sql("INSERT INTO licensed (name, active, sim_royalties, sim_diasdevolucao, sim_diastroca) VALUES (@p0, TRUE, 5, '30', '90') RETURNING id", nome))
+        Dim antes = Sql("SELECT emails_para FROM cfg_relatorios_emails WHERE relatorio='FECHAMENTO REALIZADO'")
+        Sql("UPDATE cfg_relatorios_emails SET emails_para=@p0 WHERE relatorio='FECHAMENTO REALIZADO'", para)
+        Forms.frmMenu.usuarioLogadoID = 1
+        Try
+            Using r As New Respostas, frm As New frmFechamentoLicenciado With {.idLicenciado = lic, .dataMes = firstDayOfMonth(Today.AddMonths(-1))}
+                frm.txtLicenciado.Text = nome
+                frm.Show()
+                frm.btnRegistrarPrevia.PerformClick()
+                frm.btnSalvar.PerformClick()
+                Assert.Contains("Fechamento realizado com sucesso.", r.Textos)
+            End Using
+        Finally
+            Sql("UPDATE cfg_relatorios_emails SET emails_para=@p0 WHERE relatorio='FECHAMENTO REALIZADO'", antes)
+        End Try
+        Dim mensagem = Directory.GetFiles(Path.Combine(StubDir, "mail"), "*.eml").Select(AddressOf File.ReadAllText).
+            Single(Function(m) m.Contains("X-Stub-Rcpt-To: " & para & vbCrLf))
+        Assert.Contains("Subject: Fechamento Realizado: " & nome & vbCrLf, mensagem)
+    End Sub
+
+    <Fact>
+    Public Sub AnexoDoClienteVaiAoFtpEVoltaNoDownload()
+        Dim cnpj = NovaInscricao()
+        Dim id = CInt(Sql("INSERT INTO client (inscription, corporatename) VALUES (@p0, 'Cliente Anexo') RETURNING id", cnpj))
+        Dim arquivo = Path.Combine(Path.GetTempPath(), "contrato-" & Unico() & ".txt")
+        File.WriteAllText(arquivo, "Contrato do cliente " & cnpj)
+        Dim nome = cnpj & "-1-" & Path.GetFileName(arquivo)
+        Using r As New Respostas(arquivo)
+            Dim detalhe = AbrirCliente(cnpj, id)
+            detalhe.btnAnexos.PerformClick()
+            Dim anexos = Forms.frmAnexosCliente
+            anexos.btnAdicionar.PerformClick()
+            Assert.Contains("Anexo incluído com sucesso.", r.Textos)
+            Assert.Equal({nome}, anexos.dtgAnexos.Rows.Cast(Of DataGridViewRow).Select(Function(l) CStr(l.Cells(0).Value)))
+            Try
+                Clicar(anexos.dtgAnexos, 0)
+            Catch ex As TargetInvocationException When TypeOf ex.InnerException Is ComponentModel.Win32Exception
+                ' No program here opens the downloaded file; it was written before the attempt.
+            End Try
+            anexos.Close()
+            detalhe.Close()
+        End Using
+        Assert.Equal("Contrato do cliente " & cnpj, File.ReadAllText(Path.Combine(Path.GetTempPath(), nome)))
+    End Sub
+
+    <Fact>
+    Public Sub ExportarImprimeAFichaDoClienteEmPdf()
+        ' The program reads the template from its own folder, which under the test runner is the runner's.
+        File.Copy(Path.Combine(Path.GetDirectoryName(GetType(ServicosTests).Assembly.Location), "modeloCliente.xlsx"),
+                  Path.Combine(Application.StartupPath, "modeloCliente.xlsx"), True)
+        Dim pdf = Path.Combine(Path.GetTempPath(), "modeloCliente.pdf")
+        File.Delete(pdf)
+        Dim cnpj = NovaInscricao(), nome = "FICHA " & Unico()
+        Dim id = CInt(Sql("INSERT INTO client (inscription, corporatename, city) VALUES (@p0, @p1, 'Santos') RETURNING id", cnpj, nome))
+        Sql("INSERT INTO client_aud (id, rev, inscription, corporatename, city) VALUES (@p0, 3, @p1, 'Nome Antigo', 'Campinas')", id, cnpj)
+        Using r As New Respostas
+            Dim detalhe = AbrirCliente(cnpj, id)
+            ' A revision chosen in the first revision box goes into its own column of the sheet.
+            detalhe.cbxRevisao1.SelectedItem = "3"
+            GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(detalhe.cbxRevisao1, {EventArgs.Empty})
+            detalhe.btnExportarPDF.PerformClick()
+            detalhe.Close()
+        End Using
+        Dim texto As String
+        Using p = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            texto = p.StandardOutput.ReadToEnd()
+        End Using
+        Assert.Contains(nome, texto)
+        Assert.Contains(FormatarCnpjCpf(cnpj), texto)
+        Assert.Contains("Santos", texto)
+        Assert.Contains("Nome Antigo", texto)
+        Assert.Contains("Campinas", texto)
+    End Sub
+
+    ''' <summary>
+    ''' Answers the dialogs a screen opens while a test drives it, from a timer ticking inside their
+    ''' modal loop: message boxes get OK or Yes (their text is recorded), file dialogs the next of
+    ''' the given file names.
+    ''' </summary>
+    Private Class Respostas
+        Implements IDisposable
+        Private WithEvents relogio As New Timer With {.Interval = 50}
+        Private ReadOnly arquivos As Queue(Of String)
+        Friend ReadOnly Textos As New List(Of String)
+
+        Friend Sub New(ParamArray arquivos() As String)
+            Me.arquivos = New Queue(Of String)(arquivos)
+            relogio.Start()
+        End Sub
+
+        Private Sub relogio_Tick(sender As Object, e As EventArgs) Handles relogio.Tick
+            For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                If frm.GetType.Name = "MessageBoxForm" Then
+                    Textos.Add(CStr(frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)))
+                    Dim sim = frm.Controls.OfType(Of Button).FirstOrDefault(Function(b) {"OK", "YES", "SIM"}.Contains(b.Text.Replace("&", "").ToUpper()))
+                    If sim IsNot Nothing Then sim.PerformClick() Else frm.Close()
+                ElseIf frm.GetType.Name = "DialogForm" Then
+                    frm.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = arquivos.Dequeue()
+                    frm.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                End If
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            relogio.Stop()
+        End Sub
+    End Class
+End Class
