@@ -4,6 +4,10 @@ Public Class frmAcompanhaMinimosGarantidos
     Private Sub frmAcompanhaMinimosGarantidos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         dtgDados.AllowUserToAddRows = False
+        ' A label column, the 12 months of the window and the total (column 13), which
+        ' btnConsultar_Click fills.
+        dtgDados.ColumnCount = 14
+        dtgDados.Columns(13).HeaderText = "Total"
         ' Column 0 is skipped, so only columns from 1 on swap the designer's "c2" format for "N2".
         For X As Integer = 1 To dtgDados.ColumnCount - 1
             dtgDados.Columns(X).DefaultCellStyle.Format = "N2"
@@ -93,6 +97,10 @@ Public Class frmAcompanhaMinimosGarantidos
                 aux_data = aux_data.AddMonths(1)
                 i += 1
             Loop
+            ' The four rows that the fills below address by index.
+            For Each linha In {"Faturamento Realizado", "Faturamento Mínimo", "Royalties Realizado", "Royalties Mínimo"}
+                dtgDados.Rows.Add(linha)
+            Next
 
             'Data fechamentos
             strSQL = "SELECT mes_fechamento, Fat, royalties_fechamento FROM" & vbCrLf

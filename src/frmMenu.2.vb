@@ -273,9 +273,9 @@ Partial Public Class frmMenu
         End If
     End Sub
     Private Sub tbcGuias_ControlRemoved(sender As Object, e As ControlEventArgs) Handles tbcGuias.ControlRemoved
-        ' TabPages still counts the page being removed here, so a count of 1 means the last tab is
-        ' closing.
-        If tbcGuias.TabPages.Count = 1 Then
+        ' Controls no longer holds the page being removed here (TabPages still counts it on .NET,
+        ' not on Mono), so a count of 0 means the last tab is closing.
+        If tbcGuias.Controls.Count = 0 Then
             tbcGuias.Visible = False
         End If
     End Sub

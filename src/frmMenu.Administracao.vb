@@ -1,6 +1,7 @@
 ''' <summary>
-''' frmMenu's handlers for the Administração items Complemento Financeiro, Complemento Franquias and
-''' Produto Fechamento, and for Produtos > Vitrine > Bloqueados com Estoque (franchise ERP).
+''' frmMenu's handlers for the Administração items Complemento Financeiro, Complemento Franquias,
+''' Produto Fechamento and Cfg Emails de Relatórios, and for Produtos > Vitrine > Bloqueados com
+''' Estoque (franchise ERP).
 ''' </summary>
 Partial Public Class frmMenu
 
@@ -14,6 +15,10 @@ Partial Public Class frmMenu
 
     Private Sub ProdutoFechamentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ProdutoFechamentoToolStripMenuItem.Click
         abrirGuia(frmProdutoFechamento, ProdutoFechamentoToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub CfgEmailsDeRelatóriosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CfgEmailsDeRelatóriosToolStripMenuItem.Click
+        abrirGuia(frmCfgEmailsRelaatorios, CfgEmailsDeRelatóriosToolStripMenuItem.Text)
     End Sub
 
     Private Sub BloqueadosComEstoqueToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BloqueadosComEstoqueToolStripMenuItem.Click

@@ -8,23 +8,6 @@ Imports SIM_Galrovio
 ''' the way the program opens them: menu items of the shown frmMenu, or their caller's default instance.
 ''' </summary>
 Public Class ClientesTests
-    Private Shared ReadOnly Property Forms As SIM_Galrovio.My.MyProject.MyForms
-        Get
-            Return SIM_Galrovio.My.MyProject.Forms
-        End Get
-    End Property
-
-    ''' <summary>
-    ''' A new main form as the login leaves it for the seeded user (every permission), shown; a menu
-    ''' left by another test may have been loaded for a user whose items are hidden.
-    ''' </summary>
-    Private Shared Function Menu() As frmMenu
-        Forms.frmMenu = Nothing
-        Forms.frmMenu.usuarioLogadoID = 1
-        Forms.frmMenu.Show()
-        Return Forms.frmMenu
-    End Function
-
     Private Shared Function Unico() As String
         Return Guid.NewGuid.ToString("N").Substring(0, 10).ToUpper
     End Function
@@ -53,7 +36,7 @@ Public Class ClientesTests
     Public Sub ConsultaDeClientesListaOClienteEODuploCliqueAbreOCadastroPreenchido()
         Dim cnpj = NovaInscricao()
         Sql("INSERT INTO client (inscription, corporatename, tradename, active) VALUES (@p0, 'Cliente Consulta ' || @p1, 'Fantasia', TRUE)", cnpj, Unico())
-        Menu().ConsultaToolStripMenuItem.PerformClick()
+        AbrirPeloMenu(Of frmClientes)(Function(m) m.ConsultaToolStripMenuItem)
         Using r As New Respostas
             Forms.frmClientes.txtCnpjCpf.Text = cnpj
             Forms.frmClientes.btnConsultar.PerformClick()
@@ -296,7 +279,7 @@ Public Class ClientesTests
 
     <Fact>
     Public Sub AvisoDeChamadoAbreOsChamadosEDeixaDeAvisar()
-        Dim menu = ClientesTests.Menu()
+        Dim menu = TestDb.Menu()
         Sql("DELETE FROM chamado_aviso WHERE usuario_id=1")
         Sql("INSERT INTO chamado_aviso (usuario_id, pendente) VALUES (1, 1)")
         Forms.frmChamados.Dispose()
@@ -306,31 +289,4 @@ Public Class ClientesTests
         Assert.Same(Forms.frmChamados, menu.tbcGuias.SelectedTab.Controls(0))
         Assert.False(menu.lblChamadoPendente.Visible)
     End Sub
-
-    ''' <summary>
-    ''' Like Mensagens, but answers each message box with its default button (OK, Sim), so a screen's
-    ''' confirmation goes ahead; records each box's message text.
-    ''' </summary>
-    Private Class Respostas
-        Implements IDisposable
-        Private WithEvents relogio As New Timer With {.Interval = 50}
-        Friend ReadOnly Textos As New List(Of String)
-
-        Friend Sub New()
-            relogio.Start()
-        End Sub
-
-        Private Sub relogio_Tick(sender As Object, e As EventArgs) Handles relogio.Tick
-            For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If frm.GetType.Name = "MessageBoxForm" Then
-                    Textos.Add(CStr(frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)))
-                    CType(frm.AcceptButton, Button).PerformClick()
-                End If
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            relogio.Stop()
-        End Sub
-    End Class
 End Class

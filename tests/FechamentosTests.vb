@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports ClosedXML.Excel
 Imports SIM_Galrovio
 
@@ -14,12 +13,6 @@ Public Class FechamentosTests
     Public Sub New()
         Forms.frmMenu.usuarioLogadoID = 1
     End Sub
-
-    Private Shared ReadOnly Property Forms As SIM_Galrovio.My.MyProject.MyForms
-        Get
-            Return SIM_Galrovio.My.MyProject.Forms
-        End Get
-    End Property
 
     Private Shared Function NovoLicenciado() As Integer
         Return CInt(Sql("INSERT INTO licensed (name, active, sim_royalties, sim_diasdevolucao, sim_diastroca) VALUES (@p0, TRUE, 5, '30', '90') RETURNING id",
@@ -76,27 +69,10 @@ Public Class FechamentosTests
 
     ''' <summary>Registers the month's preview and confirms the closing.</summary>
     Private Shared Sub FecharMes(licenciado As Integer)
-        Using respostas As New Confirmacoes, frm = AbrirMes(licenciado)
+        Using respostas As New Respostas, frm = AbrirMes(licenciado)
             frm.btnRegistrarPrevia.PerformClick()
             frm.btnSalvar.PerformClick()
         End Using
-    End Sub
-
-    ''' <summary>
-    ''' Opens a screen from its item of the program's main window, logged in as the seed's administrator,
-    ''' as on the item's first use (its default instance is made anew); returns it from the new tab.
-    ''' </summary>
-    Private Shared Function AbrirPeloMenu(Of T As Form)(tela As Func(Of T), item As Func(Of frmMenu, ToolStripMenuItem)) As T
-        If Not Forms.frmMenu.Visible Then Forms.frmMenu.Show()
-        tela().Dispose()
-        item(Forms.frmMenu).PerformClick()
-        Return DirectCast(Forms.frmMenu.tbcGuias.SelectedTab.Controls(0), T)
-    End Function
-
-    ''' <summary>A click (or double-click) on a grid cell, as the mouse gives it.</summary>
-    Private Shared Sub Clicar(grade As DataGridView, coluna As Integer, linha As Integer, Optional duplo As Boolean = False)
-        GetType(DataGridView).GetMethod(If(duplo, "OnCellDoubleClick", "OnCellClick"), BindingFlags.NonPublic Or BindingFlags.Instance).
-            Invoke(grade, {New DataGridViewCellEventArgs(coluna, linha)})
     End Sub
 
     <Fact>
@@ -105,7 +81,7 @@ Public Class FechamentosTests
         NovaNota(lic, "101", cliente)
         NovaNota(lic, "201", cliente, "101")
         Using msgs As New Mensagens
-            Dim pendentes = AbrirPeloMenu(Function() Forms.frmFechamentoPendente, Function(m) m.PendentesToolStripMenuItem1)
+            Dim pendentes = AbrirPeloMenu(Of frmFechamentoPendente)(Function(m) m.PendentesToolStripMenuItem1)
             Dim linha = pendentes.dtgDados.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("cLicenciado").Tag) = lic)
             Assert.Equal(Format(Mes, "MM/yyyy"), linha.Cells("cMes").Value)
             Assert.Equal(2, linha.Cells("cNotas").Value)
@@ -123,7 +99,7 @@ Public Class FechamentosTests
         Dim lic = NovoLicenciado(), cliente = NovoCliente("SP")
         Dim venda = NovaNota(lic, "102", cliente)
         NovaNota(lic, "202", cliente, "102")
-        Using respostas As New Confirmacoes, frm = AbrirMes(lic)
+        Using respostas As New Respostas, frm = AbrirMes(lic)
             frm.btnRegistrarPrevia.PerformClick()
             Assert.Equal(2L, Sql("SELECT COUNT(*) FROM fechamento_previa_notas WHERE licensed_id=@p0 AND mes_previa=@p1", lic, Mes))
             Assert.Equal(-10, Sql("SELECT fechamento_id FROM invoice WHERE id=@p0", venda))
@@ -145,7 +121,7 @@ Public Class FechamentosTests
         ' A second item of the same invoice that the closing groups apart: the invoice fills two rows.
         Sql("INSERT INTO invoice_item (invoice_id, amount, unitvalue, discount, ipi, icmss, suframavalue, sim_valor_base, sim_royalties, sim_royalties_marketing, sim_royalties_adc, type_id, cfopcode, nao_rateia_mkt) " &
             "SELECT invoice_id, 1, 100, 0, 0, 0, 0, 100, 5, 0, 0, type_id, cfopcode, 'True' FROM invoice_item WHERE invoice_id=@p0", venda)
-        Using respostas As New Confirmacoes, primeira = AbrirMes(lic), segunda = AbrirMes(lic)
+        Using respostas As New Respostas, primeira = AbrirMes(lic), segunda = AbrirMes(lic)
             Assert.Equal(2, primeira.dtgVendas.RowCount)
             primeira.btnRegistrarPrevia.PerformClick()
             segunda.btnRegistrarPrevia.PerformClick()
@@ -225,7 +201,7 @@ Public Class FechamentosTests
         NotaDevolucaoFechada(id, lic, "9", sp, 200, 20, "")
         Sql("INSERT INTO fechamento_ajuste (licensed_id, mes_fechamento, tipo, valor) VALUES (@p0, @p1, 'A', 10)", lic, Mes)
         Dim comissionado = NovoComissionado(lic, 10, 0, "")
-        Using respostas As New Confirmacoes, frm As New frmFechamentoRelatorio With {.idLicenciado = lic, .dataMes = Mes}
+        Using respostas As New Respostas, frm As New frmFechamentoRelatorio With {.idLicenciado = lic, .dataMes = Mes}
             frm.Show()
             Assert.Equal(2, frm.dtgVendas.RowCount)
             Assert.Equal(1, frm.dtgDevolucao.RowCount)
@@ -244,7 +220,7 @@ Public Class FechamentosTests
     Public Sub AjusteFinanceiroEntraNoTotalDoMes()
         Dim lic = NovoLicenciado(), cliente = NovoCliente("SP")
         NovaNota(lic, "110", cliente)
-        Using respostas As New Confirmacoes, frm = AbrirMes(lic)
+        Using respostas As New Respostas, frm = AbrirMes(lic)
             Clicar(frm.dtgAjusteFinanceiro, frm.incluirAcrescimo.Index, 0)
             Forms.frmAjusteFinanceiro.txtValor.Text = "100"
             Forms.frmAjusteFinanceiro.btnSalvar.PerformClick()
@@ -258,7 +234,7 @@ Public Class FechamentosTests
         Dim lic = NovoLicenciado(), cliente = NovoCliente("SP")
         Sql("INSERT INTO fechamento_saldo (licensed_id, inscription, saldo) VALUES (@p0, @p1, 37.5)", lic, cliente)
         Using msgs As New Mensagens
-            Dim saldos = AbrirPeloMenu(Function() Forms.frmFechamentoSaldo, Function(m) m.ConsultaSaldosToolStripMenuItem2)
+            Dim saldos = AbrirPeloMenu(Of frmFechamentoSaldo)(Function(m) m.ConsultaSaldosToolStripMenuItem2)
             saldos.cbxLicenciado.SelectedItem = saldos.cbxLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) CInt(i.Valor) = lic)
             saldos.btnConsultar.PerformClick()
             Assert.Equal(1, saldos.dtgDados.RowCount)
@@ -272,7 +248,7 @@ Public Class FechamentosTests
         Dim lic = NovoLicenciado()
         Sql("INSERT INTO fechamento_licenciado_manual (licensed_id, mes_fechamento, valor_faturado, valor_devolucao, royalties) VALUES (@p0, @p1, 1000, 0, 50)", lic, Mes)
         Dim comissionado = NovoComissionado(lic, 10, 0, "SP")
-        Using respostas As New Confirmacoes, frm As New frmFechamentoLicenciadoManual With {.licensed_id_externo = lic, .dataFechamento = Mes}
+        Using respostas As New Respostas, frm As New frmFechamentoLicenciadoManual With {.licensed_id_externo = lic, .dataFechamento = Mes}
             frm.Show()
             Assert.Equal(Format(50, "N2"), frm.txtRoyalties.Text)
             frm.txtRoyalties.Text = "300"
@@ -286,8 +262,8 @@ Public Class FechamentosTests
     Public Sub CadastroComissoesGravaOComissionadoESuasRegras()
         Dim lic = NovoLicenciado()
         Dim nome = "Comissionado " & Guid.NewGuid.ToString("N").Substring(0, 10)
-        Using respostas As New Confirmacoes
-            Dim lista = AbrirPeloMenu(Function() Forms.frmComissoes, Function(m) m.ComissõesToolStripMenuItem2)
+        Using respostas As New Respostas
+            Dim lista = AbrirPeloMenu(Of frmComissoes)(Function(m) m.ComissõesToolStripMenuItem2)
             lista.btnNovo.PerformClick()
             Dim frm = Forms.frmCadastrarComissoes
             frm.txtNome.Text = nome
@@ -307,8 +283,8 @@ Public Class FechamentosTests
     <Fact>
     Public Sub TaxaDeAdesaoNovaApareceNaLista()
         Dim lic = NovoLicenciado()
-        Using respostas As New Confirmacoes
-            Dim lista = AbrirPeloMenu(Function() Forms.frmTaxaDeAdesao, Function(m) m.TaxaDeAdesãoToolStripMenuItem)
+        Using respostas As New Respostas
+            Dim lista = AbrirPeloMenu(Of frmTaxaDeAdesao)(Function(m) m.TaxaDeAdesãoToolStripMenuItem)
             lista.btnNovo.PerformClick()
             Dim frm = Forms.frmCadastrarTaxaAdesao
             frm.cbxLicenciado.SelectedItem = frm.cbxLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) CInt(i.Valor) = lic)
@@ -325,8 +301,8 @@ Public Class FechamentosTests
     <Fact>
     Public Sub MinimosGarantidosListaOLicenciadoEAbreSeuCadastro()
         Dim lic = NovoLicenciado()
-        Using respostas As New Confirmacoes
-            Dim lista = AbrirPeloMenu(Function() Forms.frmMinimoGarantido, Function(m) m.MínimosGaraantidosToolStripMenuItem)
+        Using respostas As New Respostas
+            Dim lista = AbrirPeloMenu(Of frmMinimoGarantido)(Function(m) m.MínimosGaraantidosToolStripMenuItem)
             Dim linha = lista.dtgDados.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("cLicenciado").Tag) = lic)
             Clicar(lista.dtgDados, 0, linha.Index, duplo:=True)
             Dim frm = Forms.frmCadastrarMinimoGarantido
@@ -358,7 +334,7 @@ Public Class FechamentosTests
         Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "COB.xlsx")
         IO.File.Delete(arquivo)
         Using msgs As New Mensagens
-            Dim cob = AbrirPeloMenu(Function() Forms.frmFechamentoCob, Function(m) m.FechamentoCOBToolStripMenuItem)
+            Dim cob = AbrirPeloMenu(Of frmFechamentoCob)(Function(m) m.FechamentoCOBToolStripMenuItem)
             cob.cbxLicenciado.SelectedItem = cob.cbxLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) CInt(i.Valor) = lic)
             cob.dtpInicial.Value = Mes
             cob.dtpFinal.Value = Mes
@@ -376,29 +352,4 @@ Public Class FechamentosTests
             Assert.Equal(40.0, planilha.Cell(detalhe.Address.RowNumber, 15).GetDouble())
         End Using
     End Sub
-
-    ''' <summary>Like Mensagens, but answers each message box with OK or Yes (Sim), as a user confirming.</summary>
-    Private Class Confirmacoes
-        Implements IDisposable
-        Private WithEvents relogio As New Timer With {.Interval = 50}
-        Friend ReadOnly Textos As New List(Of String)
-
-        Friend Sub New()
-            relogio.Start()
-        End Sub
-
-        Private Sub relogio_Tick(sender As Object, e As EventArgs) Handles relogio.Tick
-            For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If frm.GetType.Name = "MessageBoxForm" Then
-                    Textos.Add(CStr(frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)))
-                    Dim sim = frm.Controls.OfType(Of Button).FirstOrDefault(Function(b) {"OK", "YES", "SIM"}.Contains(b.Text.Replace("&", "").ToUpper()))
-                    If sim IsNot Nothing Then sim.PerformClick() Else frm.Close()
-                End If
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            relogio.Stop()
-        End Sub
-    End Class
 End Class

@@ -9,21 +9,6 @@ Imports SIM_Galrovio
 ''' franchise ERP. The complements and franchise ERPs are the Firebird stand-ins of stubs/firebird.
 ''' </summary>
 Public Class FinanceiroTests
-    Private Shared ReadOnly Property Forms As SIM_Galrovio.My.MyProject.MyForms
-        Get
-            Return SIM_Galrovio.My.MyProject.Forms
-        End Get
-    End Property
-
-    ''' <summary>The program's main window, logged in as the seed's administrator (every permission).</summary>
-    Private Shared Function Menu() As frmMenu
-        If Not Forms.frmMenu.Visible Then
-            Forms.frmMenu.usuarioLogadoID = 1
-            Forms.frmMenu.Show()
-        End If
-        Return Forms.frmMenu
-    End Function
-
     Private Shared Function Unico() As String
         Return Guid.NewGuid.ToString("N").Substring(0, 8).ToUpper
     End Function
@@ -71,17 +56,6 @@ Public Class FinanceiroTests
 
     Private Shared Function Aberto(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).Last
-    End Function
-
-    ''' <summary>Runs sql on the e-commerce settlement database with @p0, @p1... bound to valores; returns the first column.</summary>
-    Private Shared Function SqlEcom(comando As String, ParamArray valores() As Object) As Object
-        Using conn = ConexaoDB.GetConnectionFechamentoEcommerce(""), cmd As New Npgsql.NpgsqlCommand(comando, conn)
-            conn.Open()
-            For i = 0 To valores.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, If(valores(i), DBNull.Value))
-            Next
-            Return cmd.ExecuteScalar()
-        End Using
     End Function
 
     ''' <summary>
@@ -253,8 +227,8 @@ Public Class FinanceiroTests
         Dim mes = New Date(2024, 3, 1)
         Dim cnpj = "9" & Unico() & "00001"
         Dim prefixo = "T" & Unico()
-        Dim loja = CInt(SqlEcom("INSERT INTO lojas (ativo, cnpj, descricao, data_fechamento) VALUES (TRUE, @p0, @p1, 10) RETURNING id", cnpj, "Doca " & cnpj))
-        Dim marketplace = CInt(SqlEcom("INSERT INTO marketplace (ativo, cod, descricao) VALUES (TRUE, @p0, @p1) RETURNING id_mkt", prefixo, "Marketplace " & prefixo))
+        Dim loja = CInt(SqlEcom("INSERT INTO lojas (ativo, cnpj, descricao, data_fechamento) VALUES ('t', @p0, @p1, 10) RETURNING id", cnpj, "Doca " & cnpj))
+        Dim marketplace = CInt(SqlEcom("INSERT INTO marketplace (ativo, cod, descricao) VALUES ('t', @p0, @p1) RETURNING id_mkt", prefixo, "Marketplace " & prefixo))
         SqlEcom("INSERT INTO lojas_marketplace (ativo, fk_lojas, fk_marketplace, percentual, base_comissao, retem_repassa) VALUES (TRUE, @p0, @p1, 10, 'produtos', 'REPASSA')", loja, marketplace)
         Dim pedido = CInt(SqlEcom("INSERT INTO pedidos (cnpj_loja, cod_pedido, cpf, cliente, data_emissao_nf, desconto, frete, id_tipo, nota) " &
                                   "VALUES (@p0, @p1, '12345678901', 'Cliente Ecom', @p2, 0, 20, 2, '1001') RETURNING id", cnpj, prefixo & "001", mes.AddDays(9)))
@@ -305,7 +279,7 @@ Public Class FinanceiroTests
 
     <Fact>
     Public Sub AjusteEcommerceComValorZeroERecusadoENadaEGravado()
-        Dim loja = CInt(SqlEcom("INSERT INTO lojas (ativo, cnpj, descricao) VALUES (TRUE, @p0, 'Doca Ajuste') RETURNING id", "8" & Unico()))
+        Dim loja = CInt(SqlEcom("INSERT INTO lojas (ativo, cnpj, descricao) VALUES ('t', @p0, 'Doca Ajuste') RETURNING id", "8" & Unico()))
         Using msgs As New Mensagens, frm As New frmAjusteFinanceiroEcommerce
             frm.id_loja = loja
             frm.data = New Date(2024, 4, 1)

@@ -7,10 +7,6 @@ Public Class InicioTests
     Private ReadOnly msgs As New Mensagens
     Private ReadOnly login As New frmLogin
 
-    Private Shared Function Menu() As frmMenu
-        Return SIM_Galrovio.My.MyProject.Forms.frmMenu
-    End Function
-
     Private Function Entrar(usuario As String, senha As String) As Boolean
         login.Show()
         login.txtUsuario.Text = usuario

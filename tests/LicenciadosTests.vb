@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports SIM_Galrovio
 
 ''' <summary>
@@ -7,21 +6,6 @@ Imports SIM_Galrovio
 ''' legal team's pending item, finishing, deleting, printing).
 ''' </summary>
 Public Class LicenciadosTests
-    Private Shared ReadOnly Property Forms As SIM_Galrovio.My.MyProject.MyForms
-        Get
-            Return SIM_Galrovio.My.MyProject.Forms
-        End Get
-    End Property
-
-    ''' <summary>The program's main window, logged in as the seed's administrator (every permission).</summary>
-    Private Shared Function Menu() As frmMenu
-        If Not Forms.frmMenu.Visible Then
-            Forms.frmMenu.usuarioLogadoID = 1
-            Forms.frmMenu.Show()
-        End If
-        Return Forms.frmMenu
-    End Function
-
     Private Shared Function Unico() As String
         Return Guid.NewGuid.ToString("N").Substring(0, 8).ToUpper
     End Function
@@ -30,18 +14,10 @@ Public Class LicenciadosTests
         Return Application.OpenForms.OfType(Of T).Last
     End Function
 
-    Private Shared Sub Evento(controle As Control, metodo As String, args As EventArgs)
-        controle.GetType.GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType}, Nothing).Invoke(controle, {args})
-    End Sub
-
     ''' <summary>Focus enters and then leaves the control, as when the user tabs through it.</summary>
     Private Shared Sub Passar(controle As Control)
         Evento(controle, "OnEnter", EventArgs.Empty)
         Evento(controle, "OnLeave", EventArgs.Empty)
-    End Sub
-
-    Private Shared Sub Clicar(grade As DataGridView, coluna As String, linha As Integer)
-        Evento(grade, "OnCellClick", New DataGridViewCellEventArgs(grade.Columns(coluna).Index, linha))
     End Sub
 
     Private Shared Function LinhaDocumento(grade As DataGridView, documento As String) As Integer
@@ -225,7 +201,7 @@ Public Class LicenciadosTests
         Dim contrato = Pdf()
         Using msgs As New Respostas(ArquivoPdf(contrato))
             Using editor = AbrirLicenciado(id)
-                Clicar(editor.dtgDocumentos, "adicionar", LinhaDocumento(editor.dtgDocumentos, "CONTRATO"))
+                Clicar(editor.dtgDocumentos, editor.adicionar.Index, LinhaDocumento(editor.dtgDocumentos, "CONTRATO"))
                 editor.btnSalvar.PerformClick()
             End Using
             Assert.Equal(contrato, Sql("SELECT attach FROM licensed_documents WHERE licensed_id=@p0 AND document='CONTRATO'", id))
@@ -233,10 +209,10 @@ Public Class LicenciadosTests
             Using editor = AbrirLicenciado(id)
                 Dim linha = LinhaDocumento(editor.dtgDocumentos, "CONTRATO")
                 Assert.Equal("pdf", editor.dtgDocumentos("anexo", linha).Tag)
-                Clicar(editor.dtgDocumentos, "anexo", linha)
+                Clicar(editor.dtgDocumentos, editor.anexo.Index, linha)
                 Assert.Equal(contrato, IO.File.ReadAllBytes(IO.Path.Combine(IO.Path.GetTempPath(), id & "-CONTRATO.pdf")))
 
-                Clicar(editor.dtgDocumentos, "documento", LinhaDocumento(editor.dtgDocumentos, "OUTROS ANEXOS"))
+                Clicar(editor.dtgDocumentos, editor.documento.Index, LinhaDocumento(editor.dtgDocumentos, "OUTROS ANEXOS"))
                 Dim anexos = Forms.frmAnexosLicenciado
                 Assert.True(anexos.Visible)
                 Assert.Equal(id, anexos.licenciado)
@@ -264,7 +240,7 @@ Public Class LicenciadosTests
                     editor.txtCnpj.Text = "11222333000181"
                     editor.txtRoyalties.Text = "6,5"
                     editor.chkIPI.Checked = True
-                    Clicar(editor.dtgDocumentos, "adicionar", LinhaDocumento(editor.dtgDocumentos, "CONTRATO"))
+                    Clicar(editor.dtgDocumentos, editor.adicionar.Index, LinhaDocumento(editor.dtgDocumentos, "CONTRATO"))
                     editor.btnSalvar.PerformClick()
                     editor.btnInformarJuridico.PerformClick()
                     Dim id = CInt(editor.lblId.Text)
@@ -340,42 +316,4 @@ Public Class LicenciadosTests
         End Using
         Assert.Equal("%PDF", Text.Encoding.ASCII.GetString(IO.File.ReadAllBytes(pdf), 0, 4))
     End Sub
-
-    ''' <summary>
-    ''' Answers the dialogs a screen opens while a test drives it, from a timer ticking inside their
-    ''' modal loop: message boxes get OK or Yes (their text is recorded), and input boxes and file
-    ''' dialogs get the next of the given answers.
-    ''' </summary>
-    Private Class Respostas
-        Implements IDisposable
-        Private WithEvents relogio As New Timer With {.Interval = 50}
-        Private ReadOnly respostas As Queue(Of String)
-        Friend ReadOnly Textos As New List(Of String)
-
-        Friend Sub New(ParamArray respostas() As String)
-            Me.respostas = New Queue(Of String)(respostas)
-            relogio.Start()
-        End Sub
-
-        Private Sub relogio_Tick(sender As Object, e As EventArgs) Handles relogio.Tick
-            For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If frm.GetType.Name = "MessageBoxForm" Then
-                    ' Mono's message box draws its text itself, keeping it in a field.
-                    Textos.Add(String.Join(" ", frm.GetType.GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) f.GetValue(frm))))
-                    Dim sim = frm.Controls.OfType(Of Button).FirstOrDefault(Function(b) {"OK", "YES", "SIM"}.Contains(b.Text.Replace("&", "").ToUpper()))
-                    If sim IsNot Nothing Then sim.PerformClick() Else frm.Close()
-                ElseIf frm.GetType.Name = "DialogForm" Then
-                    frm.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = respostas.Dequeue()
-                    frm.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
-                ElseIf frm.Modal AndAlso frm.Controls.OfType(Of TextBox).Any() AndAlso frm.GetType Is GetType(Form) Then
-                    frm.Controls.OfType(Of TextBox).First().Text = respostas.Dequeue()
-                    frm.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
-                End If
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            relogio.Stop()
-        End Sub
-    End Class
 End Class

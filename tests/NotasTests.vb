@@ -13,16 +13,6 @@ Public Class NotasTests
         Forms.frmMenu.usuarioLogadoID = 1
     End Sub
 
-    Private Shared ReadOnly Property Forms As SIM_Galrovio.My.MyProject.MyForms
-        Get
-            Return SIM_Galrovio.My.MyProject.Forms
-        End Get
-    End Property
-
-    Private Shared Function Digitos(quantos As Integer) As String
-        Return String.Concat(Guid.NewGuid.ToByteArray().Select(Function(b) CStr(b Mod 10))).Substring(0, quantos)
-    End Function
-
     Private Shared Function NovoLicenciado() As Integer
         Return CInt(Sql("INSERT INTO licensed (name, active, oficial, controlabrinde) VALUES (@p0, TRUE, TRUE, 'True') RETURNING id", "Licenciado Notas " & Digitos(8)))
     End Function
@@ -85,17 +75,9 @@ Public Class NotasTests
         Sql("INSERT INTO fechamento_licenciado (id, licensed_id, mes_fechamento) SELECT COALESCE(MAX(id), 0) + 1, @p0, @p1 FROM fechamento_licenciado", licenciado, Ultis.firstDayOfMonth(data))
     End Sub
 
-    ''' <summary>Opens a screen from its item of the main window (its default instance made anew); returns it from the new tab.</summary>
-    Private Shared Function AbrirPeloMenu(Of T As Form)(tela As Func(Of T), item As Func(Of frmMenu, ToolStripMenuItem)) As T
-        If Not Forms.frmMenu.Visible Then Forms.frmMenu.Show()
-        tela().Dispose()
-        item(Forms.frmMenu).PerformClick()
-        Return DirectCast(Forms.frmMenu.tbcGuias.SelectedTab.Controls(0), T)
-    End Function
-
     ''' <summary>Consulta Notas, opened from the menu, run for the licensee's invoices between inicial and final.</summary>
     Private Shared Function ConsultarNotas(licenciado As Integer, inicial As Date, final As Date) As frmConsultaNotas
-        Dim frm = AbrirPeloMenu(Function() Forms.frmConsultaNotas, Function(m) m.RelatórioFaturamentoToolStripMenuItem)
+        Dim frm = AbrirPeloMenu(Of frmConsultaNotas)(Function(m) m.RelatórioFaturamentoToolStripMenuItem)
         frm.cbxLicenciado.SelectedItem = frm.cbxLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) CInt(i.Valor) = licenciado)
         frm.dtpInicial.Value = inicial
         frm.dtpFinal.Value = final
@@ -103,20 +85,9 @@ Public Class NotasTests
         Return frm
     End Function
 
-    Private Shared Function Coluna(grade As DataGridView, nome As String) As String()
-        Return grade.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(nome).Value)).ToArray()
-    End Function
-
     Private Shared Function LinhaDaNota(frm As frmConsultaNotas, numero As String) As DataGridViewRow
         Return frm.dtgDados.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("numero").Value) = numero)
     End Function
-
-    ''' <summary>A click (or double-click) on a grid cell, as the mouse gives it; the cell becomes the current one.</summary>
-    Private Shared Sub Clicar(grade As DataGridView, coluna As Integer, linha As Integer, Optional duplo As Boolean = False)
-        grade.CurrentCell = grade(If(grade.Columns(coluna).Visible, coluna, grade.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index), linha)
-        GetType(DataGridView).GetMethod(If(duplo, "OnCellDoubleClick", "OnCellClick"), BindingFlags.NonPublic Or BindingFlags.Instance).
-            Invoke(grade, {New DataGridViewCellEventArgs(coluna, linha)})
-    End Sub
 
     Private Shared Sub Invocar(grade As DataGridView, metodo As String, argumentos As EventArgs)
         GetType(DataGridView).GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grade, {argumentos})
@@ -250,7 +221,8 @@ Public Class NotasTests
         AnexarXml(NovaNota(lic, numero, Today.AddDays(-1)))
         Dim pdf = Path.GetTempPath() & "anexoanexo.pdf"
         File.Delete(pdf)
-        Using respostas As New Respostas(GetType(frmAnexosNotas))
+        Using respostas As New Respostas
+            respostas.Quando(Of frmAnexosNotas)(Sub(f) f.Close())
             Dim frm = ConsultarNotas(lic, Today.AddDays(-5), Today)
             Clicar(frm.dtgDados, frm.anexo.Index, LinhaDaNota(frm, numero).Index)
             Assert.Empty(respostas.Textos)
@@ -263,7 +235,7 @@ Public Class NotasTests
     Public Sub CadastroDeCfopGravaONovoEAAlteracao()
         Dim lic = NovoLicenciado(), tipo = NovoTipoNota(), codigo = "9" & Digitos(3)
         Using respostas As New Respostas
-            Dim lista = AbrirPeloMenu(Function() Forms.frmCFOPs, Function(m) m.CFOPToolStripMenuItem)
+            Dim lista = AbrirPeloMenu(Of frmCFOPs)(Function(m) m.CFOPToolStripMenuItem)
             lista.btnNovo.PerformClick()
             Dim editor = Forms.frmCadastrarCFOP
             editor.txtCodigo.Text = codigo
@@ -298,7 +270,7 @@ Public Class NotasTests
         Dim nota2 = NovaNota(lic, n2, Today.AddDays(-1), "5910")
         Sql("INSERT INTO tipo_bonificacao (nome, ativo) VALUES (@p0, TRUE)", tipo)
         Using respostas As New Respostas
-            Dim controle = AbrirPeloMenu(Function() Forms.frmControleBonificacoes, Function(m) m.BonificaçõesToolStripMenuItem)
+            Dim controle = AbrirPeloMenu(Of frmControleBonificacoes)(Function(m) m.BonificaçõesToolStripMenuItem)
             Dim linha = controle.dtgDados.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("licensed_id").Value) = lic)
             Assert.Equal(2L, linha.Cells("notas").Value)
             Clicar(controle.dtgDados, 1, linha.Index, duplo:=True)
@@ -375,36 +347,4 @@ Public Class NotasTests
             Assert.Equal(0D, GalrovioMod.validaRoyalties(conn, NovoLicenciado()))
         End Using
     End Sub
-
-    ''' <summary>
-    ''' Like Mensagens, but answers each message box with OK or Yes (Sim), as a user confirming; and
-    ''' closes the modal screen of type fechar once it is shown.
-    ''' </summary>
-    Private Class Respostas
-        Implements IDisposable
-        Private WithEvents relogio As New Timer With {.Interval = 50}
-        Private ReadOnly fechar As Type
-        Friend ReadOnly Textos As New List(Of String)
-
-        Friend Sub New(Optional fechar As Type = Nothing)
-            Me.fechar = fechar
-            relogio.Start()
-        End Sub
-
-        Private Sub relogio_Tick(sender As Object, e As EventArgs) Handles relogio.Tick
-            For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If frm.GetType.Name = "MessageBoxForm" Then
-                    Textos.Add(CStr(frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)))
-                    Dim sim = frm.Controls.OfType(Of Button).FirstOrDefault(Function(b) {"OK", "YES", "SIM"}.Contains(b.Text.Replace("&", "").ToUpper()))
-                    If sim IsNot Nothing Then sim.PerformClick() Else frm.Close()
-                ElseIf fechar IsNot Nothing AndAlso frm.GetType Is fechar AndAlso frm.Visible Then
-                    frm.Close()
-                End If
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            relogio.Stop()
-        End Sub
-    End Class
 End Class

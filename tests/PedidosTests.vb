@@ -9,10 +9,6 @@ Imports SIM_Galrovio
 Public Class PedidosTests
     Implements IDisposable
 
-    Private Shared Function Telas() As SIM_Galrovio.My.MyProject.MyForms
-        Return SIM_Galrovio.My.MyProject.Forms
-    End Function
-
     Private Shared Function Unico(prefixo As String) As String
         Return prefixo & Guid.NewGuid.ToString("N").Substring(0, 10)
     End Function
@@ -37,38 +33,25 @@ Public Class PedidosTests
                         pedido, produto, qtde, preco, motivo, desconto, ipi, ean))
     End Function
 
-    ''' <summary>Clicks the menu item of the logged-in frmMenu and returns the screen it opened as a tab.</summary>
-    Private Shared Function PeloMenu(item As Func(Of frmMenu, ToolStripMenuItem)) As Form
-        Dim menu As frmMenu = Telas.frmMenu
-        If Not menu.Visible Then
-            menu.usuarioLogadoID = 1
-            Using m As New Mensagens
-                menu.Show()
-            End Using
-        End If
-        item(menu).PerformClick()
-        Return CType(menu.tbcGuias.SelectedTab.Controls(0), Form)
-    End Function
-
     Private Shared Sub DuploClique(dtg As DataGridView, linha As Integer)
         GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dtg, {New DataGridViewCellEventArgs(0, linha)})
     End Sub
 
     ''' <summary>Orders query → double-click on the order's row, as the user opens an order.</summary>
     Private Shared Function AbrirPedido(codigo As String) As frmDetalhaItensPedido
-        Dim consulta = CType(PeloMenu(Function(m) m.ConsultaPedidoTempToolStripMenuItem), frmConsultaPedidos)
+        Dim consulta = AbrirPeloMenu(Of frmConsultaPedidos)(Function(m) m.ConsultaPedidoTempToolStripMenuItem)
         consulta.txtPedido.Text = codigo
         consulta.btnConsultar.PerformClick()
         Assert.Equal(1, consulta.dtgDados.RowCount)
         DuploClique(consulta.dtgDados, 0)
-        Return Telas.frmDetalhaItensPedido
+        Return Forms.frmDetalhaItensPedido
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each frm In Application.OpenForms.Cast(Of Form).Where(Function(f) TypeOf f IsNot frmMenu).ToList()
             frm.Dispose()
         Next
-        For Each frm In Telas.frmMenu.tbcGuias.TabPages.Cast(Of TabPage).SelectMany(Function(a) a.Controls.OfType(Of Form)).ToList()
+        For Each frm In Forms.frmMenu.tbcGuias.TabPages.Cast(Of TabPage).SelectMany(Function(a) a.Controls.OfType(Of Form)).ToList()
             frm.Dispose()
         Next
         SIM_Galrovio.My.MyProject.Forms.frmMenu = Nothing
@@ -97,7 +80,7 @@ Public Class PedidosTests
         End Using
         Assert.Equal(tipoNovo, CInt(Sql("SELECT type_id FROM orders WHERE id=@p0", pedido)))
         Assert.True(CBool(Sql("SELECT conferred FROM orders WHERE id=@p0", pedido)))
-        Assert.Equal(tipoNovo, CInt(Telas.frmConsultaPedidos.dtgDados.Item("type_id", 0).Value))
+        Assert.Equal(tipoNovo, CInt(Forms.frmConsultaPedidos.dtgDados.Item("type_id", 0).Value))
     End Sub
 
     <Fact>
@@ -169,13 +152,13 @@ Public Class PedidosTests
         Dim itemNota = CInt(Sql("INSERT INTO invoice_item (invoice_id, amount) VALUES (@p0, 4) RETURNING id", nota))
         Sql("INSERT INTO invoice_item_order_item (invoice_item_id, orderitems_id) VALUES (@p0, @p1)", itemNota, item)
 
-        Dim saldos = CType(PeloMenu(Function(m) m.ConsultaSaldoPedidosToolStripMenuItem), frmConsultaPedidosSaldos)
+        Dim saldos = AbrirPeloMenu(Of frmConsultaPedidosSaldos)(Function(m) m.ConsultaSaldoPedidosToolStripMenuItem)
         saldos.cbxLicenciado.SelectedItem = saldos.cbxLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) i.Valor = lic)
         saldos.btnConsultar.PerformClick()
         Assert.Equal(1, saldos.dtgDados.RowCount)
         DuploClique(saldos.dtgDados, 0)
 
-        Dim itens = Telas.frmDetalhaItensSaldoPedido.dtgDados
+        Dim itens = Forms.frmDetalhaItensSaldoPedido.dtgDados
         Assert.Equal(1, itens.RowCount)
         Assert.Equal(referencia, itens.Item("referencia", 0).Value)
         Assert.Equal({10, 3, 4, 3}, {CInt(itens.Item("qtdePedido", 0).Value), CInt(itens.Item("qtdeCancelada", 0).Value), CInt(itens.Item("qtdeFaturada", 0).Value), CInt(itens.Item("saldo", 0).Value)})
@@ -189,12 +172,12 @@ Public Class PedidosTests
     End Function
 
     Private Shared Function GerarTabelaDosPendentes(lic As Integer) As frmCadastrarTabelaPreco
-        Dim pendentes = CType(PeloMenu(Function(m) m.ItensPendentesToolStripMenuItem), frmItensPendentesTabelaPreco)
+        Dim pendentes = AbrirPeloMenu(Of frmItensPendentesTabelaPreco)(Function(m) m.ItensPendentesToolStripMenuItem)
         pendentes.cbxLicenciado.SelectedIndex = pendentes.cbxLicenciado.FindString(lic & "-")
         Assert.Equal(1, pendentes.dtgDados.RowCount)
         pendentes.dtgDados.Item("selecionar", 0).Value = True
         pendentes.btnGerarTabela.PerformClick()
-        Return Telas.frmCadastrarTabelaPreco
+        Return Forms.frmCadastrarTabelaPreco
     End Function
 
     <Fact>
@@ -234,7 +217,7 @@ Public Class PedidosTests
         Dim regra = Unico("Regra ")
         Sql("INSERT INTO exclusividade_venda (licensed_id, descricao, ativo, data_inicial_pedido, data_final_pedido, data_inicial_nota, data_final_nota) VALUES (@p0, @p1, TRUE, @p2, @p2, @p2, @p2)", lic, regra, Today)
 
-        Dim lista = CType(PeloMenu(Function(m) m.CadastrarExclusividadeToolStripMenuItem), frmExclusividadeVendas)
+        Dim lista = AbrirPeloMenu(Of frmExclusividadeVendas)(Function(m) m.CadastrarExclusividadeToolStripMenuItem)
         Dim linha = lista.dtgDados.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("descricao").Value = regra)
         Assert.Equal("X", linha.Cells("ativo").Value)
         DuploClique(lista.dtgDados, linha.Index)
@@ -306,7 +289,7 @@ Public Class PedidosTests
         Dim pedido = NovoPedido(lic, Unico("P"), integracao:=integracao)
         Dim item = NovoItem(pedido, NovoProduto(lic, Unico("EAN")), 1, 1D, ean:=eanAntigo)
 
-        Dim tela = CType(PeloMenu(Function(m) m.AlterarEANPedidoNotaToolStripMenuItem), frmAlterarEanNotaPedido)
+        Dim tela = AbrirPeloMenu(Of frmAlterarEanNotaPedido)(Function(m) m.AlterarEANPedidoNotaToolStripMenuItem)
         tela.cbxLicenciado.SelectedItem = tela.cbxLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) i.Valor = lic)
         tela.txtEan.Text = eanAntigo
         tela.btnConsultar.PerformClick()
@@ -330,10 +313,10 @@ Public Class PedidosTests
         Sql("INSERT INTO log_alteracao_ean (data, usuario_id, tipo, licensed_id, numero_pedido_nota, ean_anterior, ean_novo, motivo) VALUES (@p0, 1, 'NOTA', @p1, '123', '7890000000000', @p2, 'Troca no teste')",
             Now, NovoLicenciado(), eanNovo)
 
-        Dim tela = CType(PeloMenu(Function(m) m.AlterarEANPedidoNotaToolStripMenuItem), frmAlterarEanNotaPedido)
+        Dim tela = AbrirPeloMenu(Of frmAlterarEanNotaPedido)(Function(m) m.AlterarEANPedidoNotaToolStripMenuItem)
         tela.btnVerLog.PerformClick()
 
-        Dim linha = Telas.frnLogAlteracaoEan.dtgDados.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("eanNovo").Value = eanNovo)
+        Dim linha = Forms.frnLogAlteracaoEan.dtgDados.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("eanNovo").Value = eanNovo)
         Assert.Equal("Administrador", linha.Cells("usuario").Value)
         Assert.Equal("7890000000000", linha.Cells("eanAnterior").Value)
     End Sub
@@ -342,10 +325,10 @@ Public Class PedidosTests
     Public Sub OportunidadeLicenciadosNovoRelatorioSalvoApareceNaLista()
         Dim lic = NovoLicenciado()
         Dim email = Unico("oportunidade") & "@teste.local"
-        Dim lista = CType(PeloMenu(Function(m) m.OportunidadeLicenciadosToolStripMenuItem), frmOportunidadeLicenciados)
+        Dim lista = AbrirPeloMenu(Of frmOportunidadeLicenciados)(Function(m) m.OportunidadeLicenciadosToolStripMenuItem)
         lista.btnNovo.PerformClick()
 
-        Dim editor = Telas.frmCadastrarRelatorioOportunidadeLicenciado
+        Dim editor = Forms.frmCadastrarRelatorioOportunidadeLicenciado
         editor.cbxLicenciado.SelectedItem = editor.cbxLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) i.Valor = lic)
         editor.chkLicenciado.SetItemChecked(editor.chkLicenciado.Items.IndexOf(editor.chkLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) i.Valor = lic)), True)
         editor.txtDiasPesquisa.Text = "30"
@@ -363,10 +346,10 @@ Public Class PedidosTests
     Public Sub RecuperacaoClienteNovoRelatorioSalvoApareceNaLista()
         Dim lic = NovoLicenciado()
         Dim email = Unico("recuperacao") & "@teste.local"
-        Dim lista = CType(PeloMenu(Function(m) m.RecuperaçãoDeClientesToolStripMenuItem), frmRecuperacaoCliente)
+        Dim lista = AbrirPeloMenu(Of frmRecuperacaoCliente)(Function(m) m.RecuperaçãoDeClientesToolStripMenuItem)
         lista.btnNovo.PerformClick()
 
-        Dim editor = Telas.frmCadastrarRelatorioRecuperacaoCliente
+        Dim editor = Forms.frmCadastrarRelatorioRecuperacaoCliente
         editor.cbxLicenciado.SelectedItem = editor.cbxLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) i.Valor = lic)
         editor.txtDiasPesquisa.Text = "90"
         editor.txtDiasSemCompra.Text = "60"

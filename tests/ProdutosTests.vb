@@ -1,6 +1,5 @@
 Imports System.Configuration
 Imports System.Net
-Imports System.Reflection
 Imports ClosedXML.Excel
 Imports FirebirdSql.Data.FirebirdClient
 Imports SIM_Galrovio
@@ -11,26 +10,9 @@ Imports SIM_Galrovio
 ''' database of App.config MILLENIUM) and the FAP screens, each opened through its frmMenu item.
 ''' </summary>
 Public Class ProdutosTests
-    Private Shared ReadOnly Property Telas As SIM_Galrovio.My.MyProject.MyForms
-        Get
-            Return SIM_Galrovio.My.MyProject.Forms
-        End Get
-    End Property
-
-    Private Shared Function AbrirPeloMenu(Of T As Form)(item As Func(Of frmMenu, ToolStripMenuItem)) As T
-        Telas.frmMenu.usuarioLogadoID = 1
-        If Not Telas.frmMenu.Visible Then Telas.frmMenu.Show()
-        item(Telas.frmMenu).PerformClick()
-        Return DirectCast(Telas.frmMenu.tbcGuias.SelectedTab.Controls(0), T)
-    End Function
-
     Private Shared Function Aberta(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).Last()
     End Function
-
-    Private Shared Sub Disparar(controle As Control, metodo As String, args As EventArgs)
-        controle.GetType.GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType}, Nothing).Invoke(controle, {args})
-    End Sub
 
     Private Shared Function Linha(dtg As DataGridView, coluna As Integer, valor As String) As Integer
         Return dtg.Rows.Cast(Of DataGridViewRow).Single(Function(r) (r.Cells(coluna).Value & "") = valor).Index
@@ -278,7 +260,7 @@ Public Class ProdutosTests
         Using r As New Respostas
             Dim frm = Exportacao()
             frm.cbxLicenciado.SelectedItem = c.Licenciado & "-" & c.NomeLicenciado
-            Disparar(frm.cbxLicenciado, "OnLeave", EventArgs.Empty)
+            Evento(frm.cbxLicenciado, "OnLeave", EventArgs.Empty)
             Assert.Equal(referencia, frm.dtgProdutos("REFERENCIA", 0).Value)
             frm.Button1.PerformClick()
             Assert.Contains("Rotina concluída com sucesso!", r.Textos)
@@ -297,7 +279,7 @@ Public Class ProdutosTests
     ''' loads, and hosted again in a new tab its Load runs again under Mono and opens its connection twice.
     ''' </summary>
     Private Shared Function Exportacao() As frmExportacaoMillenium
-        If Telas.frmExportacaoMillenium.Parent IsNot Nothing Then Telas.frmExportacaoMillenium.Close()
+        If Forms.frmExportacaoMillenium.Parent IsNot Nothing Then Forms.frmExportacaoMillenium.Close()
         Return AbrirPeloMenu(Of frmExportacaoMillenium)(Function(m) m.ExportaçãoMileniumToolStripMenuItem)
     End Function
 
@@ -354,7 +336,7 @@ Public Class ProdutosTests
             Dim frm = AbrirPeloMenu(Of frmInformacaoAdicionalFAP)(Function(m) m.ConfiguraçãoDeInfAdicionaisToolStripMenuItem)
             Dim i = Linha(frm.dtgDados, frm.cLicenciado.Index, nome)
             Assert.Equal("TAMANHO", frm.dtgDados(frm.cInfAdicional1.Index, i).Value)
-            Disparar(frm.dtgDados, "OnCellClick", New DataGridViewCellEventArgs(frm.cLicenciado.Index, i))
+            Evento(frm.dtgDados, "OnCellClick", New DataGridViewCellEventArgs(frm.cLicenciado.Index, i))
             frm.btnValores1.PerformClick()
             Dim valores = Aberta(Of frmFapInfAdciocionalValores)()
             Assert.Equal("P", valores.txtValores.Text)
@@ -376,7 +358,7 @@ Public Class ProdutosTests
             Dim lista = AbrirPeloMenu(Of frmConsultaCfgFapLicenciados)(Function(m) m.ConfiguraçãoDeLicenciadosToolStripMenuItem)
             Dim i = Linha(lista.dtgLicenciados, lista.dtgLicenciados.Columns("nome").Index, nome)
             Assert.Equal("3", lista.dtgLicenciados("tempo1", i).Value)
-            Disparar(lista.dtgLicenciados, "OnCellContentClick", New DataGridViewCellEventArgs(lista.dtgLicenciados.Columns("editar").Index, i))
+            Evento(lista.dtgLicenciados, "OnCellContentClick", New DataGridViewCellEventArgs(lista.dtgLicenciados.Columns("editar").Index, i))
             Dim cfg = Aberta(Of frmCfgFapLicenciado)()
             Assert.Equal(nome, cfg.txtNome.Text)
             cfg.txtDiasStatus1.Text = "7"
@@ -399,42 +381,4 @@ Public Class ProdutosTests
         End Using
         Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM palavras_proibidas_fap WHERE palavra=@p0", palavra)))
     End Sub
-
-    ''' <summary>
-    ''' Answers each message box with OK or Yes (Sim), recording its text, and runs the action given
-    ''' with Quando on the next modal form of that type.
-    ''' </summary>
-    Private Class Respostas
-        Implements IDisposable
-        Private WithEvents relogio As New Timer With {.Interval = 50}
-        Friend ReadOnly Textos As New List(Of String)
-        Private ReadOnly acoes As New Dictionary(Of Type, Action(Of Form))
-
-        Friend Sub New()
-            relogio.Start()
-        End Sub
-
-        Friend Sub Quando(Of T As Form)(acao As Action(Of T))
-            acoes(GetType(T)) = Sub(frm) acao(CType(frm, T))
-        End Sub
-
-        Private Sub relogio_Tick(sender As Object, e As EventArgs) Handles relogio.Tick
-            For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If frm.GetType.Name = "MessageBoxForm" Then
-                    Textos.Add(CStr(frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)))
-                    Dim sim = frm.Controls.OfType(Of Button).FirstOrDefault(Function(b) {"OK", "YES", "SIM"}.Contains(b.Text.Replace("&", "").ToUpper()))
-                    If sim IsNot Nothing Then sim.PerformClick() Else frm.Close()
-                ElseIf frm.Modal AndAlso acoes.ContainsKey(frm.GetType) Then
-                    Dim acao = acoes(frm.GetType)
-                    acoes.Remove(frm.GetType)
-                    ' Run after this tick: Mono does not raise a timer's Tick again while a handler of it runs.
-                    frm.BeginInvoke(New Action(Sub() acao(frm)))
-                End If
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            relogio.Stop()
-        End Sub
-    End Class
 End Class

@@ -6,24 +6,6 @@ Imports SIM_Galrovio
 ''' editors, the product rule lists and the planning lists, each opened through its frmMenu item.
 ''' </summary>
 Public Class RegrasTests
-    Private Shared ReadOnly Property Telas As SIM_Galrovio.My.MyProject.MyForms
-        Get
-            Return SIM_Galrovio.My.MyProject.Forms
-        End Get
-    End Property
-
-    ''' <summary>Clicks the item of the shown frmMenu and returns the screen hosted in the new tab.</summary>
-    Private Shared Function AbrirPeloMenu(item As Func(Of frmMenu, ToolStripMenuItem)) As Form
-        Telas.frmMenu.usuarioLogadoID = 1
-        If Not Telas.frmMenu.Visible Then
-            Using New Respostas
-                Telas.frmMenu.Show()
-            End Using
-        End If
-        item(Telas.frmMenu).PerformClick()
-        Return CType(Telas.frmMenu.tbcGuias.SelectedTab.Controls(0), Form)
-    End Function
-
     Private Shared Function Aberta(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T).Last()
     End Function
@@ -64,7 +46,7 @@ Public Class RegrasTests
         Dim licenciado = NovoLicenciado()
         Dim integracao = NovoCliente(licenciado, "Loja Regra Temp")
         Dim nome = Unico("REGRA TEMP")
-        Using r As New Respostas, lista = CType(AbrirPeloMenu(Function(m) m.ClienteToolStripMenuItem), frmRoyaltiesClienteTemp)
+        Using r As New Respostas, lista = AbrirPeloMenu(Of frmRoyaltiesClienteTemp)(Function(m) m.ClienteToolStripMenuItem)
             lista.btnNovo.PerformClick()
             Dim editor = Aberta(Of frmCadastrarRoyaltiesClienteTemp)()
             editor.txtNome.Text = nome
@@ -86,7 +68,7 @@ Public Class RegrasTests
         Dim licenciado = NovoLicenciado()
         Dim tipoNota = NovoTipoNota()
         Dim nome = Unico("REGRA TIPO")
-        Using r As New Respostas, lista = CType(AbrirPeloMenu(Function(m) m.TipoNotaToolStripMenuItem), frmRoyaltiesTipoNota)
+        Using r As New Respostas, lista = AbrirPeloMenu(Of frmRoyaltiesTipoNota)(Function(m) m.TipoNotaToolStripMenuItem)
             lista.btnNovo.PerformClick()
             Dim editor = Aberta(Of frmCadastrarRoyaltiesTipoNota)()
             editor.txtNome.Text = nome
@@ -115,7 +97,7 @@ Public Class RegrasTests
         Dim nome = Unico("REGRA MKT TIPO")
         Dim id = CInt(Sql("INSERT INTO sim_regra_mkt_royalties_tipo_nota (sim_nome, sim_licensed_id, sim_data_validade_inicial, sim_data_validade_final, sim_tipo_pessoa, sim_active) " &
                           "VALUES (@p0, @p1, @p2, @p2, 'J', TRUE) RETURNING id", nome, licenciado, Today))
-        Using r As New Respostas, lista = CType(AbrirPeloMenu(Function(m) m.TipoNotaToolStripMenuItem1), frmRoyaltiesMktTipoNota)
+        Using r As New Respostas, lista = AbrirPeloMenu(Of frmRoyaltiesMktTipoNota)(Function(m) m.TipoNotaToolStripMenuItem1)
             Selecionar(lista.dtgRegras, "id", id)
             Assert.Equal(nome, lista.dtgRegras.CurrentRow.Cells("nome").Value)
             lista.btnEditar.PerformClick()
@@ -129,7 +111,7 @@ Public Class RegrasTests
     Public Sub CadastrarTodosPoeTodosOsTiposNaRegraAtivosESemMultiplicador()
         Dim tipoNota = NovoTipoNota()
         Dim licenciado = NovoLicenciado()
-        Using r As New Respostas, lista = CType(AbrirPeloMenu(Function(m) m.TipoNotaToolStripMenuItem), frmRoyaltiesTipoNota)
+        Using r As New Respostas, lista = AbrirPeloMenu(Of frmRoyaltiesTipoNota)(Function(m) m.TipoNotaToolStripMenuItem)
             lista.btnNovo.PerformClick()
             Dim editor = Aberta(Of frmCadastrarRoyaltiesTipoNota)()
             editor.txtNome.Text = Unico("REGRA TODOS")
@@ -153,7 +135,7 @@ Public Class RegrasTests
         Dim pais = Unico("País")
         Dim licenciado = NovoLicenciado()
         Sql("INSERT INTO fap_pais_origem (pais) VALUES (@p0)", pais)
-        Using r As New Respostas, lista = CType(AbrirPeloMenu(Function(m) m.TipoNotaToolStripMenuItem), frmRoyaltiesTipoNota)
+        Using r As New Respostas, lista = AbrirPeloMenu(Of frmRoyaltiesTipoNota)(Function(m) m.TipoNotaToolStripMenuItem)
             lista.btnNovo.PerformClick()
             Dim editor = Aberta(Of frmCadastrarRoyaltiesTipoNota)()
             editor.txtNome.Text = Unico("REGRA PAISES")
@@ -179,7 +161,7 @@ Public Class RegrasTests
         Dim licenciado = NovoLicenciado()
         Dim integracao = NovoCliente(licenciado, "Loja Em Vigor")
         Dim nome = Unico("REGRA VIGOR")
-        Using r As New Respostas, lista = CType(AbrirPeloMenu(Function(m) m.ClienteToolStripMenuItem), frmRoyaltiesClienteTemp)
+        Using r As New Respostas, lista = AbrirPeloMenu(Of frmRoyaltiesClienteTemp)(Function(m) m.ClienteToolStripMenuItem)
             lista.btnRegrasVigor.PerformClick()
             Using editor = Aberta(Of frmCadastrarRoyaltiesCliente)()
                 editor.txtNome.Text = nome
@@ -207,7 +189,7 @@ Public Class RegrasTests
                                "SELECT COALESCE(MAX(id), 0) + 1000, @p0, @p1, @p2, @p3 FROM sim_regra_royalties_cliente RETURNING id", outra, licenciado, Today, Today.AddDays(30)))
         Sql("INSERT INTO sim_regra_clientes (sim_regra_id, sim_client_integrationid, sim_royalties) VALUES (@p0, @p1, 1)", outraId, integracao)
         Dim nome = Unico("REGRA NOVA")
-        Using r As New Respostas, editor = Telas.frmCadastrarRoyaltiesCliente
+        Using r As New Respostas, editor = Forms.frmCadastrarRoyaltiesCliente
             editor.Show()
             editor.txtNome.Text = nome
             Escolher(editor.cbxLicenciado, licenciado & "-")
@@ -232,7 +214,7 @@ Public Class RegrasTests
         Dim nome = Unico("REGRA MKT")
         Dim id = CInt(Sql("INSERT INTO sim_regra_mkt_royalties_cliente (sim_nome, sim_licensed_id, sim_data_validade_inicial, sim_data_validade_final) VALUES (@p0, @p1, @p2, @p2) RETURNING id", nome, licenciado, Today))
         Sql("INSERT INTO sim_regra_mkt_clientes (sim_regra_id, sim_client_integrationid, sim_royalties) VALUES (@p0, @p1, 1.5)", id, primeiro)
-        Using r As New Respostas, editor = CType(AbrirPeloMenu(Function(m) m.ClienteToolStripMenuItem2), frmCadastrarRoyaltiesMktCliente)
+        Using r As New Respostas, editor = AbrirPeloMenu(Of frmCadastrarRoyaltiesMktCliente)(Function(m) m.ClienteToolStripMenuItem2)
             Escolher(editor.cbxRegra, id & " - ")
             Assert.Equal(nome, editor.txtNome.Text)
             Assert.Equal(1.5D, editor.dtgRegraClientes("royalties", 0).Value)
@@ -248,7 +230,7 @@ Public Class RegrasTests
 
     <Fact>
     Public Sub RoyaltySugeridoPreencheOsVaziosOuTodos()
-        Using r As New Respostas, editor = CType(AbrirPeloMenu(Function(m) m.ClienteToolStripMenuItem2), frmCadastrarRoyaltiesMktCliente)
+        Using r As New Respostas, editor = AbrirPeloMenu(Of frmCadastrarRoyaltiesMktCliente)(Function(m) m.ClienteToolStripMenuItem2)
             editor.dtgRegraClientes.Rows.Add(1, "A", "Com taxa", 1.5D)
             editor.dtgRegraClientes.Rows.Add(2, "B", "Vazio", "")
             editor.txtRoyaltySugerido.Text = "2,5"
@@ -276,7 +258,7 @@ Public Class RegrasTests
         Dim licenciado = NovoLicenciado()
         Dim id = CInt(Sql("INSERT INTO sim_regra_royalties_produto (sim_licensed_id) VALUES (@p0) RETURNING id", licenciado))
         Dim texto = Unico("Observação do produto")
-        Using r As New Respostas, lista = AbrirPeloMenu(Function(m) m.ProdutoToolStripMenuItem)
+        Using r As New Respostas, lista = AbrirPeloMenu(Of frmRoyaltiesProduto)(Function(m) m.ProdutoToolStripMenuItem)
             Dim grade = CType(lista, frmRoyaltiesProduto).dtgRegras
             Selecionar(grade, "id", id)
             CType(lista, frmRoyaltiesProduto).btnObservacoes.PerformClick()
@@ -295,7 +277,7 @@ Public Class RegrasTests
             imagem.Save(ms, Drawing.Imaging.ImageFormat.Jpeg)
             Sql("INSERT INTO sim_regra_royalties_pxc_anexo (sim_regra_id, sim_sequencia, sim_anexo, sim_extensao) VALUES (@p0, 1, @p1, 'jpg')", id, ms.ToArray())
         End Using
-        Using r As New Respostas, lista = CType(AbrirPeloMenu(Function(m) m.ProdutoXClienteToolStripMenuItem), frmRoyaltiesProduto)
+        Using r As New Respostas, lista = AbrirPeloMenu(Of frmRoyaltiesProduto)(Function(m) m.ProdutoXClienteToolStripMenuItem)
             Selecionar(lista.dtgRegras, "id", id)
             lista.btnAnexos.PerformClick()
             Using anexos = Aberta(Of frmAnexosRegraProdutoCliente)()
@@ -315,7 +297,7 @@ Public Class RegrasTests
     Public Sub PlanejamentoRoyaltiesListaOAnoEGravaAEdicao()
         Dim licenciado = NovoLicenciado()
         NovoPlanejamento("planejamento_royalties", licenciado, 100D)
-        Using r As New Respostas, lista = CType(AbrirPeloMenu(Function(m) m.PlanejamentoRoyaltiesToolStripMenuItem1), frmplanejamentoRoyalties)
+        Using r As New Respostas, lista = AbrirPeloMenu(Of frmplanejamentoRoyalties)(Function(m) m.PlanejamentoRoyaltiesToolStripMenuItem1)
             Selecionar(lista.dtgPlanejamento, "licensed_id", licenciado)
             Assert.Equal(1200D, CDec(lista.dtgPlanejamento.CurrentRow.Cells("total").Value))
             lista.btnEditar.PerformClick()
@@ -334,7 +316,7 @@ Public Class RegrasTests
     Public Sub PlanejamentoRoyaltiesExportacaoListaSuaTabelaEAbreSeuEditor()
         Dim licenciado = NovoLicenciado()
         NovoPlanejamento("planejamento_royalties_exportacao", licenciado, 10D)
-        Using r As New Respostas, lista = CType(AbrirPeloMenu(Function(m) m.PlanejamentoRoyaltiesExportacaoToolStripMenuItem), frmplanejamentoRoyalties)
+        Using r As New Respostas, lista = AbrirPeloMenu(Of frmplanejamentoRoyalties)(Function(m) m.PlanejamentoRoyaltiesExportacaoToolStripMenuItem)
             Selecionar(lista.dtgPlanejamento, "licensed_id", licenciado)
             Assert.Equal(120D, CDec(lista.dtgPlanejamento.CurrentRow.Cells("total").Value))
             lista.btnEditar.PerformClick()
@@ -349,7 +331,7 @@ Public Class RegrasTests
     Public Sub PlanejamentoExportacaoListaSuaTabelaEAbreSeuEditor()
         Dim licenciado = NovoLicenciado()
         NovoPlanejamento("planejamento_exportacao", licenciado, 7D)
-        Using r As New Respostas, lista = CType(AbrirPeloMenu(Function(m) m.PlanejamentoExportacaoToolStripMenuItem), frmplanejamentoExportacao)
+        Using r As New Respostas, lista = AbrirPeloMenu(Of frmplanejamentoExportacao)(Function(m) m.PlanejamentoExportacaoToolStripMenuItem)
             Selecionar(lista.dtgPlanejamento, "licensed_id", licenciado)
             Assert.Equal(84D, CDec(lista.dtgPlanejamento.CurrentRow.Cells("total").Value))
             lista.btnEditar.PerformClick()
@@ -364,46 +346,9 @@ Public Class RegrasTests
     Public Sub PlanejamentoAbrePeloMenuComOsLicenciadosDoAno()
         Dim licenciado = NovoLicenciado()
         NovoPlanejamento("planejamento", licenciado, 1D)
-        Using r As New Respostas, lista = CType(AbrirPeloMenu(Function(m) m.PlanejamentoToolStripMenuItem1), frmPlanejamento)
+        Using r As New Respostas, lista = AbrirPeloMenu(Of frmPlanejamento)(Function(m) m.PlanejamentoToolStripMenuItem1)
             Selecionar(lista.dtgPlanejamento, "licensed_id", licenciado)
             Assert.Equal(12D, CDec(lista.dtgPlanejamento.CurrentRow.Cells("total").Value))
         End Using
-    End Sub
-End Class
-
-''' <summary>
-''' Answers, from inside the modal loop, what a screen asks while a test drives it: each message box
-''' is answered with its first button (OK / Yes) and its text kept; the next modal form of a type
-''' given to Quando gets the test's action, which closes it.
-''' </summary>
-Friend Class Respostas
-    Implements IDisposable
-    Private WithEvents relogio As New Timer With {.Interval = 50}
-    Friend ReadOnly Textos As New List(Of String)
-    Private ReadOnly acoes As New Dictionary(Of Type, Action(Of Form))
-
-    Friend Sub New()
-        relogio.Start()
-    End Sub
-
-    Friend Sub Quando(Of T As Form)(acao As Action(Of T))
-        acoes(GetType(T)) = Sub(frm) acao(CType(frm, T))
-    End Sub
-
-    Private Sub relogio_Tick(sender As Object, e As EventArgs) Handles relogio.Tick
-        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If frm.GetType.Name = "MessageBoxForm" Then
-                Textos.Add(CStr(frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)))
-                frm.Controls.OfType(Of Button).First().PerformClick()
-            ElseIf frm.Modal AndAlso acoes.ContainsKey(frm.GetType) Then
-                Dim acao = acoes(frm.GetType)
-                acoes.Remove(frm.GetType)
-                acao(frm)
-            End If
-        Next
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        relogio.Stop()
     End Sub
 End Class

@@ -12,12 +12,6 @@ Public Class ServicosTests
     ''' <summary>A company of stubs/Server/cnpj.json that no other test uses.</summary>
     Private Const CnpjConhecido As String = "45678901000175"
 
-    Private Shared ReadOnly Property Forms As SIM_Galrovio.My.MyProject.MyForms
-        Get
-            Return SIM_Galrovio.My.MyProject.Forms
-        End Get
-    End Property
-
     Private Shared ReadOnly Property StubDir As String
         Get
             Return If(Environment.GetEnvironmentVariable("STUB_DIR"), "/tmp/simgalrovio-stubs")
@@ -33,11 +27,6 @@ Public Class ServicosTests
         Return "9" & (DateTime.Now.Ticks Mod 10000000000000L).ToString("0000000000000")
     End Function
 
-    Private Shared Sub Clicar(grade As DataGridView, linha As Integer, Optional duplo As Boolean = False)
-        GetType(DataGridView).GetMethod(If(duplo, "OnCellDoubleClick", "OnCellClick"), BindingFlags.NonPublic Or BindingFlags.Instance).
-            Invoke(grade, {New DataGridViewCellEventArgs(0, linha)})
-    End Sub
-
     ''' <summary>Finds the client in Clientes > Consulta by its inscription and double-clicks its row.</summary>
     Private Shared Function AbrirCliente(inscricao As String, id As Integer) As frmDetalhaCliente
         Forms.frmMenu = Nothing
@@ -47,7 +36,7 @@ Public Class ServicosTests
         Dim lista = Forms.frmClientes
         lista.txtCnpjCpf.Text = inscricao
         lista.btnConsultar.PerformClick()
-        Clicar(lista.dtgDados, lista.dtgDados.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("cnpjCpf").Tag) = id).Index, duplo:=True)
+        Clicar(lista.dtgDados, 0, lista.dtgDados.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("cnpjCpf").Tag) = id).Index, duplo:=True)
         Return Forms.frmDetalhaCliente
     End Function
 
@@ -122,7 +111,7 @@ Public Class ServicosTests
             Assert.Contains("Anexo incluído com sucesso.", r.Textos)
             Assert.Equal({nome}, anexos.dtgAnexos.Rows.Cast(Of DataGridViewRow).Select(Function(l) CStr(l.Cells(0).Value)))
             Try
-                Clicar(anexos.dtgAnexos, 0)
+                Clicar(anexos.dtgAnexos, 0, 0)
             Catch ex As TargetInvocationException When TypeOf ex.InnerException Is ComponentModel.Win32Exception
                 ' No program here opens the downloaded file; it was written before the attempt.
             End Try
@@ -160,38 +149,4 @@ Public Class ServicosTests
         Assert.Contains("Nome Antigo", texto)
         Assert.Contains("Campinas", texto)
     End Sub
-
-    ''' <summary>
-    ''' Answers the dialogs a screen opens while a test drives it, from a timer ticking inside their
-    ''' modal loop: message boxes get OK or Yes (their text is recorded), file dialogs the next of
-    ''' the given file names.
-    ''' </summary>
-    Private Class Respostas
-        Implements IDisposable
-        Private WithEvents relogio As New Timer With {.Interval = 50}
-        Private ReadOnly arquivos As Queue(Of String)
-        Friend ReadOnly Textos As New List(Of String)
-
-        Friend Sub New(ParamArray arquivos() As String)
-            Me.arquivos = New Queue(Of String)(arquivos)
-            relogio.Start()
-        End Sub
-
-        Private Sub relogio_Tick(sender As Object, e As EventArgs) Handles relogio.Tick
-            For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                If frm.GetType.Name = "MessageBoxForm" Then
-                    Textos.Add(CStr(frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)))
-                    Dim sim = frm.Controls.OfType(Of Button).FirstOrDefault(Function(b) {"OK", "YES", "SIM"}.Contains(b.Text.Replace("&", "").ToUpper()))
-                    If sim IsNot Nothing Then sim.PerformClick() Else frm.Close()
-                ElseIf frm.GetType.Name = "DialogForm" Then
-                    frm.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = arquivos.Dequeue()
-                    frm.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
-                End If
-            Next
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            relogio.Stop()
-        End Sub
-    End Class
 End Class
