@@ -8,15 +8,6 @@ Imports SIM_Galrovio
 ''' the way the program opens them: menu items of the shown frmMenu, or their caller's default instance.
 ''' </summary>
 Public Class ClientesTests
-    Private Shared Function Unico() As String
-        Return Guid.NewGuid.ToString("N").Substring(0, 10).ToUpper
-    End Function
-
-    ''' <summary>A 14-digit inscription no other row holds (these tests don't need valid check digits).</summary>
-    Private Shared Function NovaInscricao() As String
-        Return "9" & (DateTime.Now.Ticks Mod 10000000000000L).ToString("0000000000000")
-    End Function
-
     Private Shared Sub Evento(controle As Object, tipo As Type, metodo As String, args As EventArgs)
         tipo.GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(controle, {args})
     End Sub

@@ -13,21 +13,10 @@ Public Class FinanceiroTests
         Return Guid.NewGuid.ToString("N").Substring(0, 8).ToUpper
     End Function
 
-    ''' <summary>Runs sql on a Firebird stand-in with @p0, @p1... bound to valores; returns the first column.</summary>
-    Private Shared Function Fb(conexao As FbConnection, comando As String, ParamArray valores() As Object) As Object
-        Using conn = conexao, cmd As New FbCommand(comando, conn)
-            conn.Open()
-            For i = 0 To valores.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, valores(i))
-            Next
-            Return cmd.ExecuteScalar()
-        End Using
-    End Function
-
     ''' <summary>A client of the complements ERP with the given code; returns its internal number.</summary>
     Private Shared Function NovoClienteComplementos(codigo As String) As Integer
-        Dim cliente = CInt(Fb(ConexaoDB.GetConnectionComplementos(True), "SELECT COALESCE(MAX(CLIENTE), 0) + 1 FROM CLIENTES"))
-        Fb(ConexaoDB.GetConnectionComplementos(True), "INSERT INTO CLIENTES (CLIENTE, COD_CLIENTE) VALUES (@p0, @p1)", cliente, codigo)
+        Dim cliente = CInt(SqlFb(ConexaoDB.GetConnectionComplementos(True), "SELECT COALESCE(MAX(CLIENTE), 0) + 1 FROM CLIENTES"))
+        SqlFb(ConexaoDB.GetConnectionComplementos(True), "INSERT INTO CLIENTES (CLIENTE, COD_CLIENTE) VALUES (@p0, @p1)", cliente, codigo)
         Return cliente
     End Function
 
@@ -87,9 +76,9 @@ Public Class FinanceiroTests
 
     ''' <summary>A licensee of the main database and a supplier of the franchise ERP with the same name.</summary>
     Private Shared Function NovoFornecedorFranquias(nome As String) As Integer
-        Dim fornecedor = CInt(Fb(ConexaoDB.GetConnectionFranquias(), "SELECT COALESCE(MAX(FORNECEDOR), 0) + 1 FROM FORNECEDORES"))
-        Fb(ConexaoDB.GetConnectionFranquias(), "INSERT INTO FORNECEDORES (FORNECEDOR, FANTASIA) VALUES (@p0, @p1)", fornecedor, nome)
-        Fb(ConexaoDB.GetConnectionFranquias(), "INSERT INTO PRODUTOS (FORNECEDOR) VALUES (@p0)", fornecedor)
+        Dim fornecedor = CInt(SqlFb(ConexaoDB.GetConnectionFranquias(), "SELECT COALESCE(MAX(FORNECEDOR), 0) + 1 FROM FORNECEDORES"))
+        SqlFb(ConexaoDB.GetConnectionFranquias(), "INSERT INTO FORNECEDORES (FORNECEDOR, FANTASIA) VALUES (@p0, @p1)", fornecedor, nome)
+        SqlFb(ConexaoDB.GetConnectionFranquias(), "INSERT INTO PRODUTOS (FORNECEDOR) VALUES (@p0)", fornecedor)
         Return NovoLicenciado(nome)
     End Function
 

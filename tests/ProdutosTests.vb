@@ -79,13 +79,7 @@ Public Class ProdutosTests
     End Sub
 
     Private Shared Function Fb(comando As String, ParamArray valores() As Object) As Object
-        Using conn As New FbConnection(ConfigurationManager.ConnectionStrings("MILLENIUM").ConnectionString), cmd As New FbCommand(comando, conn)
-            conn.Open()
-            For i = 0 To valores.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, valores(i))
-            Next
-            Return cmd.ExecuteScalar()
-        End Using
+        Return SqlFb(New FbConnection(ConfigurationManager.ConnectionStrings("MILLENIUM").ConnectionString), comando, valores)
     End Function
 
     Private Shared Function CodigoFb() As Integer

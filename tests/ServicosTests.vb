@@ -18,15 +18,6 @@ Public Class ServicosTests
         End Get
     End Property
 
-    Private Shared Function Unico() As String
-        Return Guid.NewGuid.ToString("N").Substring(0, 10).ToUpper
-    End Function
-
-    ''' <summary>A 14-digit inscription no other row holds and the CNPJ stand-in doesn't know.</summary>
-    Private Shared Function NovaInscricao() As String
-        Return "9" & (DateTime.Now.Ticks Mod 10000000000000L).ToString("0000000000000")
-    End Function
-
     ''' <summary>Finds the client in Clientes > Consulta by its inscription and double-clicks its row.</summary>
     Private Shared Function AbrirCliente(inscricao As String, id As Integer) As frmDetalhaCliente
         Forms.frmMenu = Nothing

@@ -1,3 +1,4 @@
+Imports FirebirdSql.Data.FirebirdClient
 Imports Npgsql
 
 ''' <summary>Rows a test inserts into the local databases and reads back, and the ways a test reaches the program's screens.</summary>
@@ -10,7 +11,21 @@ Friend Module TestDb
 
     ''' <summary>Runs sql with @p0, @p1... bound to valores; returns the first column of the first row.</summary>
     Friend Function Sql(comando As String, ParamArray valores() As Object) As Object
-        Using conn = Conectar(), cmd As New NpgsqlCommand(comando, conn)
+        Using conn = Conectar()
+            Return Escalar(conn, comando, valores)
+        End Using
+    End Function
+
+    ''' <summary>Like Sql, on the e-commerce settlement database.</summary>
+    Friend Function SqlEcom(comando As String, ParamArray valores() As Object) As Object
+        Using conn = SIM_Galrovio.ConexaoDB.GetConnectionFechamentoEcommerce("")
+            conn.Open()
+            Return Escalar(conn, comando, valores)
+        End Using
+    End Function
+
+    Private Function Escalar(conn As NpgsqlConnection, comando As String, valores() As Object) As Object
+        Using cmd As New NpgsqlCommand(comando, conn)
             For i = 0 To valores.Length - 1
                 cmd.Parameters.AddWithValue("@p" & i, If(valores(i), DBNull.Value))
             Next
@@ -18,15 +33,30 @@ Friend Module TestDb
         End Using
     End Function
 
-    ''' <summary>Like Sql, on the e-commerce settlement database.</summary>
-    Friend Function SqlEcom(comando As String, ParamArray valores() As Object) As Object
-        Using conn = SIM_Galrovio.ConexaoDB.GetConnectionFechamentoEcommerce(""), cmd As New NpgsqlCommand(comando, conn)
+    ''' <summary>Runs sql on a Firebird stand-in with @p0, @p1... bound to valores; returns the first column.</summary>
+    Friend Function SqlFb(conexao As FbConnection, comando As String, ParamArray valores() As Object) As Object
+        Using conn = conexao, cmd As New FbCommand(comando, conn)
             conn.Open()
             For i = 0 To valores.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, If(valores(i), DBNull.Value))
+                cmd.Parameters.AddWithValue("@p" & i, valores(i))
             Next
             Return cmd.ExecuteScalar()
         End Using
+    End Function
+
+    ''' <summary>Ten upper-case hex characters, for names no other row holds.</summary>
+    Friend Function Unico() As String
+        Return Guid.NewGuid.ToString("N").Substring(0, 10).ToUpper
+    End Function
+
+    ''' <summary>A 14-digit inscription no other row holds and the CNPJ stand-in doesn't know.</summary>
+    Friend Function NovaInscricao() As String
+        Return "9" & (DateTime.Now.Ticks Mod 10000000000000L).ToString("0000000000000")
+    End Function
+
+    ''' <summary>The text of a message box under Mono (its form draws it from a private field).</summary>
+    Friend Function TextoDaMensagem(caixa As Form) As String
+        Return CStr(caixa.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(caixa))
     End Function
 
     ''' <summary>A string of quantos random digits, for numbers no other row holds.</summary>
@@ -99,7 +129,7 @@ Friend Class Mensagens
     Private Sub relogio_Tick(sender As Object, e As EventArgs) Handles relogio.Tick
         For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
             If frm.GetType.Name = "MessageBoxForm" Then
-                Textos.Add(CStr(frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)))
+                Textos.Add(TextoDaMensagem(frm))
                 frm.Close()
             ElseIf FecharDialogos AndAlso frm.Modal Then
                 frm.Close()
@@ -137,7 +167,7 @@ Friend Class Respostas
     Private Sub relogio_Tick(sender As Object, e As EventArgs) Handles relogio.Tick
         For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
             If frm.GetType.Name = "MessageBoxForm" Then
-                Textos.Add(CStr(frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)))
+                Textos.Add(TextoDaMensagem(frm))
                 Dim sim = frm.Controls.OfType(Of Button).FirstOrDefault(Function(b) {"OK", "YES", "SIM"}.Contains(b.Text.Replace("&", "").ToUpper()))
                 If sim IsNot Nothing Then sim.PerformClick() Else frm.Close()
             ElseIf frm.GetType.Name = "DialogForm" AndAlso respostas.Count > 0 Then

@@ -2,6 +2,7 @@
 ' create a workbook, write cell values and styles, save it as .xlsx. The work is done by ClosedXML.
 ' Indexes are 0-based, as in Aspose.Cells; cell names ("A2") are Excel addresses.
 Imports ClosedXML.Excel
+Imports Microsoft.Office.Interop.Excel.XlValues
 
 Namespace Aspose.Cells
 
@@ -51,11 +52,8 @@ Namespace Aspose.Cells
 
         ''' <summary>Always writes the .xlsx format.</summary>
         Public Sub Save(file As String)
-            ' Through an undisposed stream: ClosedXML refuses paths not ending in .xlsx, and keeps
-            ' the stream as the source of its next save.
-            Dim ms As New IO.MemoryStream()
-            Book.SaveAs(ms)
-            IO.File.WriteAllBytes(LocalPath(file), ms.ToArray())
+            ' Through bytes: ClosedXML refuses paths not ending in .xlsx.
+            IO.File.WriteAllBytes(LocalPath(file), ToBytes(Book))
         End Sub
 
         Public Sub Save(file As String, format As SaveFormat)
@@ -65,11 +63,6 @@ Namespace Aspose.Cells
         Public Sub Dispose() Implements IDisposable.Dispose
             Book.Dispose()
         End Sub
-
-        ' Windows paths ("folder\file.xlsx") made usable where the separator is "/".
-        Private Shared Function LocalPath(path As String) As String
-            Return path.Replace("\"c, IO.Path.DirectorySeparatorChar)
-        End Function
     End Class
 
     Public Class WorksheetCollection
