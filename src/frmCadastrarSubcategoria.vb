@@ -211,6 +211,13 @@ Public Class frmCadastrarSubcategoria
     Private Sub frmCadastrarCategoria_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
     End Sub
 
+    ' Selecionar Todos ticks every licensee of the list; Limpar unticks them.
+    Private Sub btnSelecionarTodos_Click(sender As Object, e As EventArgs) Handles btnSelecionarTodos.Click, btnLimpar.Click
+        For i = 0 To chkLicenciados.Items.Count - 1
+            chkLicenciados.SetItemChecked(i, sender Is btnSelecionarTodos)
+        Next
+    End Sub
+
     Private Sub cbxCategoria_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbxCategoria.SelectedIndexChanged
         chkLicenciados.Items.Clear()
         Dim listaCategorias As New Dictionary(Of Integer, Categoria)

@@ -182,6 +182,8 @@ Public Class frmProdutosBloqueadosVitrineEstoque
         ' Valor is spliced in as a list. The GERAL entry carries "2,3", so it accepts an EAN
         ' listed in either showcase.
         strSQL = strSQL & "AND e.ean in (SELECT ean FROM produto_vitrine_estoque WHERE vitrine IN (" & DirectCast(cbxVitrine.SelectedItem, MeuItemData).Valor & "))" & vbCrLf
+        ' EANs hidden through "Ocultar este ean permanentemente" (stored in upper case) stay out.
+        strSQL += "AND NOT EXISTS (SELECT 1 FROM produtos_oculta_vitrine o WHERE o.ean=UPPER(e.ean))" & vbCrLf
         ' Stock is summed per licensee, reference, EAN, shop, description, colour, size and launch
         ' date, which gives one grid row per EAN and shop.
         strSQL += "GROUP BY l.name, referencia, e.ean, loja, p.description, cor, tamanho, data_lancamento" & vbCrLf

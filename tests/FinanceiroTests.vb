@@ -308,6 +308,11 @@ Public Class FinanceiroTests
             tela.btnConsultar.PerformClick()
             Assert.Equal({eanBloqueado}, tela.dtgDados.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("ean").Value)).ToArray)
             Assert.Equal("5", tela.dtgDados.Rows(0).Cells("estoque").Value)
+            ' Ocultar este ean permanentemente: the hidden EAN stays out of the next query.
+            tela.dtgDados.CurrentCell = tela.dtgDados.Rows(0).Cells("ean")
+            tela.dtgDados.ContextMenuStrip.Items(0).PerformClick()
+            tela.btnConsultar.PerformClick()
+            Assert.Equal(0, tela.dtgDados.RowCount)
         End Using
     End Sub
 

@@ -214,25 +214,32 @@ Public Class ProdutosTests
     Public Sub CategoriasListamESalvamUmaSubcategoriaComSeuLicenciado()
         Dim c = NovoCatalogo()
         Dim nome = Unico("SUBCATEGORIA ")
+        Dim outro = CInt(Sql("INSERT INTO licensed (name) VALUES (@p0) RETURNING id", Unico("Licenciado Produtos ")))
+        Sql("INSERT INTO entity_category (id, categories_id) VALUES (@p0, @p1)", outro, c.Categoria)
         Using r As New Respostas
             Dim lista = AbrirPeloMenu(Of frmSubcategorias)(Function(m) m.SubcategoriaToolStripMenuItem)
             Dim categoria = Linha(lista.dtgCategorias, lista.dtgCategorias.Columns("nome").Index, c.NomeCategoria)
-            Assert.Equal(c.NomeLicenciado, lista.dtgCategorias("licenciados", categoria).Value)
+            Assert.Contains(c.NomeLicenciado, CStr(lista.dtgCategorias("licenciados", categoria).Value))
             lista.dtgCategorias.CurrentCell = lista.dtgCategorias("nome", categoria)
+            Dim marcadosAposLimpar = -1
             r.Quando(Of frmCadastrarSubcategoria)(
                 Sub(frm)
                     frm.txtName.Text = nome
                     frm.chkAtivo.Checked = True
-                    frm.chkLicenciados.SetItemChecked(frm.chkLicenciados.Items.IndexOf(c.Licenciado & "-" & c.NomeLicenciado), True)
+                    frm.btnSelecionarTodos.PerformClick()
+                    frm.btnLimpar.PerformClick()
+                    marcadosAposLimpar = frm.chkLicenciados.CheckedItems.Count
+                    frm.btnSelecionarTodos.PerformClick()
                     frm.btnSalvar.PerformClick()
                 End Sub)
             lista.btnNovo.PerformClick()
             Assert.Contains("Subcategoria cadastrada com sucesso.", r.Textos)
+            Assert.Equal(0, marcadosAposLimpar)
             Dim subcategoria = Linha(lista.dtgSubcategorias, lista.dtgSubcategorias.Columns("nome").Index, nome)
-            Assert.Equal(c.NomeLicenciado, lista.dtgSubcategorias("licenciados", subcategoria).Value)
+            Assert.Contains(c.NomeLicenciado, CStr(lista.dtgSubcategorias("licenciados", subcategoria).Value))
         End Using
-        Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM subcategory s JOIN entity_subcategory e ON e.subcategories_id=s.id WHERE s.name=@p0 AND s.category_id=@p1 AND e.id=@p2",
-                                  nome, c.Categoria, c.Licenciado)))
+        Assert.Equal(2L, CLng(Sql("SELECT COUNT(*) FROM subcategory s JOIN entity_subcategory e ON e.subcategories_id=s.id WHERE s.name=@p0 AND s.category_id=@p1 AND e.id IN (@p2, @p3)",
+                                  nome, c.Categoria, c.Licenciado, outro)))
     End Sub
 
     <Fact>
@@ -242,14 +249,14 @@ Public Class ProdutosTests
         Dim referencia = Unico("REF")
         Dim eans = {Numero(13), Numero(13)}
         Dim unidade = Sql("INSERT INTO measure_unit (name) VALUES ('UN') RETURNING id")
-        Dim marca = Sql("INSERT INTO brand (name, sim_millenium_id) VALUES (@p0, 7) RETURNING id", Unico("MARCA "))
         Dim departamento = Sql("INSERT INTO department (name) VALUES (@p0) RETURNING id", Unico("DEPARTAMENTO "))
         Dim colecao = Sql("INSERT INTO collection (name) VALUES (@p0) RETURNING id", Unico("COLECAO "))
         Dim tipo = Sql("INSERT INTO type (name) VALUES (@p0) RETURNING id", Unico("TIPO "))
+        ' No brand, as frmCadastrarProduto (which has no brand field) saves a product.
         For Each tamanho In {c.Tamanho1, c.Tamanho2}
-            Sql("INSERT INTO product (licensed_id, reference, description, galroviocode, ncm, category_id, color_id, size_id, ean, measureunit_id, brand_id, department_id, collection_id, type_id, registrationdate) " &
-                "VALUES (@p0, @p1, 'CAMISETA', @p1, '6109.10.00', @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, now())",
-                c.Licenciado, referencia, c.Categoria, c.Cor, tamanho, eans(If(tamanho = c.Tamanho1, 0, 1)), unidade, marca, departamento, colecao, tipo)
+            Sql("INSERT INTO product (licensed_id, reference, description, galroviocode, ncm, category_id, color_id, size_id, ean, measureunit_id, department_id, collection_id, type_id, registrationdate) " &
+                "VALUES (@p0, @p1, 'CAMISETA', @p1, '6109.10.00', @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, now())",
+                c.Licenciado, referencia, c.Categoria, c.Cor, tamanho, eans(If(tamanho = c.Tamanho1, 0, 1)), unidade, departamento, colecao, tipo)
         Next
         Using r As New Respostas
             Dim frm = Exportacao()
@@ -356,9 +363,12 @@ Public Class ProdutosTests
             Dim cfg = Aberta(Of frmCfgFapLicenciado)()
             Assert.Equal(nome, cfg.txtNome.Text)
             cfg.txtDiasStatus1.Text = "7"
+            cfg.cbxFap1Obrigatoria.Text = "SIM"
             cfg.btnSalvar.PerformClick()
             Assert.Contains("Licenciado configurado com sucesso.", r.Textos)
-            Assert.Equal("7", lista.dtgLicenciados("tempo1", Linha(lista.dtgLicenciados, lista.dtgLicenciados.Columns("nome").Index, nome)).Value)
+            i = Linha(lista.dtgLicenciados, lista.dtgLicenciados.Columns("nome").Index, nome)
+            Assert.Equal("7", lista.dtgLicenciados("tempo1", i).Value)
+            Assert.Equal("SIM", lista.dtgLicenciados("fap1obrigatoria", i).Value)
         End Using
         Assert.Equal(7D, CDec(Sql("SELECT fap_tempo_1 FROM licensed WHERE id=@p0", lic)))
     End Sub
@@ -372,6 +382,9 @@ Public Class ProdutosTests
             frm.btnSalvar.PerformClick()
             Assert.Contains("Palavra cadastrada com sucesso.", r.Textos)
             Linha(frm.dtgDados, frm.cPalavra.Index, palavra)
+            frm.txtName.Text = palavra
+            frm.btnSalvar.PerformClick()
+            Assert.Contains("Palavra já cadastrada.", r.Textos)
         End Using
         Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM palavras_proibidas_fap WHERE palavra=@p0", palavra)))
     End Sub

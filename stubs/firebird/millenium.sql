@@ -30,7 +30,7 @@ CREATE TABLE PRODUTOS (
     CATEGORIA INTEGER,
     GRUPO INTEGER,
     TIPO INTEGER,
-    MARCA INTEGER,
+    MARCA VARCHAR(20), -- the program writes it as text (empty for a product without a brand)
     DIVISAO INTEGER,
     FORNECEDOR INTEGER,
     GRADE INTEGER,
