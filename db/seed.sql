@@ -1,7 +1,7 @@
 -- Rows sim-master needs to start (loaded after sim-master.sql). No demo data.
 -- Login: user Administrador (or admin@simgalrovio.local), password admin (senha = md5('admin') in lowercase hex, as GalrovioMod.GetMd5Hash gives).
 INSERT INTO users (id, name, email, active, senha) VALUES (1, 'Administrador', 'admin@simgalrovio.local', true, '21232f297a57a5a743894a0e4a801fc3');
-INSERT INTO profile (id, name) VALUES (1, 'Administrador');
+INSERT INTO profile (id, name) VALUES (1, 'ADMINISTRADOR'); -- the name frmConsultaComissoes, frmChamados and frmCadastrarChamado check
 INSERT INTO users_profile (users_id, profiles_id) VALUES (1, 1);
 DO $$ BEGIN PERFORM setval(pg_get_serial_sequence('users', 'id'), 1); PERFORM setval(pg_get_serial_sequence('profile', 'id'), 1); END $$;
 -- Profile 1 holds every permission the code names: each menu .Tag in frmMenu.Designer.vb and each validaPermissao("...") argument.

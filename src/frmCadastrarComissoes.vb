@@ -55,7 +55,7 @@ Public Class frmCadastrarComissoes
             Exit Sub
         End If
         Dim item = DirectCast(cbxLicenciado.SelectedItem, MeuItemData)
-        Dim linha = dtgRegras.Rows.Add(item.Descricao, 0, 0, "", "", "", True)
+        Dim linha = dtgRegras.Rows.Add(item.Descricao, 0D, 0D, "", "", "", True)
         dtgRegras.Rows(linha).Tag = 0
         dtgRegras(cLicenciado.Index, linha).Tag = item.Valor
     End Sub

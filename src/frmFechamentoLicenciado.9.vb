@@ -411,7 +411,7 @@ Partial Public Class frmFechamentoLicenciado
                 End Using
                 Dim assunto As String = " Fechamento Realizado com Data Antiga"
                 Dim msg As String = "Foi realizado um fechamento para a data de " & dataMes.ToShortDateString & " para o licencido " & txtLicenciado.Text & "."
-                enviarEmail(emailPara, assunto, msg, True)
+                enviarEmail(emailPara, msg, assunto, True)
             End Using
         End If
         ' The pending-closings list is reloaded so the month just closed drops off before this

@@ -193,6 +193,26 @@ Public Class FechamentosTests
     End Sub
 
     <Fact>
+    Public Sub ConsultaComissoesRecalculaAsComissoesParaOAdministrador()
+        Dim lic = NovoLicenciado(), sp = NovoCliente("SP")
+        Dim id = NovoFechamento(lic, 100)
+        NotaVendaFechada(id, lic, "11", sp, 1000, 100)
+        Dim comissionado = NovoComissionado(lic, 10, 0, "")
+        calculaComissoes(id, lic, Mes)
+        Sql("UPDATE comissionados_comissoes SET perc_comissao=20 WHERE comissionado_id=@p0", comissionado)
+        Using respostas As New Respostas
+            Dim frm = AbrirPeloMenu(Of frmConsultaComissoes)(Function(m) m.ConsultaComissõesToolStripMenuItem)
+            frm.cbxLicenciado.SelectedItem = frm.cbxLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) CInt(i.Valor) = lic)
+            frm.dtpInicial.Value = Mes
+            frm.dtpFinal.Value = Mes
+            frm.btnConsultar.PerformClick()
+            frm.btnRecalcularComissoes.PerformClick()
+            Assert.Contains("Concluído", respostas.Textos)
+        End Using
+        Assert.Equal(20D, Sql("SELECT valor_comissao FROM fechamento_licenciado_comissoes WHERE fechamento_id=@p0 AND comissionado_id=@p1", id, comissionado))
+    End Sub
+
+    <Fact>
     Public Sub RelatorioMostraOFechamentoGuardadoECalculaAsComissoes()
         Dim lic = NovoLicenciado(), sp = NovoCliente("SP")
         Dim id = NovoFechamento(lic, 140)
@@ -270,7 +290,10 @@ Public Class FechamentosTests
             frm.txtCpfCnpj.Text = "98765432100"
             frm.cbxLicenciado.SelectedItem = frm.cbxLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) CInt(i.Valor) = lic)
             frm.btnIncluirRegra.PerformClick()
-            frm.dtgRegras(frm.cPercComissao.Index, 0).Value = "7,5"
+            ' Typed into the new row's cell, as the user does.
+            frm.dtgRegras.CurrentCell = frm.dtgRegras(frm.cPercComissao.Index, 0)
+            frm.dtgRegras.BeginEdit(True)
+            frm.dtgRegras.EditingControl.Text = "7,5"
             frm.dtgRegras(frm.cEstados.Index, 0).Value = "sp, rj"
             frm.btnSalvar.PerformClick()
             frm.Close()

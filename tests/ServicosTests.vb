@@ -69,10 +69,12 @@ Public Class ServicosTests
         Dim nome = "Licenciado Email " & Unico()
         Dim lic = CInt(Sql("INSERT INTO licensed (name, active, sim_royalties, sim_diasdevolucao, sim_diastroca) VALUES (@p0, TRUE, 5, '30', '90') RETURNING id", nome))
         Dim antes = Sql("SELECT emails_para FROM cfg_relatorios_emails WHERE relatorio='FECHAMENTO REALIZADO'")
-        Sql("UPDATE cfg_relatorios_emails SET emails_para=@p0 WHERE relatorio='FECHAMENTO REALIZADO'", para)
+        Dim antesDataAntiga = Sql("SELECT emails_para FROM cfg_relatorios_emails WHERE relatorio='ALTERACAO LICENCIADO'")
+        Sql("UPDATE cfg_relatorios_emails SET emails_para=@p0 WHERE relatorio IN ('FECHAMENTO REALIZADO', 'ALTERACAO LICENCIADO')", para)
         Forms.frmMenu.usuarioLogadoID = 1
+        ' A month before the last one: the closing also sends the "Data Antiga" notice.
         Try
-            Using r As New Respostas, frm As New frmFechamentoLicenciado With {.idLicenciado = lic, .dataMes = firstDayOfMonth(Today.AddMonths(-1))}
+            Using r As New Respostas, frm As New frmFechamentoLicenciado With {.idLicenciado = lic, .dataMes = firstDayOfMonth(Today.AddMonths(-2))}
                 frm.txtLicenciado.Text = nome
                 frm.Show()
                 frm.btnRegistrarPrevia.PerformClick()
@@ -81,10 +83,14 @@ Public Class ServicosTests
             End Using
         Finally
             Sql("UPDATE cfg_relatorios_emails SET emails_para=@p0 WHERE relatorio='FECHAMENTO REALIZADO'", antes)
+            Sql("UPDATE cfg_relatorios_emails SET emails_para=@p0 WHERE relatorio='ALTERACAO LICENCIADO'", antesDataAntiga)
         End Try
-        Dim mensagem = Directory.GetFiles(Path.Combine(StubDir, "mail"), "*.eml").Select(AddressOf File.ReadAllText).
-            Single(Function(m) m.Contains("X-Stub-Rcpt-To: " & para & vbCrLf))
-        Assert.Contains("Subject: Fechamento Realizado: " & nome & vbCrLf, mensagem)
+        Dim mensagens = Directory.GetFiles(Path.Combine(StubDir, "mail"), "*.eml").Select(AddressOf File.ReadAllText).
+            Where(Function(m) m.Contains("X-Stub-Rcpt-To: " & para & vbCrLf)).ToList()
+        Assert.Contains(mensagens, Function(m) m.Contains("Subject: Fechamento Realizado: " & nome & vbCrLf))
+        Dim antiga = mensagens.Single(Function(m) m.Contains("Data Antiga"))
+        Assert.Matches("(?m)^Subject: +Fechamento Realizado com Data Antiga\r?$", antiga)
+        Assert.Contains("para o licencido " & nome & ".", antiga)
     End Sub
 
     <Fact>
