@@ -1,6 +1,8 @@
 Public Class frmClassificarClientesGrandeMercado
 
     Dim strSQL As String
+    ''' <summary>The client column the list shows and filters as the block; Classificação Canada EPI sets bloqueio_canada_epi, which lists the clients of every licensee.</summary>
+    Public campoBloqueio As String = "bloqueio_grande_mercado"
 
     Private Sub frmClassificarClientesGrandeMercado_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         dtgDados.AllowUserToAddRows = False
@@ -72,7 +74,7 @@ Public Class frmClassificarClientesGrandeMercado
 
         dtgDados.Rows.Clear()
 
-        strSQL = "SELECT c.id, c.inscription, c.corporatename, c.tradename, c.city, c.state, c.neighborhood, cl.name, c.bloqueio_grande_mercado," &
+        strSQL = "SELECT c.id, c.inscription, c.corporatename, c.tradename, c.city, c.state, c.neighborhood, cl.name, c." & campoBloqueio & "," &
                  " MIN(o.emissiondate) as" &
                  " emissao" & vbNewLine
         strSQL = strSQL & "FROM orders o" & vbNewLine
@@ -80,7 +82,7 @@ Public Class frmClassificarClientesGrandeMercado
         strSQL = strSQL & "ON c.inscription=o.clientinscriptiononclient" & vbNewLine
         strSQL = strSQL & "LEFT JOIN classification cl" & vbNewLine
         strSQL = strSQL & "ON c.classification_id=cl.id" & vbNewLine
-        strSQL = strSQL & "WHERE o.licensed_id IN (SELECT id FROM licensed WHERE grande_mercado='t')" & vbNewLine
+        strSQL = strSQL & "WHERE " & If(campoBloqueio = "bloqueio_grande_mercado", "o.licensed_id IN (SELECT id FROM licensed WHERE grande_mercado='t')", "TRUE") & vbNewLine
         strSQL = strSQL & "AND o.emissiondate>=" & cDateSQL(dtpInicial.Value) & vbNewLine
         strSQL = strSQL & "AND o.emissiondate<=" & cDateSQL(dtpFinal.Value) & vbNewLine
         If cbxEstado.Text <> "" Then
@@ -91,14 +93,14 @@ Public Class frmClassificarClientesGrandeMercado
         End If
 
         If cbxBloqueado.Text = "SIM" Then
-            strSQL = strSQL & "AND c.bloqueio_grande_mercado='t'" & vbNewLine
+            strSQL = strSQL & "AND c." & campoBloqueio & "='t'" & vbNewLine
         ElseIf cbxBloqueado.Text = "NÃO" Then
-            strSQL = strSQL & "AND c.bloqueio_grande_mercado='f'" & vbNewLine
+            strSQL = strSQL & "AND c." & campoBloqueio & "='f'" & vbNewLine
         ElseIf cbxBloqueado.Text = "INDEFINIDO" Then
-            strSQL = strSQL & "AND c.bloqueio_grande_mercado IS NULL" & vbNewLine
+            strSQL = strSQL & "AND c." & campoBloqueio & " IS NULL" & vbNewLine
         End If
 
-        strSQL = strSQL & "GROUP BY c.id, c.inscription, c.corporatename, c.tradename, c.city, c.state, c.neighborhood, cl.name, c.bloqueio_grande_mercado" & vbNewLine
+        strSQL = strSQL & "GROUP BY c.id, c.inscription, c.corporatename, c.tradename, c.city, c.state, c.neighborhood, cl.name, c." & campoBloqueio & vbNewLine
         strSQL = strSQL & "ORDER BY c.corporatename"
 
         Using cn = ConexaoDB.GetConnection("")
@@ -115,12 +117,12 @@ Public Class frmClassificarClientesGrandeMercado
                     dtgDados(cEstado.Index, dtgDados.RowCount - 1).Value = CType(rst, IDataRecord)("state") & ""
                     dtgDados(cBairro.Index, dtgDados.RowCount - 1).Value = CType(rst, IDataRecord)("neighborhood") & ""
                     dtgDados(cDataEmissao.Index, dtgDados.RowCount - 1).Value = CDate(CType(rst, IDataRecord)("emissao"))
-                    If IsDBNull(CType(rst, IDataRecord)("bloqueio_grande_mercado")) Then
+                    If IsDBNull(CType(rst, IDataRecord)(campoBloqueio)) Then
                         dtgDados(cBloqueio.Index, dtgDados.RowCount - 1).Value = ""
-                    ElseIf CType(rst, IDataRecord)("bloqueio_grande_mercado") = "True" Then
+                    ElseIf CType(rst, IDataRecord)(campoBloqueio) = "True" Then
                         dtgDados(cBloqueio.Index, dtgDados.RowCount - 1).Value = "SIM"
                         dtgDados(cBloqueio.Index, dtgDados.RowCount - 1).Style.ForeColor = Color.Red
-                    ElseIf CType(rst, IDataRecord)("bloqueio_grande_mercado") = "False" Then
+                    ElseIf CType(rst, IDataRecord)(campoBloqueio) = "False" Then
                         dtgDados(cBloqueio.Index, dtgDados.RowCount - 1).Value = "NÃO"
                     End If
                 End While

@@ -238,4 +238,11 @@ Public Class frmListaWorkflow
         Process.Start(url)
     End Sub
 
+    ''' <summary>Each of the three lists goes to a spreadsheet file of its own.</summary>
+    Private Sub btnExportarExcel_Click(sender As Object, e As EventArgs) Handles btnExportarExcel.Click
+        exportarExcel(dtgDadosPendentes, "Workflow Pendentes")
+        exportarExcel(dtgDadosConferidos, "Workflow Conferidos")
+        exportarExcel(dtgDadosFinalizadas, "Workflow Finalizadas")
+    End Sub
+
 End Class

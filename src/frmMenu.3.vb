@@ -44,6 +44,11 @@ Partial Public Class frmMenu
         abrirGuia(frmPainelConferencia, PainelConferenciaToolStripMenuItem.Text)
     End Sub
 
+    ''' <summary>The logged user's workflow of FAP sheets: pending, checked and finished.</summary>
+    Private Sub MasterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MasterToolStripMenuItem.Click
+        abrirGuia(frmListaWorkflow, MasterToolStripMenuItem.Text)
+    End Sub
+
     ''' <summary>Licensees with price-table items waiting for import.</summary>
     Private Sub carregaTabelasPrecoPendentes()
         Using conn As NpgsqlConnection = ConexaoDB.GetConnection("")

@@ -28,4 +28,14 @@ Partial Public Class frmMenu
     Private Sub VendasExclusivasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VendasExclusivasToolStripMenuItem.Click
         abrirGuia(frmProdutosExclusivos, VendasExclusivasToolStripMenuItem.Text)
     End Sub
+
+    ''' <summary>The export clients (classification 47, EXPORTAÇÃO in the closings), listed at once.</summary>
+    Private Sub ClientesExportaçãoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClientesExportaçãoToolStripMenuItem.Click
+        abrirGuia(New frmClientes With {.filtroPainel = "AND cliente.classification_id=47"}, ClientesExportaçãoToolStripMenuItem.Text)
+    End Sub
+
+    ''' <summary>The Grande Mercado review on the Canada EPI block, for the clients of every licensee.</summary>
+    Private Sub ClassaficarCanadaEPIToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClassaficarCanadaEPIToolStripMenuItem.Click
+        abrirGuia(New frmClassificarClientesGrandeMercado With {.campoBloqueio = "bloqueio_canada_epi"}, ClassaficarCanadaEPIToolStripMenuItem.Text)
+    End Sub
 End Class

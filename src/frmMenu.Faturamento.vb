@@ -14,4 +14,19 @@ Partial Public Class frmMenu
         abrirGuia(frmConsultaItensNota, ConsultaItensDeNotaToolStripMenuItem.Text)
     End Sub
 
+    ''' <summary>The invoice query on the bonus CFOPs (those of frmControleBonificacoes), which shows its "Bonif. Reprov." check box.</summary>
+    Private Sub ConsultaNotasAutorizadasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConsultaNotasAutorizadasToolStripMenuItem.Click
+        Dim frm As New frmConsultaNotas
+        frm.txtCFOP.Text = "5910,6910"
+        abrirGuia(frm, ConsultaNotasAutorizadasToolStripMenuItem.Text)
+    End Sub
+
+    ''' <summary>The invoices whose XML check failed, as the XML tiles of frmPainelConferencia select them, of any age.</summary>
+    Private Sub DivergenciasXMLToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DivergenciasXMLToolStripMenuItem.Click
+        Dim frm As New frmConsultaNotas
+        frm.filtroPainel = "AND date>='2017-01-01' AND date>=(SELECT data_mostra_bi FROM licensed_qvw WHERE licensed_id=inv.licensed_id) AND (inv.statuscomferece='I' OR (inv.statuscomferece='R' AND inv.conferred<>'t'))" & vbNewLine &
+            "AND inv.validated='t'" & vbNewLine &
+            "AND inv.licensed_id IN (SELECT licensed_id FROM licensed_qvw WHERE licensed_id=inv.licensed_id AND oficial='t' AND ativo='t')" & vbNewLine
+        abrirGuia(frm, DivergenciasXMLToolStripMenuItem.Text)
+    End Sub
 End Class

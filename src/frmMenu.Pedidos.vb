@@ -24,4 +24,9 @@ Partial Public Class frmMenu
     Private Sub RecuperaçãoDeClientesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RecuperaçãoDeClientesToolStripMenuItem.Click
         abrirGuia(frmRecuperacaoCliente, RecuperaçãoDeClientesToolStripMenuItem.Text)
     End Sub
+
+    ''' <summary>The order query on an instance of its own, which Ctrl+Enter (bound to the title "Consulta Pedidos") leaves alone.</summary>
+    Private Sub ConsultaPedidosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConsultaPedidosToolStripMenuItem.Click
+        abrirGuia(New frmConsultaPedidos, ConsultaPedidosToolStripMenuItem.Text)
+    End Sub
 End Class

@@ -24,4 +24,19 @@ Partial Public Class frmMenu
     Private Sub PalavrasProibidasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PalavrasProibidasToolStripMenuItem.Click
         abrirGuia(frmCadastrarPalavrasProibidasFAP, PalavrasProibidasToolStripMenuItem.Text)
     End Sub
+
+    ''' <summary>Cadastros > Exclusividade: the exclusive-product rules, as Clientes > Vendas Exclusivas.</summary>
+    Private Sub ExclusividadeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExclusividadeToolStripMenuItem.Click
+        abrirGuia(frmProdutosExclusivos, ExclusividadeToolStripMenuItem.Text)
+    End Sub
+
+    ''' <summary>Vitrine > Itens Disponíveis: the showcase items not blocked, with stock.</summary>
+    Private Sub ItensDisponíveisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ItensDisponíveisToolStripMenuItem.Click
+        abrirGuia(New frmProdutosBloqueadosVitrineEstoque With {.filtroVitrine = "AND bloqueado='f' AND estoque>0"}, ItensDisponíveisToolStripMenuItem.Text)
+    End Sub
+
+    ''' <summary>Vitrine > Vitrinados x Estoque Lojas: every showcase item with its stock in each store, blocked or not.</summary>
+    Private Sub ItensVitrinadosEstoqueEmLojasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ItensVitrinadosEstoqueEmLojasToolStripMenuItem.Click
+        abrirGuia(New frmProdutosBloqueadosVitrineEstoque With {.filtroVitrine = ""}, ItensVitrinadosEstoqueEmLojasToolStripMenuItem.Text)
+    End Sub
 End Class

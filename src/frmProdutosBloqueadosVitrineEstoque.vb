@@ -7,6 +7,8 @@ Public Class frmProdutosBloqueadosVitrineEstoque
     Dim strSQL As String
     Dim estoqueMinimo As Double
     Dim filtroForn As String = ""
+    ''' <summary>The showcase condition of the list, set by the menu item that opens it: blocked, not to be included, with stock.</summary>
+    Public filtroVitrine As String = "AND bloqueado='t' AND incluir='f' AND estoque>0"
 
     Private Sub frmProdutosBloqueadosVitrineEstoque_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         carregarLicenciados()
@@ -175,9 +177,7 @@ Public Class frmProdutosBloqueadosVitrineEstoque
 
         strSQL += "AND l.name IS NOT NULL " & vbCrLf
         strSQL += "AND l.name NOT LIKE '%INCOBRAS%'" & vbCrLf
-        strSQL += "AND bloqueado='t'" & vbCrLf
-        strSQL += "AND incluir='f'" & vbCrLf
-        strSQL += "AND estoque>0" & vbCrLf
+        strSQL += filtroVitrine & vbCrLf
         strSQL += "AND loja NOT IN ('FLN-006-INGLESES','FOR-049- QUIOSQUE FORTALEZA','PNH-028-PENHA','FLN-016-JURERE(ANA PEREIRA)','FOR-052- QUIOSQUE FORTALEZA','FOR-040- CONTAINER  FORTALEZA','ITP-051-GALROVIO  ITAPEMA')" & vbCrLf
         ' Valor is spliced in as a list. The GERAL entry carries "2,3", so it accepts an EAN
         ' listed in either showcase.

@@ -75,7 +75,7 @@ Public Class FinanceiroTests
     End Class
 
     ''' <summary>A licensee of the main database and a supplier of the franchise ERP with the same name.</summary>
-    Private Shared Function NovoFornecedorFranquias(nome As String) As Integer
+    Friend Shared Function NovoFornecedorFranquias(nome As String) As Integer
         Dim fornecedor = CInt(SqlFb(ConexaoDB.GetConnectionFranquias(), "SELECT COALESCE(MAX(FORNECEDOR), 0) + 1 FROM FORNECEDORES"))
         SqlFb(ConexaoDB.GetConnectionFranquias(), "INSERT INTO FORNECEDORES (FORNECEDOR, FANTASIA) VALUES (@p0, @p1)", fornecedor, nome)
         SqlFb(ConexaoDB.GetConnectionFranquias(), "INSERT INTO PRODUTOS (FORNECEDOR) VALUES (@p0)", fornecedor)
@@ -83,7 +83,7 @@ Public Class FinanceiroTests
     End Function
 
     ''' <summary>A product of the licensee with stock in a store's showcase 2.</summary>
-    Private Shared Sub NovoEstoqueVitrine(licenciado As Integer, ean As String, bloqueado As Boolean, estoque As Integer)
+    Friend Shared Sub NovoEstoqueVitrine(licenciado As Integer, ean As String, bloqueado As Boolean, estoque As Integer)
         Sql("INSERT INTO product (licensed_id, ean, description) VALUES (@p0, @p1, @p2)", licenciado, ean, "Produto " & ean)
         Sql("INSERT INTO produto_vitrine_estoque (ean, referencia, loja, estoque, bloqueado, incluir, vitrine, cor, tamanho) " &
             "VALUES (@p0, 'REF1', 'BNU-001-CENTRO', @p1, @p2, FALSE, 2, 'AZUL', 'M')", ean, estoque, bloqueado)

@@ -17,14 +17,14 @@ Public Class MenuTests
     End Function
 
     ''' <summary>An invoice of one item (2 × 50,00, base 100, royalties 5) of the given movement; returns its number.</summary>
-    Private Shared Function NovaNota(licenciado As Integer, data As Date, Optional movimento As String = "SAIDA", Optional referencia As String = Nothing) As String
+    Private Shared Function NovaNota(licenciado As Integer, data As Date, Optional movimento As String = "SAIDA", Optional referencia As String = Nothing, Optional cfop As String = "5102") As String
         Dim numero = Digitos(9)
         Dim tipo = Sql("INSERT INTO sim_tipo_nota (sim_tipo, sim_tipo_movimento, sim_cobra_royalties, sim_desconta_royalties) VALUES (@p0, @p1, @p2, 'DEVOLVE') RETURNING id", movimento & " " & numero, movimento, movimento = "SAIDA")
         Dim produto = Sql("INSERT INTO product (ean, reference, description) VALUES (@p0, @p1, 'Camiseta Menu') RETURNING id", "789" & Digitos(10), If(referencia, "REF-" & numero))
         Dim nota = Sql("INSERT INTO invoice (licensed_id, number, serie, date, clientinscriptiononclient, cancelled, validated, freightvalue, bonificacao_autorizada, integrationid) VALUES (@p0, @p1, '1', @p2, @p3, FALSE, FALSE, 0, FALSE, @p4) RETURNING id",
                        licenciado, numero, data, Digitos(14), licenciado & ":" & numero)
-        Sql("INSERT INTO invoice_item (invoice_id, product_id, amount, unitvalue, discount, ipi, icmss, suframavalue, sim_valor_base, sim_royalties, sim_royalties_marketing, type_id, cfopcode) VALUES (@p0, @p1, 2, 50, 0, 0, 0, 0, 100, 5, 0, @p2, '5102')",
-            nota, produto, tipo)
+        Sql("INSERT INTO invoice_item (invoice_id, product_id, amount, unitvalue, discount, ipi, icmss, suframavalue, sim_valor_base, sim_royalties, sim_royalties_marketing, type_id, cfopcode) VALUES (@p0, @p1, 2, 50, 0, 0, 0, 0, 100, 5, 0, @p2, @p3)",
+            nota, produto, tipo, cfop)
         Return numero
     End Function
 
@@ -68,17 +68,25 @@ Public Class MenuTests
         Assert.Equal(nova, Sql("SELECT classification_id FROM client WHERE inscription=@p0", cnpj))
     End Sub
 
+    ''' <summary>Grande Mercado lists the clients of its licensees' orders; Canada EPI, the same screen on its own block, those of every licensee.</summary>
     <Fact>
-    Public Sub ClassificarGrandeMercadoListaOsClientesDosPedidosDaClassificacao()
-        Dim lic = NovoLicenciado(grandeMercado:=True), classe = NovaClassificacao(), cnpj = Digitos(14)
-        Sql("INSERT INTO client (inscription, corporatename, classification_id, state, bloqueio_grande_mercado) VALUES (@p0, 'Atacado Grande', @p1, 'SP', TRUE)", cnpj, classe)
-        Sql("INSERT INTO orders (licensed_id, code, emissiondate, clientinscriptiononclient) VALUES (@p0, @p1, @p2, @p3)", lic, "GM-" & Digitos(10), Today.AddDays(-3), cnpj)
+    Public Sub ClassificarGrandeMercadoECanadaEpiListamOsClientesDosPedidosComSeuBloqueio()
+        Dim classe = NovaClassificacao(), grande = Digitos(14), canada = Digitos(14)
+        Sql("INSERT INTO client (inscription, corporatename, classification_id, state, bloqueio_grande_mercado, bloqueio_canada_epi) VALUES (@p0, 'Atacado Grande', @p2, 'SP', TRUE, NULL), (@p1, 'Loja Canada', @p2, 'SP', FALSE, TRUE)", grande, canada, classe)
+        Sql("INSERT INTO orders (licensed_id, code, emissiondate, clientinscriptiononclient) VALUES (@p0, 'GM', @p2, @p3), (@p1, 'EPI', @p2, @p4)", NovoLicenciado(grandeMercado:=True), NovoLicenciado(), Today.AddDays(-3), grande, canada)
+        Dim consultar = Function(menuItem As Func(Of frmMenu, ToolStripMenuItem))
+                            Dim tela = AbrirPeloMenu(Of frmClassificarClientesGrandeMercado)(menuItem)
+                            tela.cbxClassificacao.SelectedItem = Item(tela.cbxClassificacao, classe)
+                            tela.btnConsultar.PerformClick()
+                            Return tela
+                        End Function
         Using msgs As New Mensagens
-            Dim tela = AbrirPeloMenu(Of frmClassificarClientesGrandeMercado)(Function(m) m.ClassificarGrandeMercadoToolStripMenuItem)
-            tela.cbxClassificacao.SelectedItem = Item(tela.cbxClassificacao, classe)
-            tela.btnConsultar.PerformClick()
-            Assert.Equal({cnpj}, Coluna(tela.dtgDados, tela.cCnpj.Name))
-            Assert.Equal("SIM", tela.dtgDados(tela.cBloqueio.Index, 0).Value)
+            Dim grandeMercado = consultar(Function(m) m.ClassificarGrandeMercadoToolStripMenuItem)
+            Assert.Equal({grande}, Coluna(grandeMercado.dtgDados, grandeMercado.cCnpj.Name))
+            Assert.Equal({"SIM"}, Coluna(grandeMercado.dtgDados, grandeMercado.cBloqueio.Name))
+            Dim canadaEpi = consultar(Function(m) m.ClassaficarCanadaEPIToolStripMenuItem)
+            Assert.Equal({grande, canada}, Coluna(canadaEpi.dtgDados, canadaEpi.cCnpj.Name))
+            Assert.Equal({"", "SIM"}, Coluna(canadaEpi.dtgDados, canadaEpi.cBloqueio.Name))
             Assert.Empty(msgs.Textos)
         End Using
     End Sub
@@ -271,6 +279,94 @@ Public Class MenuTests
                 Assert.Equal(abertas > 0, menu.tbcGuias.Visible)
             Loop
             Assert.True(notas.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClientesExportacaoListaSoOsClientesDaClassificacaoExportacao()
+        Dim nome = "Cliente Exterior " & Digitos(10), exportacao = Digitos(14), nacional = Digitos(14)
+        Sql("INSERT INTO client (inscription, corporatename, classification_id, country) VALUES (@p0, @p1, 47, 'ARGENTINA'), (@p2, @p1, @p3, 'BRASIL')", exportacao, nome, nacional, NovaClassificacao())
+        Using msgs As New Mensagens
+            Dim tela = AbrirPeloMenu(Of frmClientes)(Function(m) m.ClientesExportaçãoToolStripMenuItem)
+            Dim cnpjs = Coluna(tela.dtgDados, "cnpjCpf")
+            Assert.Contains(FormatarCnpjCpf(exportacao), cnpjs)
+            Assert.DoesNotContain(FormatarCnpjCpf(nacional), cnpjs)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExclusividadeEConsultaPedidosAntigaListamARegraEOPedido()
+        Dim lic = NovoLicenciado(), descricao = "Regra Menu " & Digitos(10), codigo = "ANT-" & Digitos(10)
+        Sql("INSERT INTO produto_exclusivo_regra (licensed_id, descricao, estado) VALUES (@p0, @p1, 'SC')", lic, descricao)
+        Sql("INSERT INTO orders (licensed_id, code, emissiondate) VALUES (@p0, @p1, @p2)", lic, codigo, Today)
+        Using msgs As New Mensagens
+            Dim exclusivos = AbrirPeloMenu(Of frmProdutosExclusivos)(Function(m) m.ExclusividadeToolStripMenuItem)
+            Assert.Contains(descricao, Coluna(exclusivos.dtgRegras, "descricao"))
+            Dim pedidos = AbrirPeloMenu(Of frmConsultaPedidos)(Function(m) m.ConsultaPedidosToolStripMenuItem)
+            Assert.Equal("Consulta Pedidos Antiga", Forms.frmMenu.tbcGuias.SelectedTab.Text)
+            pedidos.txtPedido.Text = codigo
+            pedidos.btnConsultar.PerformClick()
+            Assert.Equal({codigo}, Coluna(pedidos.dtgDados, "pedido"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ItensDisponiveisEVitrinadosXEstoqueLojasListamOsItensDaVitrine()
+        Dim nome = "Licenciada Disponivel " & Digitos(10), livre = "784" & Digitos(10), bloqueado = "783" & Digitos(10), semEstoque = "782" & Digitos(10)
+        Dim lic = FinanceiroTests.NovoFornecedorFranquias(nome)
+        FinanceiroTests.NovoEstoqueVitrine(lic, livre, False, 8)
+        FinanceiroTests.NovoEstoqueVitrine(lic, bloqueado, True, 5)
+        FinanceiroTests.NovoEstoqueVitrine(lic, semEstoque, False, 0)
+        Using msgs As New Mensagens
+            Dim disponiveis = AbrirPeloMenu(Of frmProdutosBloqueadosVitrineEstoque)(Function(m) m.ItensDisponíveisToolStripMenuItem)
+            disponiveis.cbxLicenciado.SelectedItem = nome
+            disponiveis.btnConsultar.PerformClick()
+            Assert.Equal({livre}, Coluna(disponiveis.dtgDados, "ean"))
+            Dim vitrinados = AbrirPeloMenu(Of frmProdutosBloqueadosVitrineEstoque)(Function(m) m.ItensVitrinadosEstoqueEmLojasToolStripMenuItem)
+            vitrinados.cbxLicenciado.SelectedItem = nome
+            vitrinados.btnConsultar.PerformClick()
+            Assert.Equal({livre, bloqueado, semEstoque}, Coluna(vitrinados.dtgDados, "ean"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ConsultaNotasBonificadasEDivergenciasXmlListamSuasNotas()
+        Dim lic = NovoLicenciado()
+        Dim bonificada = NovaNota(lic, Today.AddDays(-2), cfop:="5910"), venda = NovaNota(lic, Today.AddDays(-2))
+        Dim xmlInvalido = NovaNota(lic, Today.AddDays(-40)), xmlAprovado = NovaNota(lic, Today.AddDays(-40))
+        Sql("UPDATE invoice SET validated=TRUE, statuscomferece=CASE number WHEN @p1 THEN 'I' ELSE 'A' END WHERE licensed_id=@p0", lic, xmlInvalido)
+        Using msgs As New Mensagens
+            Dim bonificadas = AbrirPeloMenu(Of frmConsultaNotas)(Function(m) m.ConsultaNotasAutorizadasToolStripMenuItem)
+            Assert.True(bonificadas.chkBonificacao.Visible)
+            bonificadas.cbxLicenciado.SelectedItem = Item(bonificadas.cbxLicenciado, lic)
+            bonificadas.btnConsultar.PerformClick()
+            Assert.Equal({bonificada}, Coluna(bonificadas.dtgDados, "numero"))
+            Dim divergencias = AbrirPeloMenu(Of frmConsultaNotas)(Function(m) m.DivergenciasXMLToolStripMenuItem)
+            Dim numeros = Coluna(divergencias.dtgDados, "numero")
+            Assert.Contains(xmlInvalido, numeros)
+            Assert.DoesNotContain(xmlAprovado, numeros)
+            Assert.DoesNotContain(venda, numeros)
+            Assert.Empty(msgs.Textos)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MasterListaOWorkflowDoUsuarioEExportaAsListas()
+        Dim chave = CInt(Digitos(8)), outra = CInt(Digitos(8))
+        Sql("WITH w AS (INSERT INTO workflow (program, record_id, startdate, status) VALUES ('FAP01', @p0, @p2, 1), ('FAP01', @p1, @p2, 1) RETURNING id, record_id) " &
+            "INSERT INTO workflow_activity (workflow_id, users_id) SELECT id, CASE WHEN record_id=@p0 THEN 1 ELSE 0 END FROM w", chave, outra, Today)
+        Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "Workflow Pendentes.xlsx")
+        IO.File.Delete(arquivo)
+        Using msgs As New Mensagens
+            Dim tela = AbrirPeloMenu(Of frmListaWorkflow)(Function(m) m.MasterToolStripMenuItem)
+            tela.btnConsultar.PerformClick()
+            Dim chaves = Coluna(tela.dtgDadosPendentes, "chave")
+            Assert.Contains(CStr(chave), chaves)
+            Assert.DoesNotContain(CStr(outra), chaves)
+            tela.btnExportarExcel.PerformClick()
+        End Using
+        Using livro As New ClosedXML.Excel.XLWorkbook(arquivo)
+            Assert.Contains(CStr(chave), livro.Worksheet(1).Column(4).CellsUsed().Select(Function(c) c.GetString()))
         End Using
     End Sub
 End Class
