@@ -201,6 +201,15 @@ Partial Public Class frmFechamentoRelatorio
         End Using
     End Sub
 
+    ''' <summary>Issues the royalties or the marketing note of this closing; the royalties number is the closing's nota fiscal.</summary>
+    Private Sub btnEmitirNota_Click(sender As Object, e As EventArgs) Handles btnEmitirNota.Click, btnEmitirNotaMkt.Click
+        Dim tipo As String = If(sender Is btnEmitirNota, "Royalties", "Marketing")
+        Dim numero As String = emitirNota(tipo, idFechamento)
+        If numero = "" Then Exit Sub
+        If tipo = "Royalties" Then txtNotaFiscal.Text = numero
+        MsgBox("Nota de " & tipo & " emitida: " & numero, MsgBoxStyle.Information)
+    End Sub
+
     ''' <summary>A command with @lic, @mes and @fech set to this report's licensee, month and closing.</summary>
     Private Function comando(conn As NpgsqlConnection, sql As String) As NpgsqlCommand
         Dim cmd As New NpgsqlCommand(sql, conn)

@@ -1,4 +1,4 @@
-''' <summary>frmMenu's handlers for the Fechamento Licenciados items and the Licenças items around the closings: each opens its screen's default instance as a tab titled with the item's text.</summary>
+''' <summary>frmMenu's handlers for the Fechamento Licenciados items and the Licenças items around the closings: each opens its screen's default instance (the Emitir Notas items: a new frmEmitirNotas of the item's kind) as a tab titled with the item's text.</summary>
 Partial Public Class frmMenu
 
     Private Sub PendentesToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles PendentesToolStripMenuItem1.Click
@@ -35,6 +35,10 @@ Partial Public Class frmMenu
 
     Private Sub TaxaDeAdesãoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TaxaDeAdesãoToolStripMenuItem.Click
         abrirGuia(frmTaxaDeAdesao, TaxaDeAdesãoToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub EmitirNotasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EmitirNotasRoyaltiesToolStripMenuItem.Click, EmitirNotasMarketingToolStripMenuItem.Click, EmitirNotasPiratariaToolStripMenuItem.Click
+        abrirGuia(New frmEmitirNotas(If(sender Is EmitirNotasMarketingToolStripMenuItem, "Marketing", If(sender Is EmitirNotasPiratariaToolStripMenuItem, "Pirataria", "Royalties"))), sender.Text)
     End Sub
 
 End Class

@@ -28,4 +28,8 @@ Partial Public Class frmMenu
     Private Sub CadastrrarRelaçãoDocaXMarketplaceToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CadastrrarRelaçãoDocaXMarketplaceToolStripMenuItem.Click
         abrirGuia(frmCadastrarMarketplaceLoja, CadastrrarRelaçãoDocaXMarketplaceToolStripMenuItem.Text)
     End Sub
+
+    Private Sub EmitirNotaEcommerceToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EmitirNotaEcommerceToolStripMenuItem.Click
+        abrirGuia(New frmEmitirNotas("E-commerce"), EmitirNotaEcommerceToolStripMenuItem.Text)
+    End Sub
 End Class

@@ -1,12 +1,14 @@
 ' Stand-in servers for the outside services SIM Galrovio calls, all on 127.0.0.1 in one process:
-' the SIM Master integration SOAP service, the CNPJ lookup API, the Millennium product API, an SMTP
-' sink and an FTP server. The ports are the ones src/App.config names. Run `mono StubServer.exe`;
-' it serves until killed. What the stand-ins receive is kept under STUB_DIR (default
-' /tmp/simgalrovio-stubs); each part's place there can be moved with its own variable below.
+' the SIM Master integration SOAP service, the CNPJ lookup API, the Millennium product API, the
+' closings' note server, an SMTP sink and an FTP server. The ports are the ones src/App.config
+' names. Run `mono StubServer.exe`; it serves until killed. What the stand-ins receive is kept
+' under STUB_DIR (default /tmp/simgalrovio-stubs); each part's place there can be moved with its
+' own variable below.
 Module Program
     Public Const SimMasterPort As Integer = 18081
     Public Const CnpjApiPort As Integer = 18082
     Public Const MillenniumPort As Integer = 18083
+    Public Const NotasPort As Integer = 18084
     Public Const SmtpPort As Integer = 18025
     Public Const FtpPort As Integer = 18021
 
@@ -18,6 +20,7 @@ Module Program
         SimMasterService.Start(SimMasterPort, Setting("STUB_SIMMASTER_LOG", Path.Combine(dir, "simmaster.log")))
         CnpjApi.Start(CnpjApiPort, Setting("STUB_CNPJ_FILE", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cnpj.json")))
         MillenniumApi.Start(MillenniumPort, Setting("STUB_MILLENNIUM_DIR", Path.Combine(dir, "millennium")))
+        NotasApi.Start(NotasPort, Setting("STUB_NOTAS_DIR", Path.Combine(dir, "notas")))
         SmtpSink.Start(SmtpPort, Setting("STUB_MAIL_DIR", Path.Combine(dir, "mail")), Setting("STUB_SMTP_PFX", Path.Combine(dir, "tls", "smtp.pfx")))
         FtpServer.Start(FtpPort, Setting("STUB_FTP_ROOT", Path.Combine(dir, "ftp")),
                         Setting("STUB_FTP_USER", "galrovio"), Setting("STUB_FTP_PASS", "galrovio"))

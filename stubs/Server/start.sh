@@ -1,23 +1,24 @@
 #!/usr/bin/env bash
 # Starts the stand-in servers (StubServer.exe: SIM Master SOAP 18081, CNPJ API 18082, Millennium
-# API 18083, SMTP sink 18025, FTP 18021, all on 127.0.0.1) in the background. Builds the program
-# first when it is missing or older than its sources, waits until every port answers and writes
-# the pid to $STUB_DIR/stubserver.pid (stop it with: kill "$(cat "$STUB_DIR/stubserver.pid")").
-# Does nothing when the pid in that file is still running.
+# API 18083, note server 18084, SMTP sink 18025, FTP 18021, all on 127.0.0.1) in the background.
+# Builds the program first when it is missing or older than its sources, waits until every port
+# answers and writes the pid to $STUB_DIR/stubserver.pid (stop it with:
+# kill "$(cat "$STUB_DIR/stubserver.pid")"). Does nothing when the pid in that file is still running.
 # The SMTP sink's STARTTLS certificate (self-signed, for 127.0.0.1 and localhost) is made in
 # $STUB_DIR/tls when missing and added to the machine's CA store and Mono's (needs root; otherwise
 # to the user's Mono store), so SmtpClient with EnableSsl = True accepts it.
 #   STUB_DIR    where the stand-ins keep what they receive (default /tmp/simgalrovio-stubs):
-#               simmaster.log, mail/*.eml, millennium/*.json, ftp/ (the FTP root); the program's
-#               output goes to stubserver.out. STUB_SIMMASTER_LOG, STUB_MAIL_DIR, STUB_MILLENNIUM_DIR,
-#               STUB_FTP_ROOT and STUB_SMTP_PFX (default $STUB_DIR/tls/smtp.pfx) move single parts.
+#               simmaster.log, mail/*.eml, millennium/*.json, notas/<number>.json, ftp/ (the FTP
+#               root); the program's output goes to stubserver.out. STUB_SIMMASTER_LOG, STUB_MAIL_DIR,
+#               STUB_MILLENNIUM_DIR, STUB_NOTAS_DIR, STUB_FTP_ROOT and STUB_SMTP_PFX (default
+#               $STUB_DIR/tls/smtp.pfx) move single parts.
 set -euo pipefail
 
 DIR="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)"
 export STUB_DIR="${STUB_DIR:-/tmp/simgalrovio-stubs}"
 PIDFILE="$STUB_DIR/stubserver.pid"
 EXE="$DIR/bin/Release/net48/StubServer.exe"
-PORTS="18081 18082 18083 18025 18021"
+PORTS="18081 18082 18083 18084 18025 18021"
 
 mkdir -p "$STUB_DIR"
 if [ -f "$PIDFILE" ] && kill -0 "$(cat "$PIDFILE")" 2>/dev/null; then
