@@ -16,7 +16,7 @@ Public Class EmitirNotasTests
         Forms.frmMenu.usuarioLogadoID = 1
     End Sub
 
-    ''' <summary>The newest service product of tipo: codigo, its cost centre codigo&amp;1 and account plan codigo&amp;2, descricao "tipo codigo".</summary>
+    ''' <summary>The newest service product of tipo: codigo, with the cost centre codigo + "1", the account plan codigo + "2" and the description "tipo codigo".</summary>
     Private Shared Function NovoProduto(tipo As String) As String
         Dim codigo = "7" & Digitos(5)
         Sql("INSERT INTO licensed_product_fina (codigo, descricao, centro_custo, plano_contas, tipo) VALUES (@p0, @p1, @p0 || '1', @p0 || '2', @p2)", codigo, tipo & " " & codigo, tipo)
