@@ -55,8 +55,18 @@ Module ConexaoDB
         End Using
     End Sub
 
-    Public Sub executaSqlNonQueryConexao(conexao As NpgsqlConnection, sql As String)
+    ''' <summary>Like executaSqlNonQuery, on the e-commerce settlement database.</summary>
+    Public Sub executaSqlNonQueryFechamentoEcommerce(sql As String, ParamArray parametros() As NpgsqlParameter)
+        Using conexao = GetConnectionFechamentoEcommerce("")
+            conexao.Open()
+            executaSqlNonQueryConexao(conexao, sql, parametros)
+        End Using
+    End Sub
+
+    ''' <summary>parametros bind the command's @names.</summary>
+    Public Sub executaSqlNonQueryConexao(conexao As NpgsqlConnection, sql As String, ParamArray parametros() As NpgsqlParameter)
         Using cmd As New NpgsqlCommand(sql, conexao)
+            cmd.Parameters.AddRange(parametros)
             cmd.ExecuteNonQuery()
         End Using
     End Sub

@@ -81,12 +81,14 @@ Module GalrovioMod
     End Sub
     ''' <summary>
     ''' The caller owns the returned reader and must close it before running another command on the
-    ''' same connection. CommandTimeout is in seconds (1000 s, about 16.7 min).
+    ''' same connection. CommandTimeout is in seconds (1000 s, about 16.7 min). parametros bind the
+    ''' command's @names.
     ''' </summary>
-    Public Function getReader(ByRef conexao As NpgsqlConnection, comando As String) As NpgsqlDataReader
+    Public Function getReader(ByRef conexao As NpgsqlConnection, comando As String, ParamArray parametros() As NpgsqlParameter) As NpgsqlDataReader
         Dim cmd As New NpgsqlCommand
         cmd.Connection = conexao
         cmd.CommandText = comando
+        cmd.Parameters.AddRange(parametros)
         cmd.CommandTimeout = 1000
         Return cmd.ExecuteReader
     End Function

@@ -27,7 +27,7 @@ Public Class frmAnexosRegraTipoNota
         strSQL = "SELECT sim_sequencia, sim_extensao FROM sim_regra_royalties_tipo_nota_anexo WHERE sim_regra_id=" & regraID & " AND sim_anexo IS NOT NULL"
 
         Using cn As NpgsqlConnection = ConexaoDB.GetConnection("")
-
+            cn.Open()
             Using rs As IDataReader = getReader(cn, strSQL)
                 Do While rs.Read
                     dtgAnexos.Rows.Add()
@@ -122,6 +122,7 @@ Public Class frmAnexosRegraTipoNota
         strSQL = "SELECT MAX(sim_sequencia) FROM sim_regra_royalties_tipo_nota_anexo WHERE sim_regra_id=" & regraID
         Dim sequencia As Integer = 0
         Using cn As NpgsqlConnection = ConexaoDB.GetConnection("")
+            cn.Open()
             Using rs As IDataReader = getReader(cn, strSQL)
                 Do While rs.Read
                     sequencia = mCInt(rs(0))

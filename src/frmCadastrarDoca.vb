@@ -74,4 +74,12 @@ Public Class frmCadastrarDoca
         carregarCadastrados()
     End Sub
 
+    Private Sub dtgDados_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dtgDados.CellClick
+        ' The × column removes the doca by its cnpj, the key the save writes.
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = cRemover.Index AndAlso MsgBox("Deseja excluir esta doca?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            executaSqlNonQueryFechamentoEcommerce("DELETE FROM lojas WHERE cnpj=@cnpj", New NpgsqlParameter("cnpj", dtgDados(cCnpj.Index, e.RowIndex).Value))
+            MsgBox("Excluído com sucesso.", MsgBoxStyle.Information)
+            carregarCadastrados()
+        End If
+    End Sub
 End Class

@@ -74,4 +74,13 @@ Public Class frmCadastrarMarketplace
         MsgBox("Salvo com sucesso.", MsgBoxStyle.Information)
         carregarCadastrados()
     End Sub
+
+    Private Sub dtgDados_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dtgDados.CellClick
+        ' The × column removes the marketplace by its code, the key the save writes.
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex = cRemover.Index AndAlso MsgBox("Deseja excluir este marketplace?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            ConexaoDB.executaSqlNonQueryFechamentoEcommerce("DELETE FROM marketplace WHERE cod=@cod", New Npgsql.NpgsqlParameter("cod", dtgDados(cCod.Index, e.RowIndex).Value))
+            MsgBox("Excluído com sucesso.", MsgBoxStyle.Information)
+            carregarCadastrados()
+        End If
+    End Sub
 End Class

@@ -138,7 +138,13 @@ WHERE fk_marketplace=" & DirectCast(cbxMarketplace.SelectedItem, MeuItemData).Va
         End If
         Using Banco As NpgsqlConnection = ConexaoDB.GetConnectionFechamentoEcommerce("")
             Banco.Open()
-            Dim strErro As String = GalrovioMod.SalvarSql(Banco, campos, valores, tabela, False)
+            ' A pair already stored is updated, so each pair stays one row.
+            Dim existe As Boolean
+            Using reader As IDataReader = getReader(Banco, "SELECT 1 FROM lojas_marketplace WHERE fk_lojas=@loja AND fk_marketplace=@mkt",
+                                                    New NpgsqlParameter("loja", CInt(campos("fk_lojas"))), New NpgsqlParameter("mkt", CInt(campos("fk_marketplace"))))
+                existe = reader.Read()
+            End Using
+            Dim strErro As String = GalrovioMod.SalvarSql(Banco, campos, valores, tabela, existe)
             If strErro <> "" Then
                 MsgBox("Erro ao salvar." & vbCrLf & strErro, MsgBoxStyle.Critical)
                 ' Leaving here still disposes the connection, and the grid is not refreshed.
@@ -168,8 +174,9 @@ WHERE fk_marketplace=" & DirectCast(cbxMarketplace.SelectedItem, MeuItemData).Va
         If e.RowIndex >= 0 Then
             If e.ColumnIndex = cRemover.Index Then
                 If MsgBox("Deseja excluir esta relação?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                    ' Deletes by the store/marketplace pair read from the hidden columns.
-                    ConexaoDB.executaSqlNonQuery("DELETE FROM lojas_marketplace WHERE fk_marketplace=" & dtgDados(cIDMkt.Index, e.RowIndex).Value & " AND fk_lojas=" & dtgDados(cIDLojas.Index, e.RowIndex).Value)
+                    ' Deletes by the store/marketplace pair read from the hidden columns, on the
+                    ' e-commerce database that holds the relations.
+                    ConexaoDB.executaSqlNonQueryFechamentoEcommerce("DELETE FROM lojas_marketplace WHERE fk_marketplace=" & dtgDados(cIDMkt.Index, e.RowIndex).Value & " AND fk_lojas=" & dtgDados(cIDLojas.Index, e.RowIndex).Value)
                     MsgBox("Excluído com sucesso.", MsgBoxStyle.Information)
                     cbxLoja_Leave(sender, e)
                     cbxMarketplace_Leave(sender, e)

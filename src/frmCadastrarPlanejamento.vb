@@ -315,8 +315,8 @@ Public Class frmCadastrarPlanejamento
                 strSQL = "SELECT plan.id, plan.licensed_id, plan.ano, plan.valor , plan.mes, lic.name FROM planejamento plan " & vbNewLine
                 strSQL &= "inner join licensed lic " & vbNewLine
                 strSQL &= "on plan.licensed_id = lic.id " & vbNewLine
-                ' The licensee id is read as the combo text before the first "-".
-                strSQL &= "where plan.licensed_id =" & mCInt(Split(cbxLicenciado.Text, "-")(0)) & vbNewLine
+                ' The licensee id is the one cbxLicenciado_Leave took from the combo, which the save writes.
+                strSQL &= "where plan.licensed_id =" & planejamentoID & vbNewLine
                 strSQL &= "and plan.ano='" & CInt(cbxAno.Text) & "'" & vbNewLine
                 Dim reader As IDataReader
                 reader = getReader(conn, strSQL)

@@ -378,8 +378,8 @@ Public Class frmCadastrarPlanejamentoRoyalties
                 strSQL = "SELECT plan.id, plan.licensed_id, plan.ano, plan.valor , plan.mes, lic.name FROM planejamento_royalties plan " & vbCrLf
                 strSQL = strSQL & "inner join licensed lic " & vbCrLf
                 strSQL = strSQL & "on plan.licensed_id = lic.id " & vbCrLf
-                ' The licensee id is read from the combo text before the first "-".
-                strSQL = strSQL & "where plan.licensed_id =" & mCInt(Split(cbxLicenciado.Text, "-")(0)) & vbCrLf
+                ' The licensee id is the one cbxLicenciado_Leave took from the combo, which the save writes.
+                strSQL = strSQL & "where plan.licensed_id =" & planejamentoID & vbCrLf
 
                 strSQL = strSQL & "and plan.ano='" & cbxAno.Text & "'" & vbCrLf
 

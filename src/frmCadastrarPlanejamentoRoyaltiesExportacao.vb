@@ -294,7 +294,7 @@ Public Class frmCadastrarPlanejamentoRoyaltiesExportacao
 
         Me.Close()
 
-        frmplanejamentoRoyalties.carregarPlanejamento()
+        frmplanejamentoRoyaltiesExportacao.carregarPlanejamento()
 
         carregaTotal()
 

@@ -13,7 +13,7 @@ Public Class frmConsultaFechamentosEcomRealizados
     End Sub
 
     Sub carregaFechamentos()
-
+        dtgDados.Rows.Clear()
         strSQL = "SELECT f.data_inicial,f.id,l.id as id_loja, l.cnpj, l.descricao, f.valor_final_repasse
 					FROM fechamento f 
 					LEFT JOIN lojas l 
@@ -96,6 +96,8 @@ Public Class frmConsultaFechamentosEcomRealizados
         frmFechamentoEcomRealizado.id_fechamento = CInt(dtgDados.Item(cNome.Index, e.RowIndex).Tag)
         frmFechamentoEcomRealizado.id_loja = CInt(dtgDados.Item(cCnpj.Index, e.RowIndex).Tag)
         frmFechamentoEcomRealizado.data = CDate(dtgDados.Item(cAnoMes.Index, e.RowIndex).Tag)
+        frmFechamentoEcomRealizado.txtLicenciado.Text = dtgDados.Item(cNome.Index, e.RowIndex).Value
+        frmFechamentoEcomRealizado.txtAnoMes.Text = Format(frmFechamentoEcomRealizado.data, "MM/yyyy")
 
 
         frmFechamentoEcomRealizado.Show()

@@ -44,8 +44,9 @@ Public Class frmFechamentoEcomRealizado
     End Sub
     Public Sub carregaPedidos()
         dtgVendas.Rows.Clear()
+        ' Manual orders are not in pedidos: an order joins by its id and its code.
         strSQL = "select
-	p.cod_pedido,
+	fp.cod_pedido,
 	fp.id_pedido,
 	fp.data,
 	fp.cpf,
@@ -67,9 +68,9 @@ Public Class frmFechamentoEcomRealizado
 	fp.tipo_calculo
 from fechamento_pedido fp
 left Join pedidos p
-on p.id=fp.id_pedido
+on p.id=fp.id_pedido and p.cod_pedido=fp.cod_pedido
 left Join marketplace m 
-on p.id=fp.id_pedido
+on fp.cod_pedido like m.cod ||'%'
 where fp.id_fechamento=" & id_fechamento
 
         Using Conn As NpgsqlConnection = ConexaoDB.GetConnectionFechamentoEcommerce("")
@@ -90,7 +91,8 @@ where fp.id_fechamento=" & id_fechamento
                     dtgVendas.Item(vFrete.Index, dtgVendas.RowCount - 1).Value = mCDec(Dr("valor_frete"))
                     dtgVendas.Item(vDesconto.Index, dtgVendas.RowCount - 1).Value = mCDec(Dr("valor_desconto"))
                     dtgVendas.Item(vIpi.Index, dtgVendas.RowCount - 1).Value = mCDec(Dr("valor_ipi"))
-                    dtgVendas.Item(vTipoPgto.Index, dtgVendas.RowCount - 1).Value = Dr("tipo_movimento") & ""
+                    dtgVendas.Item(vTipoPgto.Index, dtgVendas.RowCount - 1).Value = Dr("tipo_pagamento") & ""
+                    dtgVendas.Item(vTipoMovimento.Index, dtgVendas.RowCount - 1).Value = Dr("tipo_movimento") & ""
                     dtgVendas.Item(vNota.Index, dtgVendas.RowCount - 1).Value = Dr("nota") & ""
                     dtgVendas.Item(vFaturado.Index, dtgVendas.RowCount - 1).Value = mCDec(Dr("valor_faturado"))
                     dtgVendas.Item(vRepasseFrete.Index, dtgVendas.RowCount - 1).Value = Dr("frete_retem") & ""

@@ -209,10 +209,10 @@ lmv.valor_percentual"
                     dtgVendas.Item(vComissaoAdicional.Index, dtgVendas.RowCount - 1).Value = adicional
 
                     ' Example: 200 - 10 - 20 - 5.90 - 2.10 = 162. Freight is added only when the
-                    ' text equals "REPASSA" exactly, giving 182.
+                    ' relation passes it on ("repassa", in any case), giving 182.
                     repasse = faturado - desconto - comissao - desconto_fixo - adicional
 
-                    If dreader("retem_repassa") & "" = "REPASSA" Then
+                    If UCase(dreader("retem_repassa") & "") = "REPASSA" Then
                         repasse += frete
                         totalFreteRepasse += frete
                     End If
@@ -257,8 +257,6 @@ lmv.valor_percentual"
     2 as id_tipo
 from
 				pedidos_manuais p
-	left join item_pedido ip 
-	on ip.id_pedido =p.id
 	left join lojas l 
 	on	l.id = p.id_loja
     left join marketplace m 
@@ -313,7 +311,7 @@ where
 
                     repasse = faturado - desconto - comissao - desconto_fixo
 
-                    If dreader("retem_repassa") & "" = "REPASSA" Then
+                    If UCase(dreader("retem_repassa") & "") = "REPASSA" Then
                         repasse += frete
                         totalFreteRepasse += frete
                     End If

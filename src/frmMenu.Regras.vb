@@ -34,7 +34,6 @@ Partial Public Class frmMenu
     End Sub
 
     Private Sub PlanejamentoRoyaltiesToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles PlanejamentoRoyaltiesToolStripMenuItem1.Click
-        frmplanejamentoRoyalties.exportacao = False
         abrirGuia(frmplanejamentoRoyalties, PlanejamentoRoyaltiesToolStripMenuItem1.Text)
     End Sub
 
@@ -43,7 +42,6 @@ Partial Public Class frmMenu
     End Sub
 
     Private Sub PlanejamentoRoyaltiesExportacaoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PlanejamentoRoyaltiesExportacaoToolStripMenuItem.Click
-        frmplanejamentoRoyalties.exportacao = True
-        abrirGuia(frmplanejamentoRoyalties, PlanejamentoRoyaltiesExportacaoToolStripMenuItem.Text)
+        abrirGuia(frmplanejamentoRoyaltiesExportacao, PlanejamentoRoyaltiesExportacaoToolStripMenuItem.Text)
     End Sub
 End Class

@@ -20,9 +20,10 @@ Public Class frmRoyaltiesClienteObservacao
             SQL += "FROM sim_wf_regra_clientes wf_regra" & vbCrLf
             SQL += "INNER JOIN users usuario" & vbCrLf
             SQL += "ON wf_regra.user_id = usuario.id" & vbCrLf
+            SQL += "WHERE wf_regra.regra_id = @regra" & vbCrLf
             SQL += "ORDER BY wf_regra.data desc" & vbCrLf
 
-            Dim reader As IDataReader = getReader(ConnDestino, SQL)
+            Dim reader As IDataReader = getReader(ConnDestino, SQL, New NpgsqlParameter("regra", regraID))
             While reader.Read()
                 dtgObservacao.Rows.Add()
                 dtgObservacao("data", dtgObservacao.RowCount - 1).Value = reader("data")

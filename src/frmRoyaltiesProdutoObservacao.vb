@@ -25,9 +25,10 @@ Public Class frmRoyaltiesProdutoObservacao
             sql += "FROM sim_wf_regra_produtos wf_regra" & vbCrLf
             sql += "INNER JOIN users usuario" & vbCrLf
             sql += "ON wf_regra.user_id = usuario.id" & vbCrLf
+            sql += "WHERE wf_regra.regra_id = @regra" & vbCrLf
             sql += "ORDER BY wf_regra.data desc" & vbCrLf
 
-            Dim reader As IDataReader = getReader(conn, sql)
+            Dim reader As IDataReader = getReader(conn, sql, New NpgsqlParameter("regra", regraID))
 
             While reader.Read
                 dtgObservacao.Rows.Add()

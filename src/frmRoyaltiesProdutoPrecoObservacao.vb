@@ -27,9 +27,10 @@ Public Class frmRoyaltiesProdutoPrecoObservacao
             sql &= "FROM sim_wf_regra_produtos_preco wf_regra" & vbCrLf
             sql &= "INNER JOIN users usuario" & vbCrLf
             sql &= "ON wf_regra.user_id = usuario.id" & vbCrLf
+            sql &= "WHERE wf_regra.regra_id = @regra" & vbCrLf
             sql &= "ORDER BY wf_regra.data desc" & vbCrLf
 
-            Reader = getReader(Conn, sql)
+            Reader = getReader(Conn, sql, New NpgsqlParameter("regra", regraID))
             While Reader.Read()
                 dtgObservacao.Rows.Add()
                 dtgObservacao.Item("data", dtgObservacao.RowCount - 1).Value = Reader("data")

@@ -18,10 +18,11 @@ Public Class frmRoyaltiesTipoNotaObservacao
         strSQL &= "FROM sim_wf_regra_tipo_nota wf_regra" & vbNewLine
         strSQL &= "INNER JOIN users usuario" & vbNewLine
         strSQL &= "ON wf_regra.user_id = usuario.id" & vbNewLine
+        strSQL &= "WHERE wf_regra.regra_id = @regra" & vbNewLine
         strSQL &= "ORDER BY wf_regra.data desc" & vbNewLine
         Using conn As NpgsqlConnection = ConexaoDB.GetConnection("")
             conn.Open()
-            Using dr As IDataReader = getReader(conn, strSQL)
+            Using dr As IDataReader = getReader(conn, strSQL, New NpgsqlParameter("regra", regraID))
                 While dr.Read
                     dtgObservacao.Rows.Add()
                     dtgObservacao("data", dtgObservacao.RowCount - 1).Value = dr("data")

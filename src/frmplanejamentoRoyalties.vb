@@ -7,22 +7,12 @@ Imports Npgsql
 ''' frmplanejamentoExportacao is this list on planejamento_exportacao.
 ''' </summary>
 Public Class frmplanejamentoRoyalties
-    Private _exportacao As Boolean
-
-    ''' <summary>Both menu items open the default instance, so switching reloads a list already shown.</summary>
-    Public Property exportacao As Boolean
-        Get
-            Return _exportacao
-        End Get
-        Set(value As Boolean)
-            _exportacao = value
-            If IsHandleCreated Then carregarPlanejamento()
-        End Set
-    End Property
+    ''' <summary>Set by frmplanejamentoRoyaltiesExportacao, the form of the other menu item.</summary>
+    Public exportacao As Boolean
 
     Protected Overridable ReadOnly Property tabela As String
         Get
-            Return If(_exportacao, "planejamento_royalties_exportacao", "planejamento_royalties")
+            Return If(exportacao, "planejamento_royalties_exportacao", "planejamento_royalties")
         End Get
     End Property
 

@@ -5,8 +5,8 @@ Imports SIM_Galrovio
 ''' <summary>
 ''' Financeiro and Administração screens opened from the menu: the franchise commission, representation,
 ''' financial-complement and closing-product lists with their editors, the e-commerce closing (pending
-''' closing, adjustment, manual order, confirmation), and Bloqueados com Estoque, which reads the
-''' franchise ERP. The complements and franchise ERPs are the Firebird stand-ins of stubs/firebird.
+''' closing, adjustment, manual order, confirmation, realized detail), and Bloqueados com Estoque, which
+''' reads the franchise ERP. The complements and franchise ERPs are the Firebird stand-ins of stubs/firebird.
 ''' </summary>
 Public Class FinanceiroTests
     Private Shared Function Unico() As String
@@ -218,10 +218,17 @@ Public Class FinanceiroTests
         Dim prefixo = "T" & Unico()
         Dim loja = CInt(SqlEcom("INSERT INTO lojas (ativo, cnpj, descricao, data_fechamento) VALUES ('t', @p0, @p1, 10) RETURNING id", cnpj, "Doca " & cnpj))
         Dim marketplace = CInt(SqlEcom("INSERT INTO marketplace (ativo, cod, descricao) VALUES ('t', @p0, @p1) RETURNING id_mkt", prefixo, "Marketplace " & prefixo))
-        SqlEcom("INSERT INTO lojas_marketplace (ativo, fk_lojas, fk_marketplace, percentual, base_comissao, retem_repassa) VALUES (TRUE, @p0, @p1, 10, 'produtos', 'REPASSA')", loja, marketplace)
+        ' "repassa" as the relation screen stores it.
+        SqlEcom("INSERT INTO lojas_marketplace (ativo, fk_lojas, fk_marketplace, percentual, base_comissao, retem_repassa) VALUES (TRUE, @p0, @p1, 10, 'produtos', 'repassa')", loja, marketplace)
         Dim pedido = CInt(SqlEcom("INSERT INTO pedidos (cnpj_loja, cod_pedido, cpf, cliente, data_emissao_nf, desconto, frete, id_tipo, nota) " &
                                   "VALUES (@p0, @p1, '12345678901', 'Cliente Ecom', @p2, 0, 20, 2, '1001') RETURNING id", cnpj, prefixo & "001", mes.AddDays(9)))
         SqlEcom("INSERT INTO item_pedido (id_pedido, preco, qty) VALUES (@p0, 100, 2)", pedido)
+        ' The manual order will take the id of an order of another doca with two items, as when the two tables' counters meet.
+        Dim outraCnpj = "8" & Unico() & "00001", outra = CInt(SqlEcom("INSERT INTO lojas (ativo, cnpj, descricao) VALUES ('t', @p0, 'Outra doca') RETURNING id", outraCnpj))
+        Dim mesmoId = CInt(SqlEcom("SELECT GREATEST(nextval('pedidos_id_seq'), nextval('pedidos_manuais_id_seq'))"))
+        SqlEcom("SELECT setval('pedidos_id_seq', @p0), setval('pedidos_manuais_id_seq', @p0 - 1)", mesmoId)
+        SqlEcom("INSERT INTO pedidos (id, cnpj_loja, cod_pedido, data_emissao_nf) VALUES (@p0, @p1, 'OUTRA-001', @p2)", mesmoId, outraCnpj, mes)
+        SqlEcom("INSERT INTO item_pedido (id_pedido, preco, qty) VALUES (@p0, 50, 1), (@p0, 50, 1)", mesmoId)
 
         Using msgs As New Mensagens
             Menu.FechamentosPendentesToolStripMenuItem.PerformClick()
@@ -261,6 +268,15 @@ Public Class FinanceiroTests
             realizados.cbxDoca.SelectedItem = realizados.cbxDoca.Items.Cast(Of MeuItemData).Single(Function(i) i.Valor = CStr(loja))
             realizados.btnConsultar.PerformClick()
             Assert.Equal(305D, Linha(realizados.dtgDados, "cCnpj", cnpj).Cells("cValorFinalRepasse").Value)
+            DuploClique(realizados.dtgDados, Linha(realizados.dtgDados, "cCnpj", cnpj).Index)
+            Using detalhe = Forms.frmFechamentoEcomRealizado
+                Assert.Equal({prefixo & "001", prefixo & "M01"}, Coluna(detalhe.dtgVendas, "vPedido"))
+                Assert.Equal({"Venda", "Venda"}, Coluna(detalhe.dtgVendas, "vTipoMovimento"))
+                Assert.Equal({"Doca " & cnpj, "03/2024"}, {detalhe.txtLicenciado.Text, detalhe.txtAnoMes.Text})
+            End Using
+            realizados.cbxDoca.SelectedItem = realizados.cbxDoca.Items.Cast(Of MeuItemData).Single(Function(i) i.Valor = CStr(outra))
+            realizados.btnConsultar.PerformClick()
+            Assert.Equal(0, realizados.dtgDados.RowCount)
         End Using
         Forms.frmAjusteFinanceiroEcommerce = Nothing
         Forms.frmCadastrarPedidoManualEcommerce = Nothing

@@ -143,7 +143,7 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub CadastrarDocaGravaADocaAtivaEAListaMarcada()
+    Public Sub CadastrarDocaGravaADocaAtivaListaMarcadaERemovePeloX()
         Dim cnpj = Digitos(14), descricao = "Doca Menu " & Digitos(10)
         Using r As New Respostas
             Dim tela = AbrirPeloMenu(Of frmCadastrarDoca)(Function(m) m.CadastrarDocaToolStripMenuItem)
@@ -155,12 +155,15 @@ Public Class MenuTests
             Dim linha = tela.dtgDados.Rows.Cast(Of DataGridViewRow).Single(Function(l) CStr(l.Cells(tela.cCnpj.Index).Value) = cnpj)
             Assert.Equal(descricao, linha.Cells(tela.cDescricao.Index).Value)
             Assert.Equal(True, linha.Cells(tela.cAtivo.Index).Value)
+            Assert.Equal("t", SqlEcom("SELECT ativo FROM lojas WHERE cnpj=@p0", cnpj))
+            Clicar(tela.dtgDados, tela.cRemover.Index, linha.Index)
+            Assert.DoesNotContain(cnpj, Coluna(tela.dtgDados, tela.cCnpj.Name))
         End Using
-        Assert.Equal("t", SqlEcom("SELECT ativo FROM lojas WHERE cnpj=@p0", cnpj))
+        Assert.Equal(0L, SqlEcom("SELECT COUNT(*) FROM lojas WHERE cnpj=@p0", cnpj))
     End Sub
 
     <Fact>
-    Public Sub CadastrarMarketplaceGravaOMarketplaceAtivoEOListaMarcado()
+    Public Sub CadastrarMarketplaceGravaOMarketplaceAtivoListaMarcadoERemovePeloX()
         Dim codigo = "MK" & Digitos(10), descricao = "Marketplace Menu " & Digitos(10)
         Using r As New Respostas
             Dim tela = AbrirPeloMenu(Of frmCadastrarMarketplace)(Function(m) m.CadastrarMarketplaceToolStripMenuItem)
@@ -172,12 +175,15 @@ Public Class MenuTests
             Dim linha = tela.dtgDados.Rows.Cast(Of DataGridViewRow).Single(Function(l) CStr(l.Cells(tela.cCod.Index).Value) = codigo)
             Assert.Equal(descricao, linha.Cells(tela.cDescricao.Index).Value)
             Assert.Equal(True, linha.Cells(tela.cAtivo.Index).Value)
+            Assert.Equal("t", SqlEcom("SELECT ativo FROM marketplace WHERE cod=@p0", codigo))
+            Clicar(tela.dtgDados, tela.cRemover.Index, linha.Index)
+            Assert.DoesNotContain(codigo, Coluna(tela.dtgDados, tela.cCod.Name))
         End Using
-        Assert.Equal("t", SqlEcom("SELECT ativo FROM marketplace WHERE cod=@p0", codigo))
+        Assert.Equal(0L, SqlEcom("SELECT COUNT(*) FROM marketplace WHERE cod=@p0", codigo))
     End Sub
 
     <Fact>
-    Public Sub RelacaoDocaXMarketplaceGravaAComissaoEAListaNaDoca()
+    Public Sub RelacaoDocaXMarketplaceGravaAComissaoUmaVezListaNaDocaERemovePeloX()
         Dim loja = CInt(SqlEcom("INSERT INTO lojas (ativo, cnpj, descricao) VALUES ('t', @p0, @p1) RETURNING id", Digitos(14), "Doca Relacao " & Digitos(10)))
         Dim descricao = "Marketplace Relacao " & Digitos(10)
         Dim marketplace = CInt(SqlEcom("INSERT INTO marketplace (ativo, cod, descricao) VALUES ('t', @p0, @p1) RETURNING id_mkt", "R" & Digitos(10), descricao))
@@ -185,16 +191,21 @@ Public Class MenuTests
             Dim tela = AbrirPeloMenu(Of frmCadastrarMarketplaceLoja)(Function(m) m.CadastrrarRelaçãoDocaXMarketplaceToolStripMenuItem)
             tela.cbxLoja.SelectedItem = Item(tela.cbxLoja, loja)
             tela.cbxMarketplace.SelectedItem = Item(tela.cbxMarketplace, marketplace)
-            tela.txtPercentual.Text = "12,5"
+            tela.txtPercentual.Text = "10"
             tela.cbxRetemRepassa.SelectedItem = "repassa"
             tela.cbxBaseComissao.SelectedItem = "produtos"
             tela.chkAtivo.Checked = True
             tela.btnSalvar.PerformClick()
+            tela.txtPercentual.Text = "12,5"
+            tela.btnSalvar.PerformClick()
             Assert.Contains("Salvo com sucesso.", r.Textos)
             Assert.Equal({descricao}, Coluna(tela.dtgDados, tela.cDescricao.Name))
             Assert.Equal(12.5D, tela.dtgDados(tela.cPercentual.Index, 0).Value)
+            Assert.Equal("repassa|produtos|true", SqlEcom("SELECT retem_repassa || '|' || base_comissao || '|' || ativo FROM lojas_marketplace WHERE fk_lojas=@p0 AND fk_marketplace=@p1", loja, marketplace))
+            Clicar(tela.dtgDados, tela.cRemover.Index, 0)
+            Assert.Equal(0, tela.dtgDados.RowCount)
         End Using
-        Assert.Equal("repassa|produtos|true", SqlEcom("SELECT retem_repassa || '|' || base_comissao || '|' || ativo FROM lojas_marketplace WHERE fk_lojas=@p0 AND fk_marketplace=@p1", loja, marketplace))
+        Assert.Equal(0L, SqlEcom("SELECT COUNT(*) FROM lojas_marketplace WHERE fk_lojas=@p0", loja))
     End Sub
 
     <Fact>

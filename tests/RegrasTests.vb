@@ -3,7 +3,8 @@ Imports SIM_Galrovio
 
 ''' <summary>
 ''' Regras de Royalties, Regras de Marketing and Planejamentos: the rule lists, the client rule
-''' editors, the product rule lists and the planning lists, each opened through its frmMenu item.
+''' editors, the product rule lists, the rules' observations and attachments, and the planning lists
+''' with their editors, each opened through its frmMenu item.
 ''' </summary>
 Public Class RegrasTests
     Private Shared Function Aberta(Of T As Form)() As T
@@ -22,6 +23,16 @@ Public Class RegrasTests
     Private Shared Sub Escolher(cbx As ComboBox, inicio As String)
         cbx.SelectedItem = cbx.Items.Cast(Of Object).First(Function(i) i.ToString.StartsWith(inicio))
     End Sub
+
+    ''' <summary>A control of the screen by its name, for code that serves screens of several types.</summary>
+    Private Shared Function Controle(Of T As Control)(tela As Form, nome As String) As T
+        Return CType(tela.Controls.Find(nome, True).Single(), T)
+    End Function
+
+    ''' <summary>A rule of tabela; some rule screens number their rules themselves, so the id is above the highest and the counter's next.</summary>
+    Private Shared Function NovaRegra(tabela As String) As Integer
+        Return CInt(Sql("INSERT INTO " & tabela & " (id, sim_licensed_id) SELECT GREATEST(MAX(id) + 1, nextval(pg_get_serial_sequence(@p1, 'id'))), @p0 FROM " & tabela & " RETURNING id", NovoLicenciado(), tabela))
+    End Function
 
     Private Shared Function Unico(prefixo As String) As String
         Return prefixo & " " & Guid.NewGuid.ToString("N").Substring(0, 10)
@@ -287,6 +298,48 @@ Public Class RegrasTests
         End Using
     End Sub
 
+    ''' <summary>A rule of tabela with one observation in observacoes, and one of no rule; the list of the item opens the rule's observations.</summary>
+    Private Shared Sub SoAsObservacoesDaRegra(Of TLista As Form, TObservacao As Form)(item As Func(Of frmMenu, ToolStripMenuItem), tabela As String, observacoes As String)
+        Dim id = NovaRegra(tabela)
+        Dim texto = Unico("Observação")
+        Sql("INSERT INTO " & observacoes & " (regra_id, user_id, data, texto) VALUES (@p0, 1, now(), @p1), (0, 1, now(), 'De nenhuma regra')", id, texto)
+        Using r As New Respostas, lista = AbrirPeloMenu(Of TLista)(item)
+            Selecionar(Controle(Of DataGridView)(lista, "dtgRegras"), "id", id)
+            Controle(Of Button)(lista, "btnObservacoes").PerformClick()
+            Using obs = Aberta(Of TObservacao)()
+                Assert.Equal({texto}, Coluna(Controle(Of DataGridView)(obs, "dtgObservacao"), "observacao"))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ObservacoesDeCadaRegraSaoSoAsDela()
+        SoAsObservacoesDaRegra(Of frmRoyaltiesClienteTemp, frmRoyaltiesClienteObservacao)(Function(m) m.ClienteToolStripMenuItem, "sim_regra_royalties_cliente_temp", "sim_wf_regra_clientes")
+        SoAsObservacoesDaRegra(Of frmRoyaltiesProduto, frmRoyaltiesProdutoObservacao)(Function(m) m.ProdutoToolStripMenuItem, "sim_regra_royalties_produto", "sim_wf_regra_produtos")
+        SoAsObservacoesDaRegra(Of frmRoyaltiesProduto, frmRoyaltiesProdutoClienteObservacao)(Function(m) m.ProdutoXClienteToolStripMenuItem, "sim_regra_royalties_pxc", "sim_wf_regra_pxc")
+        SoAsObservacoesDaRegra(Of frmRoyaltiesProduto, frmRoyaltiesProdutoPrecoObservacao)(Function(m) m.ProdutoXPreçoToolStripMenuItem, "sim_regra_royalties_produto", "sim_wf_regra_produtos_preco")
+        SoAsObservacoesDaRegra(Of frmRoyaltiesTipoNota, frmRoyaltiesTipoNotaObservacao)(Function(m) m.TipoNotaToolStripMenuItem, "sim_regra_royalties_tipo_nota", "sim_wf_regra_tipo_nota")
+    End Sub
+
+    <Fact>
+    Public Sub TipoNotaGuardaOAnexoDaRegraEOListaAoReabrir()
+        Dim id = NovaRegra("sim_regra_royalties_tipo_nota")
+        Dim pdf = Text.Encoding.ASCII.GetBytes("%PDF-1.4 " & Unico("regra"))
+        Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), Unico("regra") & ".pdf")
+        IO.File.WriteAllBytes(arquivo, pdf)
+        Using r As New Respostas(arquivo), lista = AbrirPeloMenu(Of frmRoyaltiesTipoNota)(Function(m) m.TipoNotaToolStripMenuItem)
+            Selecionar(lista.dtgRegras, "id", id)
+            lista.btnAnexos.PerformClick()
+            Aberta(Of frmAnexosRegraTipoNota)().btnAdicionar.PerformClick()
+            Aberta(Of frmAnexosRegraTipoNota)().Close()
+            lista.btnAnexos.PerformClick()
+            Using anexos = Aberta(Of frmAnexosRegraTipoNota)()
+                Assert.Equal({"pdf"}, Coluna(anexos.dtgAnexos, "extensao"))
+            End Using
+        End Using
+        Assert.Equal(pdf, Sql("SELECT sim_anexo FROM sim_regra_royalties_tipo_nota_anexo WHERE sim_regra_id = @p0", id))
+    End Sub
+
     Private Shared Sub NovoPlanejamento(tabela As String, licenciado As Integer, valor As Decimal)
         For mes = 1 To 12
             Sql("INSERT INTO " & tabela & " (licensed_id, ano, mes, seqmes, valor) VALUES (@p0, @p1, @p2, @p3, @p4)", licenciado, Today.Year, getNomeMes(mes).Substring(0, 3).ToLower, mes, valor)
@@ -349,6 +402,43 @@ Public Class RegrasTests
         Using r As New Respostas, lista = AbrirPeloMenu(Of frmPlanejamento)(Function(m) m.PlanejamentoToolStripMenuItem1)
             Selecionar(lista.dtgPlanejamento, "licensed_id", licenciado)
             Assert.Equal(12D, CDec(lista.dtgPlanejamento.CurrentRow.Cells("total").Value))
+        End Using
+    End Sub
+
+    ''' <summary>Novo on the list, the licensee and year of a plan that exists (the year loads its months) and Salvar.</summary>
+    Private Shared Sub PlanejamentoRepetidoERecusado(Of TLista As Form)(item As Func(Of frmMenu, ToolStripMenuItem), tabela As String, editor As Func(Of Form))
+        Dim licenciado = NovoLicenciado()
+        NovoPlanejamento(tabela, licenciado, 5D)
+        Using r As New Respostas, lista = AbrirPeloMenu(Of TLista)(item)
+            Controle(Of Button)(lista, "btnNovo").PerformClick()
+            Using frm = editor()
+                Dim cbxLicenciado = Controle(Of ComboBox)(frm, "cbxLicenciado")
+                cbxLicenciado.SelectedItem = cbxLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) CInt(i.Valor) = licenciado)
+                Evento(cbxLicenciado, "OnLeave", EventArgs.Empty)
+                Controle(Of ComboBox)(frm, "cbxAno").SelectedItem = Today.Year
+                Controle(Of Button)(frm, "btnSalvar").PerformClick()
+            End Using
+            Assert.Equal(2, r.Textos.Count)
+            Assert.StartsWith("Ja existe Planejamento para este Licenciado", r.Textos(1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PlanejamentoERoyaltiesJaCadastradosSaoRecusadosComUmaMensagem()
+        PlanejamentoRepetidoERecusado(Of frmPlanejamento)(Function(m) m.PlanejamentoToolStripMenuItem1, "planejamento", Function() Forms.frmCadastrarPlanejamento)
+        PlanejamentoRepetidoERecusado(Of frmplanejamentoRoyalties)(Function(m) m.PlanejamentoRoyaltiesToolStripMenuItem1, "planejamento_royalties", Function() Forms.frmCadastrarPlanejamentoRoyalties)
+    End Sub
+
+    <Fact>
+    Public Sub PlanejamentoRoyaltiesEExportacaoAbertosJuntosGuardamCadaUmSuaTela()
+        Using r As New Respostas, royalties = AbrirPeloMenu(Of frmplanejamentoRoyalties)(Function(m) m.PlanejamentoRoyaltiesToolStripMenuItem1)
+            Dim guia = royalties.Parent
+            Menu.PlanejamentoRoyaltiesExportacaoToolStripMenuItem.PerformClick()
+            Using exportacao = CType(Menu.tbcGuias.SelectedTab.Controls(0), frmplanejamentoRoyalties)
+                Assert.Same(royalties, Assert.Single(guia.Controls.Cast(Of Control)))
+                Assert.False(royalties.exportacao)
+                Assert.True(exportacao.exportacao)
+            End Using
         End Using
     End Sub
 End Class
