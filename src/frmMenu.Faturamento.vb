@@ -14,4 +14,29 @@ Partial Public Class frmMenu
         abrirGuia(frmConsultaItensNota, ConsultaItensDeNotaToolStripMenuItem.Text)
     End Sub
 
+    ''' <summary>The open invoices (not in a closing) of the licensee and period; Recalcular runs recalcularoyalties on their items.</summary>
+    Private Sub RecalcularRoyaltiesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RecalcularRoyaltiesToolStripMenuItem.Click
+        Const abertas = " WHERE inv.fechamento_id IS NULL AND (@licenciado=0 OR inv.licensed_id=@licenciado) AND inv.date BETWEEN @inicio AND @fim"
+        abrirGuia(New frmConsultaTabela("SELECT l.name AS ""Licenciado"", inv.number AS ""Nota"", inv.serie AS ""Série"", inv.date AS ""Data"", inv.clientinscriptiononclient AS ""Cliente""," &
+                                        " COUNT(it.id) AS ""Itens"", SUM(it.sim_valor_base) AS ""Base"", SUM(it.sim_royalties) AS ""Royalties"", SUM(it.sim_royalties_marketing) AS ""Royalties Mkt""" &
+                                        " FROM invoice inv LEFT JOIN licensed l ON l.id=inv.licensed_id LEFT JOIN invoice_item it ON it.invoice_id=inv.id" & abertas &
+                                        " GROUP BY inv.id, l.name ORDER BY inv.date, inv.number",
+                                        textoAcao:="Recalcular",
+                                        sqlAcao:="SELECT recalcularoyalties(it.id) FROM invoice inv JOIN invoice_item it ON it.invoice_id=inv.id" & abertas), RecalcularRoyaltiesToolStripMenuItem.Text)
+    End Sub
+
+    ''' <summary>The XML keys not imported yet; the licensee is the emitter, the CNPJ in digits 7-20 of the key.</summary>
+    Private Sub XMLsPendentesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles XMLsPendentesToolStripMenuItem.Click
+        abrirGuia(New frmConsultaTabela("SELECT x.chave AS ""Chave"", substr(x.chave, 3, 4) AS ""AAMM"", substr(x.chave, 7, 14) AS ""CNPJ Emitente"", l.name AS ""Licenciado""" &
+                                        " FROM chaves_xml_grendene x LEFT JOIN licensed l ON l.cnpj=substr(x.chave, 7, 14)" &
+                                        " WHERE x.importado IS NOT TRUE AND (@licenciado=0 OR l.id=@licenciado) ORDER BY l.name, x.chave"), XMLsPendentesToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub ReferênciaToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ReferênciaToolStripMenuItem1.Click
+        abrirGuia(New frmAnalisePrecoMinimo("Referência"), ReferênciaToolStripMenuItem1.Text)
+    End Sub
+
+    Private Sub ClienteToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ClienteToolStripMenuItem1.Click
+        abrirGuia(New frmAnalisePrecoMinimo("Cliente"), ClienteToolStripMenuItem1.Text)
+    End Sub
 End Class

@@ -24,4 +24,11 @@ Partial Public Class frmMenu
     Private Sub PalavrasProibidasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PalavrasProibidasToolStripMenuItem.Click
         abrirGuia(frmCadastrarPalavrasProibidasFAP, PalavrasProibidasToolStripMenuItem.Text)
     End Sub
+
+    ''' <summary>The validated products registered in the last 30 days (the approval date is not stored).</summary>
+    Private Sub SKUsAprovadosUltimos30DiasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SKUsAprovadosUltimos30DiasToolStripMenuItem.Click
+        abrirGuia(New frmConsultaTabela("SELECT p.ean AS ""EAN"", p.reference AS ""Referência"", p.description AS ""Descrição"", l.name AS ""Licenciado"", p.registrationdate AS ""Cadastro""" &
+                                        " FROM product p LEFT JOIN licensed l ON l.id=p.licensed_id WHERE p.validated AND p.registrationdate>=current_date-30" &
+                                        " AND (@licenciado=0 OR p.licensed_id=@licenciado) ORDER BY p.registrationdate DESC, p.ean"), SKUsAprovadosUltimos30DiasToolStripMenuItem.Text)
+    End Sub
 End Class
