@@ -137,7 +137,7 @@ Public Class frmAcompanhaMinimosGarantidos
             End Using
 
             'Meses
-            strSQL = "SELECT faturamento_anual, royalties_anual, percentual_faturamento, percentual_royalties, mes" & vbCrLf
+            strSQL = "SELECT faturamento_anual, royalties_anual, mm.percentual_faturamento, mm.percentual_royalties, mm.mes" & vbCrLf
             strSQL &= "FROM licensed_minimo_garantido m" & vbCrLf
             strSQL &= "LEFT JOIN licensed_minimo_garantido_mes mm" & vbCrLf
             strSQL &= "ON mm.licensed_id=m.licensed_id" & vbCrLf

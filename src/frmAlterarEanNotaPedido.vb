@@ -171,8 +171,7 @@ Public Class frmAlterarEanNotaPedido
         Dim StrEanCliente As String = ""
         Dim StrLicencedClientExpirationDate As String = ""
 
-        ' Declared As Object, so revalidateOrder and revalidateOrderAsync are bound late, at run
-        ' time.
+        ' Declared As Object, so the revalidate calls are bound late, at run time.
         Dim obj As Object = New SimMasterIntegration.IntegrationClient
 
         'atualizando order/item'
@@ -277,9 +276,9 @@ Public Class frmAlterarEanNotaPedido
                         StrEanCliente = dtgNotas.Item(cnCliente.Index, lin).Tag
                         StrLicencedClientExpirationDate = dtgNotas.Item(cnData.Index, lin).Tag
                         If sender.name = btnSalvarAsync.Name Then
-                            obj.revalidateOrderAsync(Split(StrLicencedClientExpirationDate, ":")(0), StrLicencedClientExpirationDate)
+                            obj.revalidateInvoiceAsync(Split(StrLicencedClientExpirationDate, ":")(0), StrLicencedClientExpirationDate)
                         Else
-                            obj.revalidateOrder(Split(StrLicencedClientExpirationDate, ":")(0), StrLicencedClientExpirationDate)
+                            obj.revalidateInvoice(Split(StrLicencedClientExpirationDate, ":")(0), StrLicencedClientExpirationDate)
                         End If
 
                     Catch ex As Exception

@@ -61,7 +61,7 @@ Partial Public Class frmConsultaNotas
             strSQL &= "ON cli.inscription=inv.clientinscriptiononclient" & vbCrLf
 
             strSQL &= "LEFT JOIN sim_cfop cfop" & vbCrLf
-            strSQL &= "ON CAST( cfop.sim_codigo AS text ) = item.cfopcode " & vbCrLf
+            strSQL &= "ON CAST( cfop.sim_codigo AS text ) = item.cfopcode AND cfop.licensed_id=inv.licensed_id " & vbCrLf
 
             strSQL &= "LEFT JOIN sim_tipo_nota tip" & vbCrLf
             strSQL &= "ON tip.id= item.type_id" & vbCrLf

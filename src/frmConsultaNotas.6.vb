@@ -229,6 +229,12 @@ Partial Public Class frmConsultaNotas
             End If
 
         End If
+        ' A bonus invoice still waiting for authorization (the bonus control's filter) opens ready to authorize.
+        Using conn As NpgsqlConnection = GetConnection(""), cmd As New NpgsqlCommand("SELECT COUNT(*) FROM invoice inv INNER JOIN licensed lic ON lic.id=inv.licensed_id WHERE inv.id=@id AND " & frmControleBonificacoes.filtroBonificacaoPendente, conn)
+            conn.Open()
+            cmd.Parameters.AddWithValue("@id", frmDetalhaItensNota.idInvoice)
+            frmDetalhaItensNota.autorizaBrinde = CLng(cmd.ExecuteScalar()) > 0
+        End Using
 
         ' The row index lets the detail form address this grid row later. It stays correct only
         ' while no rows above it are removed.

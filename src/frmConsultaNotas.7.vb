@@ -324,7 +324,7 @@ Partial Public Class frmConsultaNotas
 
     ''' <summary>
     ''' Shared by both revalidation buttons, and the sender's name picks the async call. It runs for
-    ''' every grid row, not only checked ones.
+    ''' the checked grid rows.
     ''' </summary>
     Private Sub btnReavaliar_Click(sender As Object, e As EventArgs) Handles btnReavaliar.Click, btnRevalidarAsync.Click
         Dim resultadoConfirmacao As DialogResult = MessageBox.Show("Confirma a reavaliação da(s) nota(s) inválida(s) selecionada(s)?", "Confirmar Reavaliação", MessageBoxButtons.YesNo)
@@ -332,6 +332,7 @@ Partial Public Class frmConsultaNotas
             Dim error1 = False
             Dim sbErrorInvoice As New Text.StringBuilder
             For Each row As DataGridViewRow In dtgDados.Rows
+                If Not row.Cells("chkDeletarNotaInvalida").Value = True Then Continue For
                 Dim inscriptiononclient = row.Cells("clientinscriptiononclient").Value
                 Dim id = dtgDados("numero", row.Index).Tag
                 Dim ws As New SimMasterIntegration.IntegrationClient()

@@ -207,8 +207,9 @@ Public Class frmDetalhaItensNota
             strSQL += " LEFT JOIN product pro" & vbCrLf
             strSQL += " ON item.producteanonclient=pro.ean" & vbCrLf
             strSQL += " LEFT JOIN sim_cfop cfop" & vbCrLf
-            ' The item holds the CFOP as text, so the code from sim_cfop is cast before comparing.
-            strSQL += " ON CAST( cfop.sim_codigo AS text ) = item.cfopcode " & vbCrLf
+            ' The item holds the CFOP as text, so the code from sim_cfop is cast before comparing;
+            ' each licensee maps its own CFOPs.
+            strSQL += " ON CAST( cfop.sim_codigo AS text ) = item.cfopcode AND cfop.licensed_id=inv.licensed_id " & vbCrLf
             strSQL += " LEFT JOIN sim_tipo_nota tipo" & vbCrLf
             strSQL += " ON tipo.id= item.type_id" & vbCrLf
             ' Filters by licensee, invoice id and number; serie is added only when it is not
@@ -533,7 +534,7 @@ Public Class frmDetalhaItensNota
         strSQL += "LEFT JOIN client cli" & vbCrLf
         strSQL += "ON cli.inscription=inv.clientinscriptiononclient" & vbCrLf
         strSQL += "LEFT JOIN sim_cfop cfop" & vbCrLf
-        strSQL += "ON CAST( cfop.sim_codigo AS text ) = item.cfopcode " & vbCrLf
+        strSQL += "ON CAST( cfop.sim_codigo AS text ) = item.cfopcode AND cfop.licensed_id=inv.licensed_id " & vbCrLf
         strSQL += "LEFT JOIN sim_tipo_nota tip" & vbCrLf
         strSQL += "ON tip.id= item.type_id" & vbCrLf
         strSQL += "LEFT JOIN product pro" & vbCrLf
@@ -722,7 +723,7 @@ Public Class frmDetalhaItensNota
             colCls.Add("information", cSQLString(txtObservacao.Text))
             colCls.Add("forceorderautocreation", chxGerarPedido.Checked)
 
-            colWhr.Add("number", cSQLString(txtNota.Text))
+            colWhr.Add("id", idInvoice)
 
             ' When an order is to be generated and no payment condition is set, '0' is written in
             ' its place.

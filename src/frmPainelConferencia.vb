@@ -371,7 +371,7 @@ Public Class frmPainelConferencia
             .TextAlign = ContentAlignment.MiddleCenter
             ' The count label spans the whole tile width, so MiddleCenter centres the number
             ' horizontally.
-            .Size = New Size(largura, 32)
+            .Size = New Size(largura, 40)
             .Font = New Font("Trebuchtet MS", 24, FontStyle.Bold)
             .ForeColor = Color.White
             .BackColor = Color.Transparent
@@ -422,7 +422,7 @@ Public Class frmPainelConferencia
             .Location = New Point(0, 30)
             .Text = Format(contaNotasInvalidas2, "N0")
             .TextAlign = ContentAlignment.MiddleCenter
-            .Size = New Size(largura, 32)
+            .Size = New Size(largura, 40)
             .Font = New Font("Trebuchtet MS", 24, FontStyle.Bold)
             .ForeColor = Color.White
             .BackColor = Color.Transparent
@@ -469,7 +469,7 @@ Public Class frmPainelConferencia
             .Location = New Point(0, 30)
             .Text = Format(contaNotasInvalidas3, "N0")
             .TextAlign = ContentAlignment.MiddleCenter
-            .Size = New Size(largura, 32)
+            .Size = New Size(largura, 40)
             .Font = New Font("Trebuchtet MS", 24, FontStyle.Bold)
             .ForeColor = Color.White
             .BackColor = Color.Transparent
@@ -534,7 +534,7 @@ Public Class frmPainelConferencia
             .Location = New Point(0, 30)
             .Text = Format(contaProcessamentosInvalidos1, "N0")
             .TextAlign = ContentAlignment.MiddleCenter
-            .Size = New Size(pnlNovo.Width, 32)
+            .Size = New Size(pnlNovo.Width, 40)
             .Font = New Font("Trebuchtet MS", 24, FontStyle.Bold)
             .ForeColor = Color.White
             .BackColor = Color.Transparent
@@ -581,7 +581,7 @@ Public Class frmPainelConferencia
             .Location = New Point(0, 30)
             .Text = Format(contaProcessamentosInvalidos2, "N0")
             .TextAlign = ContentAlignment.MiddleCenter
-            .Size = New Size(pnlNovo.Width, 32)
+            .Size = New Size(pnlNovo.Width, 40)
             .Font = New Font("Trebuchtet MS", 24, FontStyle.Bold)
             .ForeColor = Color.White
             .BackColor = Color.Transparent
@@ -628,7 +628,7 @@ Public Class frmPainelConferencia
             .Location = New Point(0, 30)
             .Text = Format(contaProcessamentosInvalidos3, "N0")
             .TextAlign = ContentAlignment.MiddleCenter
-            .Size = New Size(pnlNovo.Width, 32)
+            .Size = New Size(pnlNovo.Width, 40)
             .Font = New Font("Trebuchtet MS", 24, FontStyle.Bold)
             .ForeColor = Color.White
             .BackColor = Color.Transparent
@@ -691,7 +691,7 @@ Public Class frmPainelConferencia
             .Location = New Point(0, 30)
             .Text = Format(contaPedidosInvalidos1, "N0")
             .TextAlign = ContentAlignment.MiddleCenter
-            .Size = New Size(pnlNovo.Width, 32)
+            .Size = New Size(pnlNovo.Width, 40)
             .Font = New Font("Trebuchtet MS", 24, FontStyle.Bold)
             .ForeColor = Color.White
             .BackColor = Color.Transparent
@@ -738,7 +738,7 @@ Public Class frmPainelConferencia
             .Location = New Point(0, 30)
             .Text = Format(contaPedidosInvalidos2, "N0")
             .TextAlign = ContentAlignment.MiddleCenter
-            .Size = New Size(pnlNovo.Width, 32)
+            .Size = New Size(pnlNovo.Width, 40)
             .Font = New Font("Trebuchtet MS", 24, FontStyle.Bold)
             .ForeColor = Color.White
             .BackColor = Color.Transparent
@@ -785,7 +785,7 @@ Public Class frmPainelConferencia
             .Location = New Point(0, 30)
             .Text = Format(contaPedidosInvalidos3, "N0")
             .TextAlign = ContentAlignment.MiddleCenter
-            .Size = New Size(pnlNovo.Width, 32)
+            .Size = New Size(pnlNovo.Width, 40)
             .Font = New Font("Trebuchtet MS", 24, FontStyle.Bold)
             .ForeColor = Color.White
             .BackColor = Color.Transparent
@@ -847,7 +847,7 @@ Public Class frmPainelConferencia
             .Location = New Point(0, 30)
             .Text = Format(contaClientesClassificar, "N0")
             .TextAlign = ContentAlignment.MiddleCenter
-            .Size = New Size(pnlNovo.Width, 32)
+            .Size = New Size(pnlNovo.Width, 40)
             .Font = New Font("Trebuchtet MS", 24, FontStyle.Bold)
             .ForeColor = Color.White
             .BackColor = Color.Transparent
@@ -894,7 +894,7 @@ Public Class frmPainelConferencia
             .Location = New Point(0, 30)
             .Text = Format(contaPendenciasExternas, "N0")
             .TextAlign = ContentAlignment.MiddleCenter
-            .Size = New Size(pnlNovo.Width, 32)
+            .Size = New Size(pnlNovo.Width, 40)
             .Font = New Font("Trebuchtet MS", 24, FontStyle.Bold)
             .ForeColor = Color.White
             .BackColor = Color.Transparent

@@ -152,8 +152,7 @@ Public Class FechamentosTests
     Public Sub MinimoGarantidoNaoAtingidoGuardaOQueFaltouAosRoyalties()
         Dim lic = NovoLicenciado(), cliente = NovoCliente("SP")
         NovaNota(lic, "105", cliente)
-        Sql("INSERT INTO licensed_minimo_garantido (licensed_id, ano, mes_aplicacao, data_inicial, data_final, royalties_anual) VALUES (@p0, @p1, @p2, @p3, @p4, 1000)",
-            lic, Mes.Year, Mes.Month, Mes, Ultis.lastDayOfMonth(Mes))
+        Sql("INSERT INTO licensed_minimo_garantido (licensed_id, data_inicial, data_final, royalties_anual) VALUES (@p0, @p1, @p2, 1000)", lic, Mes, Ultis.lastDayOfMonth(Mes))
         FecharMes(lic)
         ' A minimum of 1000 against 50 of royalties.
         Assert.Equal(950D, Sql("SELECT saldo_minimo_obrigatorio FROM fechamento_licenciado WHERE licensed_id=@p0", lic))

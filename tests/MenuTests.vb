@@ -124,21 +124,33 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub MinimosXFechamentosMostraORealizadoContraOMinimoDoMes()
+    Public Sub MinimosXFechamentosMostraORealizadoContraOMinimoCadastrado()
         Dim lic = NovoLicenciado()
-        Sql("INSERT INTO licensed_minimo_garantido (licensed_id, ano, mes_aplicacao, mes, data_inicial, data_final, royalties_anual, percentual_royalties) VALUES (@p0, 2024, 12, 3, '2024-01-01', '2024-12-31', 1200, 10)", lic)
         Sql("INSERT INTO fechamento_licenciado (id, licensed_id, mes_fechamento, valor_faturado, valor_devolucao, royalties_fechamento) SELECT COALESCE(MAX(id), 0) + 1, @p0, '2024-03-01', 1000, 0, 80 FROM fechamento_licenciado", lic)
-        Using msgs As New Mensagens
+        Using r As New Respostas
+            Dim lista = AbrirPeloMenu(Of frmMinimoGarantido)(Function(m) m.MínimosGaraantidosToolStripMenuItem)
+            Clicar(lista.dtgDados, 0, lista.dtgDados.Rows.Cast(Of DataGridViewRow).Single(Function(l) CInt(l.Cells("cLicenciado").Tag) = lic).Index, duplo:=True)
+            Dim cadastro = Forms.frmCadastrarMinimoGarantido
+            cadastro.dtpInicial.Value = #1/1/2024#
+            cadastro.dtpFinal.Value = #12/31/2024#
+            cadastro.txtFaturamentoAnual.Text = "12000"
+            cadastro.txtRoyaltiesAnual.Text = "1200"
+            cadastro.btnSalvar.PerformClick()
+            cadastro.Close()
             Dim tela = AbrirPeloMenu(Of frmAcompanhaMinimosGarantidos)(Function(m) m.MinimosXFechamentosToolStripMenuItem)
             tela.cbxLicenciado.SelectedItem = Item(tela.cbxLicenciado, lic)
             tela.txtAno.Text = "2024"
             tela.btnConsultar.PerformClick()
-            Assert.Equal("Mar/2024", tela.dtgDados.Columns("202403").HeaderText)
+            ' The year's minimums are spread evenly over its twelve months.
+            Assert.Equal(4, tela.dtgDados.RowCount)
+            Assert.Equal({"Jan/2024", "Mar/2024", "Dez/2024"}, {tela.dtgDados.Columns(1).HeaderText, tela.dtgDados.Columns("202403").HeaderText, tela.dtgDados.Columns(12).HeaderText})
             Assert.Equal(1000D, tela.dtgDados("202403", 0).Value)
+            Assert.Equal("1.000,00", tela.dtgDados("202403", 1).FormattedValue)
             Assert.Equal(80D, tela.dtgDados("202403", 2).Value)
-            Assert.Equal(120D, CDec(tela.dtgDados(3, 3).Value))
-            Assert.Equal(Drawing.Color.Red, tela.dtgDados(3, 2).Style.ForeColor)
-            Assert.Empty(msgs.Textos)
+            Assert.Equal("100,00", tela.dtgDados("202403", 3).FormattedValue)
+            Assert.Equal("1.200,00", tela.dtgDados(13, 3).FormattedValue)
+            Assert.Equal(Drawing.Color.Red, tela.dtgDados("202403", 2).Style.ForeColor)
+            Assert.Equal({"Confirma cadastro?", "Mínimos cadastrados com sucesso."}, r.Textos)
         End Using
     End Sub
 

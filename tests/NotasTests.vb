@@ -145,9 +145,48 @@ Public Class NotasTests
     End Sub
 
     <Fact>
+    Public Sub CfopDeOutroLicenciadoNaoDobraANota()
+        Dim lic = NovoLicenciado(), numero = Digitos(9), cfop = "5" & Digitos(7)
+        NovaNota(lic, numero, Today.AddDays(-1), cfop)
+        For Each dono In {lic, NovoLicenciado()}
+            Sql("INSERT INTO sim_cfop (id, sim_codigo, licensed_id, invoicetypecfopentity_sim_tipo_nota_id) SELECT COALESCE(MAX(id), 0) + 1, @p0, @p1, @p2 FROM sim_cfop", CInt(cfop), dono, NovoTipoNota())
+        Next
+        Using msgs As New Mensagens
+            Dim frm = ConsultarNotas(lic, Today.AddDays(-5), Today)
+            Assert.Equal("100,00", LinhaDaNota(frm, numero).Cells("valorTotalNota").Value)
+            Clicar(frm.dtgDados, frm.numero.Index, LinhaDaNota(frm, numero).Index, duplo:=True)
+            Assert.Equal({"REF-" & numero, "TOTAL:"}, Coluna(Forms.frmDetalhaItensNota.dtgDados, "referencia"))
+            Forms.frmDetalhaItensNota.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BrindePendenteSeAutorizaPeloDetalheDaNota()
+        Dim lic = NovoLicenciado(), numero = Digitos(9), tipo = "Brinde " & Digitos(6)
+        Dim nota = NovaNota(lic, numero, Today.AddDays(-1), "5910")
+        Sql("INSERT INTO tipo_bonificacao (nome, ativo) VALUES (@p0, TRUE)", tipo)
+        Using respostas As New Respostas
+            Dim frm = ConsultarNotas(lic, Today.AddDays(-5), Today)
+            Clicar(frm.dtgDados, frm.numero.Index, LinhaDaNota(frm, numero).Index, duplo:=True)
+            Dim detalhe = Forms.frmDetalhaItensNota
+            Assert.True(detalhe.btnAutorizar.Visible)
+            detalhe.btnAutorizar.PerformClick()
+            Forms.frmAutorizaBonificacao.cbxTipo.SelectedItem = tipo
+            Forms.frmAutorizaBonificacao.txtJustificativa.Text = "Brinde de feira"
+            Forms.frmAutorizaBonificacao.btnAutorizar.PerformClick()
+            Assert.Equal({True, tipo}, LerLinha("SELECT bonificacao_autorizada, tipo_bonificacao FROM invoice WHERE id=@p0", nota))
+            Assert.False(detalhe.btnAutorizar.Visible)
+            frm.btnConsultar.PerformClick()
+            Clicar(frm.dtgDados, frm.numero.Index, LinhaDaNota(frm, numero).Index, duplo:=True)
+            Assert.False(Forms.frmDetalhaItensNota.btnAutorizar.Visible)
+            Forms.frmDetalhaItensNota.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SalvarNoDetalheGravaANotaERecusaMesFechado()
         Dim lic = NovoLicenciado(), aberta = Digitos(9), fechada = Digitos(9)
-        Dim idAberta = NovaNota(lic, aberta, Today)
+        Dim idAberta = NovaNota(lic, aberta, Today), outroLicenciado = NovaNota(NovoLicenciado(), aberta, Today)
         Dim idFechada = NovaNota(lic, fechada, Ultis.firstDayOfMonth(Today).AddDays(-5))
         FecharMes(lic, Ultis.firstDayOfMonth(Today).AddDays(-5))
         Using respostas As New Respostas
@@ -156,6 +195,7 @@ Public Class NotasTests
             Forms.frmDetalhaItensNota.txtObservacao.Text = "Conferida com o cliente"
             Forms.frmDetalhaItensNota.btnSalvar.PerformClick()
             Assert.Equal("Conferida com o cliente", Sql("SELECT information FROM invoice WHERE id=@p0", idAberta))
+            Assert.Equal(DBNull.Value, Sql("SELECT information FROM invoice WHERE id=@p0", outroLicenciado))
             Assert.Contains("Itens da nota salvos com sucesso.", respostas.Textos)
 
             Clicar(frm.dtgDados, frm.numero.Index, LinhaDaNota(frm, fechada).Index, duplo:=True)
@@ -196,10 +236,10 @@ Public Class NotasTests
     End Sub
 
     <Fact>
-    Public Sub ReavaliarERevalidarPedemASimMasterQueValideANota()
-        Dim lic = NovoLicenciado(), numero = Digitos(9)
-        Dim nota = NovaNota(lic, numero, Today.AddDays(-1))
-        Sql("INSERT INTO invoice_validation (invoice_id, fieldname, message) VALUES (@p0, 'CFOP', 'CFOP sem tipo')", nota)
+    Public Sub ReavaliarERevalidarPedemASimMasterQueValideANotaMarcada()
+        Dim lic = NovoLicenciado(), numero = Digitos(9), naoMarcada = Digitos(9)
+        Dim nota = NovaNota(lic, numero, Today.AddDays(-1)), outra = NovaNota(lic, naoMarcada, Today.AddDays(-2))
+        Sql("INSERT INTO invoice_validation (invoice_id, fieldname, message) VALUES (@p0, 'CFOP', 'CFOP sem tipo'), (@p1, 'CFOP', 'CFOP sem tipo')", nota, outra)
         Using respostas As New Respostas
             Dim frm = ConsultarNotas(lic, Today.AddDays(-5), Today)
             Clicar(frm.dtgDados, frm.chkDeletarNotaInvalida.Index, LinhaDaNota(frm, numero).Index)
@@ -210,7 +250,33 @@ Public Class NotasTests
             frm.btnRevalidarAsync.PerformClick()
             Assert.True(SimMasterRecebeu(chamada, 2))
             Assert.Contains("Nota(s) reavaliada(s) com sucesso.", respostas.Textos)
+            Assert.DoesNotContain(File.ReadAllLines(LogSimMaster), Function(l) l.EndsWith(lic & ":" & naoMarcada))
+            Assert.Equal(1L, Sql("SELECT COUNT(*) FROM invoice_validation WHERE invoice_id=@p0", outra))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AlterarEanDaNotaPedeASimMasterQueRevalideANota()
+        Dim lic = NovoLicenciado(), numero = Digitos(9)
+        Dim nota = NovaNota(lic, numero, Today.AddDays(-1))
+        Dim eans = {CStr(Sql("SELECT producteanonclient FROM invoice_item WHERE invoice_id=@p0", nota)), "789" & Digitos(10)}
+        Dim chamada = "revalidateInvoice" & vbTab & lic & vbTab & lic & ":" & numero
+        Dim tela = AbrirPeloMenu(Of frmAlterarEanNotaPedido)(Function(m) m.AlterarEANPedidoNotaToolStripMenuItem)
+        tela.cbxLicenciado.SelectedItem = tela.cbxLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) CInt(i.Valor) = lic)
+        tela.txtMotivo.Text = "EAN trocado pelo fornecedor"
+        Using msgs As New Mensagens
+            ' Salvar changes the EAN, then Salvar Async changes it back.
+            For Each i In {0, 1}
+                tela.txtEan.Text = eans(i)
+                tela.btnConsultar.PerformClick()
+                tela.dtgNotas.Item("cnCheck", 0).Value = True
+                tela.txtEanNovo.Text = eans(1 - i)
+                If i = 0 Then tela.btnSalvar.PerformClick() Else tela.btnSalvarAsync.PerformClick()
+                Assert.True(SimMasterRecebeu(chamada, i + 1))
+            Next
+            Assert.Equal({"Concluído", "Concluído"}, msgs.Textos)
+        End Using
+        Assert.Equal(eans(0), Sql("SELECT producteanonclient FROM invoice_item WHERE invoice_id=@p0", nota))
     End Sub
 
     <Fact>
