@@ -247,6 +247,8 @@ Public Class NotasTests
             frm.btnReavaliar.PerformClick()
             Assert.True(SimMasterRecebeu(chamada, 1))
             Assert.Equal(0L, Sql("SELECT COUNT(*) FROM invoice_validation WHERE invoice_id=@p0", nota))
+            ' Reavaliar ran the query again, which clears the ticks.
+            Clicar(frm.dtgDados, frm.chkDeletarNotaInvalida.Index, LinhaDaNota(frm, numero).Index)
             frm.btnRevalidarAsync.PerformClick()
             Assert.True(SimMasterRecebeu(chamada, 2))
             Assert.Contains("Nota(s) reavaliada(s) com sucesso.", respostas.Textos)
