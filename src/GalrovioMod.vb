@@ -462,10 +462,16 @@ Module GalrovioMod
         dr.Close()
         Return token
     End Function
+    ''' <summary>
+    ''' True when no row but the one whose campoId is valorId holds valor in campo. valorId and valor
+    ''' are SQL literals (cSQLString for text).
+    ''' </summary>
     Public Function validaCadastro(conexao As NpgsqlConnection, tabela As String, campoId As String, valorId As String, campo As String, valor As String) As Boolean
         strSQL = "SELECT COUNT(" & campo & ") FROM " & tabela & " WHERE " & campoId & "<>" & valorId & " AND " & campo & "=" & valor
         Dim dr As IDataReader = getReader(conexao, strSQL)
-        Return True
+        dr.Read()
+        validaCadastro = mCInt(dr(0)) = 0
+        dr.Close()
     End Function
     ''' <summary>
     ''' SMTP settings come from cfg_email_envio, and the last row wins. ssl selects which port

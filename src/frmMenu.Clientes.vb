@@ -28,4 +28,8 @@ Partial Public Class frmMenu
     Private Sub VendasExclusivasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VendasExclusivasToolStripMenuItem.Click
         abrirGuia(frmProdutosExclusivos, VendasExclusivasToolStripMenuItem.Text)
     End Sub
+
+    Private Sub ClassificaçõesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClassificaçõesToolStripMenuItem.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("classification", {"id"}, {"name", "description", "active"}), licenciadosDe("entity_classification", "classification_id")), ClassificaçõesToolStripMenuItem.Text)
+    End Sub
 End Class

@@ -14,4 +14,9 @@ Partial Public Class frmMenu
         abrirGuia(frmConsultaItensNota, ConsultaItensDeNotaToolStripMenuItem.Text)
     End Sub
 
+
+    Private Sub TiposDeNotaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TiposDeNotaToolStripMenuItem.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("sim_tipo_nota", {"id"}, {"sim_tipo", "sim_descricao", "sim_royalties", "sim_cobra_royalties", "sim_desconta_royalties", "sim_tipo_movimento"}),
+                                        licenciadosDe("entity_tipo_nota", "sim_tipo_nota_id")), TiposDeNotaToolStripMenuItem.Text)
+    End Sub
 End Class

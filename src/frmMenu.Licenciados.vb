@@ -9,4 +9,9 @@ Partial Public Class frmMenu
         abrirGuia(frmLicenciadosTemp, LicenciadosEmAprovaçãoToolStripMenuItem.Text)
     End Sub
 
+
+    Private Sub FiliaisToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FiliaisToolStripMenuItem.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("licensed_filiais", {"licensed_id", "codigo_filial"}, {"licensed_id", "codigo_filial", "descricao"},
+                                                           {{"licensed_id", "SELECT id, name FROM licensed ORDER BY name"}})), FiliaisToolStripMenuItem.Text)
+    End Sub
 End Class

@@ -24,4 +24,8 @@ Partial Public Class frmMenu
     Private Sub RecuperaçãoDeClientesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RecuperaçãoDeClientesToolStripMenuItem.Click
         abrirGuia(frmRecuperacaoCliente, RecuperaçãoDeClientesToolStripMenuItem.Text)
     End Sub
+
+    Private Sub TiposDePedidoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TiposDePedidoToolStripMenuItem.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("order_type", {"id"}, {"name"})), TiposDePedidoToolStripMenuItem.Text)
+    End Sub
 End Class

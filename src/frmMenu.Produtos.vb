@@ -24,4 +24,82 @@ Partial Public Class frmMenu
     Private Sub PalavrasProibidasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PalavrasProibidasToolStripMenuItem.Click
         abrirGuia(frmCadastrarPalavrasProibidasFAP, PalavrasProibidasToolStripMenuItem.Text)
     End Sub
+
+    ''' <summary>The web attributes of each category, subcategory and type (Atributos por Categoria and Palavras Chave).</summary>
+    Private Function atributosPorCategoria() As frmCadastroTabela
+        Return New frmCadastroTabela(New TabelaCadastro("vitrine_campos_adicionais", {"category_id", "subcategory_id", "type_id"},
+                                                        {"category_id", "subcategory_id", "type_id", "palavras_chave", "nome_complemento", "descricao_produto_anuncio"},
+                                                        {{"category_id", "SELECT id, name FROM category ORDER BY name"}, {"subcategory_id", "SELECT id, name FROM subcategory ORDER BY name"},
+                                                         {"type_id", "SELECT id, name FROM type ORDER BY name"}}))
+    End Function
+
+    ''' <summary>The detail of a register whose values are allowed per licensee: the link table (licensee in id) that frmCadastrarProduto reads.</summary>
+    Private Function licenciadosDe(tabela As String, colunaPai As String) As TabelaCadastro
+        Return New TabelaCadastro(tabela, {"id"}, {"id"}, {{"id", "SELECT id, name FROM licensed ORDER BY name"}}, colunaPai)
+    End Function
+
+    Private Sub AtributosPorCategoriaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AtributosPorCategoriaToolStripMenuItem.Click
+        abrirGuia(atributosPorCategoria(), AtributosPorCategoriaToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub PalavrasChaveToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PalavrasChaveToolStripMenuItem.Click
+        abrirGuia(atributosPorCategoria(), PalavrasChaveToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub ColeçõesToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ColeçõesToolStripMenuItem1.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("collection", {"id"}, {"name", "description", "sim_millenium_id"}), licenciadosDe("entity_collection", "collections_id")), ColeçõesToolStripMenuItem1.Text)
+    End Sub
+
+    Private Sub CoresToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles CoresToolStripMenuItem1.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("color", {"id"}, {"sim_corgalrovio", "code", "description", "sim_descricaopantone", "sim_millenium_id"}), licenciadosDe("entity_color", "colors_id")), CoresToolStripMenuItem1.Text)
+    End Sub
+
+    Private Sub DimensõesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DimensõesToolStripMenuItem.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("dimensao", {"category_name", "subcategory_name", "type_name"},
+                                                           {"category_name", "subcategory_name", "type_name", "altura", "largura", "peso", "comprimento"},
+                                                           {{"category_name", "SELECT DISTINCT name, name FROM category ORDER BY 1"}, {"subcategory_name", "SELECT DISTINCT name, name FROM subcategory ORDER BY 1"},
+                                                            {"type_name", "SELECT DISTINCT name, name FROM type ORDER BY 1"}})), DimensõesToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub DepartamentosToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles DepartamentosToolStripMenuItem1.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("department", {"id"}, {"name", "description", "sim_millenium_id"}), licenciadosDe("entity_department", "departaments_id")), DepartamentosToolStripMenuItem1.Text)
+    End Sub
+
+    Private Sub DivisõesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DivisõesToolStripMenuItem.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("division", {"id"}, {"name"}), licenciadosDe("entity_division", "divisions_id")), DivisõesToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub FuncionalidadeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FuncionalidadeToolStripMenuItem.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("funcionalidade", {"id"}, {"name"}), licenciadosDe("entity_funcionalidade", "funcionalidade_id")), FuncionalidadeToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub GarantiasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GarantiasToolStripMenuItem.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("garantia", {"id"}, {"name"}), licenciadosDe("entity_garantia", "garantia_id")), GarantiasToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub LinhasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LinhasToolStripMenuItem.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("linha", {"id"}, {"name"}), licenciadosDe("entity_linha", "linha_id")), LinhasToolStripMenuItem.Text)
+    End Sub
+
+    Private Sub MarcasToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles MarcasToolStripMenuItem1.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("brand", {"id"}, {"name", "description", "sim_millenium_id"}), licenciadosDe("entity_brand", "brand_id")), MarcasToolStripMenuItem1.Text)
+    End Sub
+
+    Private Sub NúcleosToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles NúcleosToolStripMenuItem1.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("core", {"id"}, {"name", "description"}), licenciadosDe("entity_core", "core_id")), NúcleosToolStripMenuItem1.Text)
+    End Sub
+
+    Private Sub TamanhosToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles TamanhosToolStripMenuItem1.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("size", {"id"}, {"name", "description", "ordem", "sim_millenium_id"}), licenciadosDe("entity_size", "size_id")), TamanhosToolStripMenuItem1.Text)
+    End Sub
+
+    Private Sub TiposToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles TiposToolStripMenuItem1.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("type", {"id"}, {"name", "description", "subcategory_id", "active", "old_since", "sim_millenium_id"},
+                                                           {{"subcategory_id", "SELECT id, name FROM subcategory ORDER BY name"}}),
+                                        licenciadosDe("entity_type", "types_id")), TiposToolStripMenuItem1.Text)
+    End Sub
+
+    Private Sub UnidadesDeMedidaToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles UnidadesDeMedidaToolStripMenuItem1.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("measure_unit", {"id"}, {"name", "description"}), licenciadosDe("entity_measureunity", "measureunits_id")), UnidadesDeMedidaToolStripMenuItem1.Text)
+    End Sub
 End Class

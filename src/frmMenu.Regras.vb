@@ -46,4 +46,11 @@ Partial Public Class frmMenu
         frmplanejamentoRoyalties.exportacao = True
         abrirGuia(frmplanejamentoRoyalties, PlanejamentoRoyaltiesExportacaoToolStripMenuItem.Text)
     End Sub
+
+    Private Sub RoyaltiesAdicionalPorProdutoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RoyaltiesAdicionalPorProdutoToolStripMenuItem.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("sim_regra_adc_royalties_produto", {"id"}, {"sim_nome"}),
+                                        New TabelaCadastro("sim_regra_adc_produtos", {"ean", "cob_classificacao_id", "cob_grupo_id"}, {"ean", "cob_classificacao_id", "cob_grupo_id"},
+                                                           {{"cob_classificacao_id", "SELECT id, classificacao FROM cob_classificacao ORDER BY 2"}, {"cob_grupo_id", "SELECT id, grupo FROM cob_grupo ORDER BY 2"}}, "sim_regra_id")),
+                  RoyaltiesAdicionalPorProdutoToolStripMenuItem.Text)
+    End Sub
 End Class

@@ -20,4 +20,11 @@ Partial Public Class frmMenu
         lblChamadoPendente.Visible = False
         abrirGuia(frmChamados, ChamadosToolStripMenuItem.Text)
     End Sub
+
+    ''' <summary>The logged user changes their own password.</summary>
+    Private Sub AlterarSenhaToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles AlterarSenhaToolStripMenuItem1.Click
+        Using frm As New frmAlterarSenha
+            frm.ShowDialog()
+        End Using
+    End Sub
 End Class
