@@ -38,4 +38,8 @@ Partial Public Class frmMenu
     Private Sub ClassaficarCanadaEPIToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClassaficarCanadaEPIToolStripMenuItem.Click
         abrirGuia(New frmClassificarClientesGrandeMercado With {.campoBloqueio = "bloqueio_canada_epi"}, ClassaficarCanadaEPIToolStripMenuItem.Text)
     End Sub
+
+    Private Sub ClassificaçõesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClassificaçõesToolStripMenuItem.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("classification", {"id"}, {"name", "description", "active"}), licenciadosDe("entity_classification", "classification_id")), ClassificaçõesToolStripMenuItem.Text)
+    End Sub
 End Class

@@ -108,4 +108,8 @@ Partial Public Class frmMenu
         MsgBox("Itens importados: " & linha - 2, MsgBoxStyle.Information, ImportaçãoEXCELToolStripMenuItem.Text)
         ItensPendentesToolStripMenuItem_Click(sender, e)
     End Sub
+
+    Private Sub TiposDePedidoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TiposDePedidoToolStripMenuItem.Click
+        abrirGuia(New frmCadastroTabela(New TabelaCadastro("order_type", {"id"}, {"name"})), TiposDePedidoToolStripMenuItem.Text)
+    End Sub
 End Class
