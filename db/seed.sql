@@ -18,7 +18,10 @@ INSERT INTO profile_permission (profile_id, permissions_id) SELECT 1, p FROM (VA
   ('royaltyProductRule_edit'), ('storeGroup_view'), ('subcategory_view'), ('taxaadesao_edit'), ('user_view'), ('vitrine_view')) AS v(p);
 -- GalrovioMod.validaToken reads acesso_controle.token into a Double: the row must exist with a number.
 INSERT INTO acesso_controle (token) VALUES ('0');
--- frmCfgEmailsRelaatorios only updates these rows (one per report the code sends); the addresses are set on that screen.
-INSERT INTO cfg_relatorios_emails (relatorio) VALUES ('ALTERACAO FRANQUIA'), ('ALTERACAO LICENCIADO'), ('FECHAMENTO REALIZADO'), ('MINIMOS GARANTIDOS');
+-- frmCfgEmailsRelaatorios only updates these rows (one per report the code sends); each has a local recipient (enviarEmail
+-- refuses an empty one), which that screen changes.
+INSERT INTO cfg_relatorios_emails (relatorio, emails_para) VALUES ('ALTERACAO FRANQUIA', 'franquias@simgalrovio.local'),
+  ('ALTERACAO LICENCIADO', 'licenciados@simgalrovio.local'), ('FECHAMENTO REALIZADO', 'fechamentos@simgalrovio.local'),
+  ('MINIMOS GARANTIDOS', 'fechamentos@simgalrovio.local');
 -- GalrovioMod.enviarEmail takes its SMTP server from here (the last row): a local server, plain on port 25, SSL on 465.
 INSERT INTO cfg_email_envio (email_de, senha, host, porta_sem_ssl, porta_com_ssl) VALUES ('sim@simgalrovio.local', '', '127.0.0.1', '18025', '18025');

@@ -209,11 +209,15 @@ CREATE TABLE workflow_activity (approvaldate date, approved text, users_id integ
 CREATE VIEW licensed_qvw AS SELECT l.id AS licensed_id, DATE '2017-01-01' AS data_mostra_bi, l.oficial, l.active AS ativo FROM licensed l;
 -- vw_pedidos_saldos: one row per order line. As in frmDetalhaItensPedido, a cancellation is a line of its own (with a reason) beside the
 -- ordered lines, so balance = sold - cancelled - invoiced; invoiced comes through invoice_item_order_item, cancelled invoices left out.
-CREATE VIEW vw_pedidos_saldos AS SELECT o.licensed_id, o.clientinscriptiononclient, o.code, o.emissiondate, t.name AS ordertype, oi.price,
-  CASE WHEN COALESCE(oi.cancelationreason, '') = '' THEN oi.amount ELSE 0 END AS qtd_vendida,
-  (SELECT SUM(ii.amount) FROM invoice_item_order_item x JOIN invoice_item ii ON ii.id = x.invoice_item_id JOIN invoice inv ON inv.id = ii.invoice_id WHERE x.orderitems_id = oi.id AND inv.cancelled IS NOT TRUE) AS qtd_fat,
-  CASE WHEN COALESCE(oi.cancelationreason, '') <> '' THEN oi.amount ELSE 0 END AS qtd_cancelado, o.validated, oi.product_id, oi.producteanonclient
-  FROM orders o JOIN order_item oi ON oi.order_id = o.id LEFT JOIN order_type t ON t.id = o.type_id;
+-- The screens value the balance as price * (qtd_vendida - qtd_fat): a cancellation line gives two rows, one at its price selling
+-- -amount (with the cancelled amount) and one at price 0 selling +amount, so sold stays as ordered and the value drops by the cancellation.
+CREATE VIEW vw_pedidos_saldos AS SELECT o.licensed_id, o.clientinscriptiononclient, o.code, o.emissiondate, t.name AS ordertype,
+  CASE WHEN n.parte = 2 THEN 0 ELSE oi.price END AS price,
+  CASE WHEN COALESCE(oi.cancelationreason, '') = '' OR n.parte = 2 THEN oi.amount ELSE -oi.amount END AS qtd_vendida,
+  (SELECT SUM(ii.amount) FROM invoice_item_order_item x JOIN invoice_item ii ON ii.id = x.invoice_item_id JOIN invoice inv ON inv.id = ii.invoice_id WHERE x.orderitems_id = oi.id AND inv.cancelled IS NOT TRUE AND n.parte = 1) AS qtd_fat,
+  CASE WHEN COALESCE(oi.cancelationreason, '') <> '' AND n.parte = 1 THEN oi.amount ELSE 0 END AS qtd_cancelado, o.validated, oi.product_id, oi.producteanonclient
+  FROM orders o JOIN order_item oi ON oi.order_id = o.id JOIN (VALUES (1), (2)) n(parte) ON n.parte = 1 OR COALESCE(oi.cancelationreason, '') <> ''
+  LEFT JOIN order_type t ON t.id = o.type_id;
 -- SQL functions the code calls. Their production bodies are not in the code; these do what the names and the callers say.
 -- frmDetalhaItensNota, after saving an item's value, amount, discount or note type: base = (unit value - unit discount) * amount,
 -- royalties and marketing royalties = base * the item's percentages, nothing when the item's note type does not charge royalties.

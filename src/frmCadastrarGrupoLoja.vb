@@ -410,9 +410,9 @@ Public Class frmCadastrarGrupoLoja
                 Exit Sub
             End If
 
-            ' The thread culture stays en-US after this method returns. TryParse below reads
-            ' "12.5" as 12.5, while "12,5" reads as 125 because the comma is taken as a thousands
-            ' separator.
+            ' The thread culture is en-US while the sheet is read: TryParse below reads "12.5" as
+            ' 12.5, while "12,5" reads as 125 because the comma is taken as a thousands separator.
+            Dim cultura = System.Threading.Thread.CurrentThread.CurrentCulture
             System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
 
             Try
@@ -543,6 +543,8 @@ proximoPaciente:
 
             Catch ex As Exception
                 Throw (ex)
+            Finally
+                System.Threading.Thread.CurrentThread.CurrentCulture = cultura
             End Try
 
             ' Reached only when no exception was thrown.

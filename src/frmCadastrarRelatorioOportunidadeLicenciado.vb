@@ -165,7 +165,7 @@ Public Class frmCadastrarRelatorioOportunidadeLicenciado
             dicCampos.Add("licensed_ids_pesquisa", cSQLString(licensed_ids_pesquisa))
             dicCampos.Add("dias_pesquisa", mCInt(txtDiasPesquisa.Text))
             dicCampos.Add("classification_ids", cSQLString(class_ids))
-            dicCampos.Add("ticket_medio_minimo", mCDec(txtTicket.Text))
+            dicCampos.Add("ticket_medio_minimo", cSQLNumber(txtTicket.Text))
             If txtEstado.Text <> "" Then
                 Dim estados As String = ""
                 ' Turns "SP,RJ" into "'SP','RJ'" before cSQLString; the load step strips these

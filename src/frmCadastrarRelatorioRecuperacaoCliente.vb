@@ -40,7 +40,7 @@ Public Class frmCadastrarRelatorioRecuperacaoCliente
                 txtDiasSemCompra.Text = mCInt(rd("dias_sem_compras"))
                 txtTicket.Text = mCDec(rd("ticket_medio_minimo"))
                 txtEmail.Text = rd("email") & ""
-                txtEstado.Text = rd("estado") & ""
+                txtEstado.Text = Replace(rd("estado") & "", "'", "")
                 ' Only the text "True" checks the box; otherwise it keeps its unchecked default.
                 If (rd("ativo") & "") = "True" Then
                     chkAtivo.Checked = True
@@ -98,7 +98,7 @@ Public Class frmCadastrarRelatorioRecuperacaoCliente
             campos_values_aspas.Add("licensed_id", CType(cbxLicenciado.SelectedItem, MeuItemData).Valor)
             campos_values_aspas.Add("dias_pesquisa", mCInt(txtDiasPesquisa.Text))
             campos_values_aspas.Add("dias_sem_compras", mCInt(txtDiasSemCompra.Text))
-            campos_values_aspas.Add("ticket_medio_minimo", mCDec(txtTicket.Text))
+            campos_values_aspas.Add("ticket_medio_minimo", cSQLNumber(txtTicket.Text))
             campos_values_aspas.Add("email", cSQLString(txtEmail.Text))
             campos_values_aspas.Add("ativo", getCheckSQLValue(chkAtivo.Checked))
             ' Selected states are saved as a quoted list, e.g. "SP,RJ" becomes 'SP','RJ'. No

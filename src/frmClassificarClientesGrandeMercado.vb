@@ -202,6 +202,7 @@ Public Class frmClassificarClientesGrandeMercado
 
                 Dim sr As New IO.StreamReader(resp.GetResponseStream(), System.Text.Encoding.UTF8)
                 Dim retorno As String = sr.ReadToEnd()
+                resp.Close()
 
                 Dim doc As New Xml.XmlDocument()
                 doc.LoadXml(retorno)

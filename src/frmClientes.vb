@@ -105,7 +105,6 @@ Public Class frmClientes
         frmDetalhaCliente.Dispose()
         frmDetalhaCliente.cnpj = dtgDados("cnpjCpf", e.RowIndex).Value.ToString().Replace(".", "").Replace("/", "").Replace("-", "")
         frmDetalhaCliente.clientid = mCInt(dtgDados("cnpjCpf", e.RowIndex).Tag)
-        frmDetalhaCliente.ckAtivo.Checked = dtgDados("conf_aux", e.RowIndex).Value
         frmDetalhaCliente.txtNomeFantasia.Text = dtgDados("nomeFantasia", e.RowIndex).Value
         frmDetalhaCliente.Show()
     End Sub

@@ -417,8 +417,6 @@ Public Class frmClientesReceita
             ' nothing from a previous detail view carries over.
             frmDetalhaCliente.Dispose()
             frmDetalhaCliente.cnpj = dtgDados("cnpjCpf", dtgDados.CurrentCell.RowIndex).Value.ToString().Replace(".", "").Replace("/", "").Replace("-", "")
-            frmDetalhaCliente.ckAtivo.Checked = dtgDados("conf_aux", dtgDados.CurrentCell.RowIndex).Value
-            frmDetalhaCliente.txtNomeFantasia.Text = dtgDados("nomeFantasia", dtgDados.CurrentCell.RowIndex).Value
             frmDetalhaCliente.Show()
         End If
     End Sub

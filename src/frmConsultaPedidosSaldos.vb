@@ -113,6 +113,10 @@ Public Class frmConsultaPedidosSaldos
         chkSaldo_CheckedChanged(sender, e)
     End Sub
 
+    Private Sub btnExportarExcel_Click(sender As Object, e As EventArgs) Handles btnExportarExcel.Click
+        exportarExcel(dtgDados, True)
+    End Sub
+
     Private Sub dtgDados_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dtgDados.CellDoubleClick
         If e.RowIndex >= 0 Then
             ' Disposing the default instance closes any detail window already open, so the next

@@ -310,8 +310,6 @@ Public Class frmFranquias
         If (e.KeyCode = Keys.Enter) Then
             frmDetalhaCliente.Dispose()
             frmDetalhaCliente.cnpj = Me.dtgDados("cnpjCpf", dtgDados.CurrentCell.RowIndex).Value.ToString().Replace(".", "").Replace("/", "").Replace("-", "")
-            frmDetalhaCliente.ckAtivo.Checked = dtgDados("conf_aux", dtgDados.CurrentCell.RowIndex).Value
-            frmDetalhaCliente.txtNomeFantasia.Text = dtgDados("nomeFantasia", dtgDados.CurrentCell.RowIndex).Value
             frmDetalhaCliente.Show()
         End If
     End Sub

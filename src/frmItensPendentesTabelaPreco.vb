@@ -63,7 +63,12 @@ Public Class frmItensPendentesTabelaPreco
             Exit Sub
         End If
         frmCadastrarTabelaPreco.Dispose()
-        frmCadastrarTabelaPreco.tabelaID = 0
+        ' A new table takes the next id, MAX(id) + 1, as frmCFOPs gives a new CFOP; the form saves under lblId.
+        Using conn As NpgsqlConnection = ConexaoDB.GetConnection("")
+            conn.Open()
+            frmCadastrarTabelaPreco.tabelaID = mCInt(New NpgsqlCommand("SELECT MAX(id) FROM sim_tabela_preco", conn).ExecuteScalar()) + 1
+        End Using
+        frmCadastrarTabelaPreco.lblId.Text = frmCadastrarTabelaPreco.tabelaID
         frmMenu.abrirGuia(frmCadastrarTabelaPreco, "Cadastrar Tabela de Preço")
         For Each row As DataGridViewRow In marcados
             Dim item As New ItemTabelaPreco With {.id = row.Cells("id").Value, .integrationid = row.Cells("integrationid").Value, .ean = row.Cells("ean").Value,

@@ -344,11 +344,11 @@ Public Class frmProdutoExclusivoRegra
 
         bairros.Clear()
 
-        strSQL = "SELECT  city, TRIM(UPPER(unaccent(neighborhood))) As bairro " & vbCr & vbLf
+        strSQL = "SELECT  TRIM(UPPER(unaccent(city))) As city, TRIM(UPPER(unaccent(neighborhood))) As bairro " & vbCr & vbLf
         strSQL = strSQL & "FROM client" & vbCr & vbLf
         strSQL = strSQL & "WHERE active='t'" & vbCr & vbLf
         strSQL = strSQL & "AND state =" & cSQLString(Me.cbxEstado.Text) & vbCr & vbLf
-        strSQL = strSQL & "AND UPPER(trim(city)) =" & cSQLString(UCase(Trim(Me.cbxCidade.Text))) & vbCr & vbLf
+        strSQL = strSQL & "AND TRIM(UPPER(unaccent(city))) =" & cSQLString(UCase(Trim(Me.cbxCidade.Text))) & vbCr & vbLf
 
         strSQL = strSQL & "AND LENGTH(inscription)>11" & vbCr & vbLf
         strSQL = strSQL & "GROUP BY city, neighborhood" & vbCr & vbLf

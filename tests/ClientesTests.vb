@@ -77,17 +77,22 @@ Public Class ClientesTests
         Forms.frmDetalhaCliente.Close()
     End Sub
 
-    <Fact>
-    Public Sub ClienteSemClassificacaoNaoESalvo()
-        Dim id = CInt(Sql("INSERT INTO client (inscription, corporatename, galroviopartner) VALUES (@p0, 'Sem Classe', FALSE) RETURNING id", NovaInscricao()))
+    ''' <summary>Opens the client's record and clicks Salvar; gives the texts of the message boxes it showed.</summary>
+    Private Shared Function SalvarCadastro(id As Integer) As List(Of String)
         Menu()
         Forms.frmDetalhaCliente.Dispose()
         Forms.frmDetalhaCliente.clientid = id
         Forms.frmDetalhaCliente.Show()
         Using r As New Respostas
             Forms.frmDetalhaCliente.btnSalvar.PerformClick()
-            Assert.Contains("Informe a classificação do cliente.", r.Textos)
+            Return r.Textos
         End Using
+    End Function
+
+    <Fact>
+    Public Sub ClienteSemClassificacaoNaoESalvo()
+        Dim id = CInt(Sql("INSERT INTO client (inscription, corporatename, galroviopartner) VALUES (@p0, 'Sem Classe', FALSE) RETURNING id", NovaInscricao()))
+        Assert.Contains("Informe a classificação do cliente.", SalvarCadastro(id))
         Assert.True(Sql("SELECT modificationdate IS NULL FROM client WHERE id=@p0", id))
         Forms.frmDetalhaCliente.Close()
     End Sub
@@ -266,6 +271,114 @@ Public Class ClientesTests
         Dim i = Linha(grade, "descricao", assunto)
         Assert.Equal("ENCAMINHADO", grade("situacao", i).Value)
         Assert.Equal("Administrador", grade("usuarioResponsavel", i).Value)
+    End Sub
+
+    ''' <summary>Consulta opens a client with a double-click, Atualizar Receita and Franquias with Enter; no row changes.</summary>
+    <Fact>
+    Public Sub ClienteAbertoDaConsultaDaReceitaEDasFranquiasNaoMudaNenhumaLinha()
+        Dim cnpj = NovaInscricao()
+        Sql("INSERT INTO client (inscription, corporatename, classification_id, franquia_ativa, active) VALUES (@p0, 'Cliente Aberto', 6, TRUE, TRUE)", cnpj)
+        Dim semInscricao = CInt(Sql("INSERT INTO client (inscription, corporatename, active) VALUES ('', 'Sem Inscricao', FALSE) RETURNING id"))
+        Dim consulta = AbrirPeloMenu(Of frmClientes)(Function(m) m.ConsultaToolStripMenuItem)
+        Dim receita = AbrirPeloMenu(Of frmClientesReceita)(Function(m) m.AtualizarReceitaToolStripMenuItem)
+        Dim franquias = AbrirPeloMenu(Of frmFranquias)(Function(m) m.FranquiasToolStripMenuItem)
+        receita.cbxCidade.SelectedIndex = -1 ' Load leaves "Todos" there, which Consultar takes for a city.
+        For Each tela In {(consulta.txtCnpjCpf, consulta.btnConsultar, consulta.dtgDados), (receita.txtCnpjCpf, receita.btnConsultar, receita.dtgDados),
+                          (franquias.txtCnpjCpf, franquias.btnConsultar, franquias.dtgDados)}
+            Dim grade = tela.Item3
+            Menu().tbcGuias.SelectedTab = grade.FindForm().Parent
+            tela.Item1.Text = cnpj
+            tela.Item2.PerformClick()
+            grade.CurrentCell = grade("cnpjCpf", 0)
+            If grade Is consulta.dtgDados Then DuploClique(grade, 0) Else TestDb.Evento(grade, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal(FormatarCnpjCpf(cnpj), Forms.frmDetalhaCliente.txtCnpjCpf.Text)
+            Forms.frmDetalhaCliente.Close()
+        Next
+        Assert.False(CBool(Sql("SELECT active FROM client WHERE id=@p0", semInscricao)))
+    End Sub
+
+    <Fact>
+    Public Sub ConsultaRfLoteAtualizaTodosOsClientesDaLista()
+        Dim classificacao = CInt(Sql("INSERT INTO classification (name, active) VALUES ('Grande Mercado ' || @p0, TRUE) RETURNING id", Unico()))
+        Dim lic = CInt(Sql("INSERT INTO licensed (name, grande_mercado) VALUES ('Lic GM ' || @p0, TRUE) RETURNING id", Unico()))
+        Dim ids As New List(Of Integer)
+        For Each cnpj In {"11222333000181", "45678901000175", "20212223000120"}
+            ids.Add(CInt(Sql("INSERT INTO client (inscription, corporatename, classification_id) VALUES (@p0, 'A consultar', @p1) RETURNING id", cnpj, classificacao)))
+            Sql("INSERT INTO orders (licensed_id, code, emissiondate, clientinscriptiononclient) VALUES (@p0, @p1, @p2, @p3)", lic, Unico(), Today, cnpj)
+        Next
+        Dim tela = AbrirPeloMenu(Of frmClassificarClientesGrandeMercado)(Function(m) m.ClassificarGrandeMercadoToolStripMenuItem)
+        tela.cbxClassificacao.SelectedItem = tela.cbxClassificacao.Items.OfType(Of MeuItemData).Single(Function(i) i.Valor = classificacao)
+        tela.btnConsultar.PerformClick()
+        Assert.Equal(3, tela.dtgDados.RowCount)
+        Using r As New Respostas
+            tela.btnConsultaLote.PerformClick()
+            Assert.Equal({"Concluído"}, r.Textos)
+        End Using
+        Assert.Equal({"CALCADOS MODELO LTDA", "PASSO CERTO COMERCIO DE CALCADOS EIRELI", "GRANDE MERCADO DO SUL S.A."},
+                     ids.Select(Function(id) CStr(Sql("SELECT corporatename FROM client WHERE id=@p0", id))))
+    End Sub
+
+    <Fact>
+    Public Sub DescontosImportadosEDigitadosDepoisGuardamOValor()
+        Dim licId = CInt(Sql("INSERT INTO licensed (name) VALUES ('Lic Desconto ' || @p0) RETURNING id", Unico()))
+        Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "descontos-" & Unico() & ".xlsx")
+        Using livro As New XLWorkbook()
+            Dim planilha = livro.AddWorksheet("Plan1")
+            planilha.Cell(1, 1).Value = "CNPJ" : planilha.Cell(1, 2).Value = "Desconto"
+            planilha.Cell(2, 1).Value = "11222333000181" : planilha.Cell(2, 2).Value = 5.5
+            planilha.Cell(3, 1).Value = "45678901000175" : planilha.Cell(3, 2).Value = 1
+            livro.SaveAs(arquivo)
+        End Using
+        Dim nome = "DESCONTOS " & Unico()
+        Forms.frmGruposLoja.Dispose()
+        Menu().GruposDeLojaToolStripMenuItem.PerformClick()
+        Forms.frmGruposLoja.btnNovo.PerformClick()
+        Dim editor = Forms.frmCadastrarGrupoLoja
+        Using r As New Respostas(arquivo)
+            editor.btnImportarExcel.PerformClick()
+        End Using
+        editor.dtgGrupoClientes("desconto", 1).Value = "2,5"
+        editor.txtName.Text = nome
+        editor.txtDescricao.Text = "Descontos do teste"
+        editor.cbxLicenciado.SelectedItem = editor.cbxLicenciado.Items.Cast(Of MeuItemData).Single(Function(x) x.Valor = licId)
+        Using r As New Respostas
+            editor.btnSalvar.PerformClick()
+        End Using
+        Assert.Equal("5.5|2.5", Sql("SELECT string_agg(c.sim_desconto::text, '|' ORDER BY c.inscription) FROM sim_grupo_loja g JOIN sim_grupo_loja_clientes c ON c.sim_grupo_loja_id=g.id WHERE g.sim_nome=@p0", nome))
+    End Sub
+
+    <Fact>
+    Public Sub BairrosDeUmaCidadeComAcentoListamOsBairrosDela()
+        Dim licId = CInt(Sql("INSERT INTO licensed (name) VALUES ('Lic Bairros ' || @p0) RETURNING id", Unico()))
+        Dim sufixo = Unico()
+        Sql("INSERT INTO client (inscription, corporatename, state, city, neighborhood, active) VALUES (@p0, 'Loja Bairro', 'SP', @p1, 'Jardim São José', TRUE)", NovaInscricao(), "São Bento " & sufixo.ToLower)
+        Forms.frmProdutosExclusivos.Dispose()
+        Menu().VendasExclusivasToolStripMenuItem.PerformClick()
+        Dim lista = Forms.frmProdutosExclusivos
+        lista.cbxLicenciado.SelectedItem = lista.cbxLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) i.Valor = licId)
+        lista.btnNovo.PerformClick()
+        Dim regra = Forms.frmProdutoExclusivoRegra
+        regra.cbxEstado.SelectedItem = "SP"
+        regra.cbxCidade.SelectedItem = "SAO BENTO " & sufixo
+        Dim bairros As String() = Nothing
+        Using r As New Respostas
+            r.Quando(Of frmSelecionaCidade)(Sub(f)
+                                                bairros = f.chkCidades.Items.Cast(Of String).ToArray()
+                                                f.chkCidades.SetItemChecked(0, True)
+                                                f.Button1.PerformClick()
+                                            End Sub)
+            TestDb.Evento(regra.txtBairros, "OnClick", EventArgs.Empty)
+        End Using
+        Assert.Equal({"JARDIM SAO JOSE"}, bairros)
+        Assert.Equal("JARDIM SAO JOSE,", regra.txtBairros.Text)
+    End Sub
+
+    <Fact>
+    Public Sub FranquiaSalvaAvisaODestinatarioDaConfiguracao()
+        Dim nome = "FRANQUIA" & Unico() ' Without spaces: the subject comes Q-encoded, spaces as =20.
+        SalvarCadastro(CInt(Sql("INSERT INTO client (inscription, corporatename, classification_id, galroviopartner) VALUES (@p0, @p1, 6, FALSE) RETURNING id", NovaInscricao(), nome)))
+        Assert.Contains(IO.Directory.GetFiles(IO.Path.Combine(ServicosTests.StubDir, "mail"), "*.eml").Select(AddressOf IO.File.ReadAllText),
+                        Function(m) m.Contains("X-Stub-Rcpt-To: franquias@simgalrovio.local" & vbCrLf) AndAlso m.Contains(nome))
     End Sub
 
     <Fact>

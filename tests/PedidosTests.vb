@@ -156,13 +156,32 @@ Public Class PedidosTests
         saldos.cbxLicenciado.SelectedItem = saldos.cbxLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) i.Valor = lic)
         saldos.btnConsultar.PerformClick()
         Assert.Equal(1, saldos.dtgDados.RowCount)
+        Assert.Equal(12D, CDec(saldos.dtgDados.Item("cValorProdutos", 0).Value))
         DuploClique(saldos.dtgDados, 0)
 
         Dim itens = Forms.frmDetalhaItensSaldoPedido.dtgDados
         Assert.Equal(1, itens.RowCount)
         Assert.Equal(referencia, itens.Item("referencia", 0).Value)
         Assert.Equal({10, 3, 4, 3}, {CInt(itens.Item("qtdePedido", 0).Value), CInt(itens.Item("qtdeCancelada", 0).Value), CInt(itens.Item("qtdeFaturada", 0).Value), CInt(itens.Item("saldo", 0).Value)})
-        Assert.Equal(24D, CDec(itens.Item("valorSaldo", 0).Value))
+        Assert.Equal(12D, CDec(itens.Item("valorSaldo", 0).Value))
+    End Sub
+
+    <Fact>
+    Public Sub ConsultaSaldoPedidosExportaAGradeParaOExcel()
+        Dim lic = NovoLicenciado()
+        Dim codigo = Unico("P")
+        NovoItem(NovoPedido(lic, codigo), NovoProduto(lic, Unico("XLS")), 2, 5D)
+        Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "ExportacaoSIM.xls")
+        IO.File.Delete(arquivo)
+        Dim saldos = AbrirPeloMenu(Of frmConsultaPedidosSaldos)(Function(m) m.ConsultaSaldoPedidosToolStripMenuItem)
+        saldos.cbxLicenciado.SelectedItem = saldos.cbxLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) i.Valor = lic)
+        saldos.btnConsultar.PerformClick()
+        Using m As New Mensagens
+            saldos.btnExportarExcel.PerformClick()
+        End Using
+        Using lido = IO.File.OpenRead(arquivo), livro As New ClosedXML.Excel.XLWorkbook(lido)
+            Assert.Equal(codigo, livro.Worksheet(1).Cell(2, saldos.cNumero.Index + 1).GetString())
+        End Using
     End Sub
 
     Private Shared Function ItemPendente(lic As Integer, preco As Decimal) As String
@@ -197,7 +216,8 @@ Public Class PedidosTests
         Dim lic = NovoLicenciado()
         Dim integracao = ItemPendente(lic, 10D)
         Dim ativa = Unico("TABELA ")
-        Dim idAtiva = CInt(Sql("INSERT INTO sim_tabela_preco (licensed_id, sim_nome, sim_active) VALUES (@p0, @p1, TRUE) RETURNING id", lic, ativa))
+        ' The next id as the program takes it (MAX + 1), not the serial's.
+        Dim idAtiva = CInt(Sql("INSERT INTO sim_tabela_preco (id, licensed_id, sim_nome, sim_active) SELECT COALESCE(MAX(id), 0) + 1, @p0, @p1, TRUE FROM sim_tabela_preco RETURNING id", lic, ativa))
         Sql("INSERT INTO sim_tabela_preco_itens (sim_tabela_id, sim_product_integrationid, sim_active) VALUES (@p0, @p1, TRUE)", idAtiva, integracao)
 
         Dim tabela = GerarTabelaDosPendentes(lic)
@@ -209,6 +229,25 @@ Public Class PedidosTests
         End Using
         Assert.Equal(0L, CLng(Sql("SELECT COUNT(*) FROM sim_tabela_preco WHERE sim_nome=@p0", tabela.txtNome.Text.ToUpper())))
         Assert.Equal(1L, CLng(Sql("SELECT COUNT(*) FROM sim_tabela_preco_temp WHERE sim_product_integrationid=@p0", integracao)))
+    End Sub
+
+    <Fact>
+    Public Sub TabelasGeradasDosPendentesSalvamCadaUmaComSeuId()
+        Dim ids As New List(Of Integer)
+        For vez = 1 To 2
+            Dim lic = NovoLicenciado()
+            Dim integracao = ItemPendente(lic, 10D)
+            Dim tabela = GerarTabelaDosPendentes(lic)
+            tabela.txtNome.Text = Unico("NOVA ")
+            tabela.txtDescricao.Text = "Tabela do teste"
+            Using m As New Mensagens
+                tabela.btnSalvar.PerformClick()
+                Assert.Equal({"Tabela cadastrada com sucesso."}, m.Textos)
+            End Using
+            ids.Add(CInt(Sql("SELECT sim_tabela_id FROM sim_tabela_preco_itens WHERE sim_product_integrationid=@p0", integracao)))
+        Next
+        Assert.DoesNotContain(0, ids)
+        Assert.NotEqual(ids(0), ids(1))
     End Sub
 
     <Fact>
@@ -332,6 +371,7 @@ Public Class PedidosTests
         editor.cbxLicenciado.SelectedItem = editor.cbxLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) i.Valor = lic)
         editor.chkLicenciado.SetItemChecked(editor.chkLicenciado.Items.IndexOf(editor.chkLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) i.Valor = lic)), True)
         editor.txtDiasPesquisa.Text = "30"
+        editor.txtTicket.Text = "1500,50"
         editor.txtEmail.Text = email
         Using m As New Mensagens
             editor.btnSalvar.PerformClick()
@@ -340,6 +380,12 @@ Public Class PedidosTests
         Dim linha = lista.dtgDados.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("email").Value = email)
         Assert.Equal(30, CInt(linha.Cells("diasPesquisa").Value))
         Assert.Equal("X", linha.Cells("ativo").Value)
+        DuploClique(lista.dtgDados, linha.Index)
+        Using m As New Mensagens
+            Forms.frmCadastrarRelatorioOportunidadeLicenciado.btnSalvar.PerformClick()
+            Assert.Equal({"Relatório registrado com sucesso."}, m.Textos)
+        End Using
+        Assert.Equal(1500.5D, CDec(Sql("SELECT ticket_medio_minimo FROM relatorio_oportunidade_licenciado WHERE email=@p0", email)))
     End Sub
 
     <Fact>
@@ -353,6 +399,8 @@ Public Class PedidosTests
         editor.cbxLicenciado.SelectedItem = editor.cbxLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) i.Valor = lic)
         editor.txtDiasPesquisa.Text = "90"
         editor.txtDiasSemCompra.Text = "60"
+        editor.txtTicket.Text = "1500,50"
+        editor.txtEstado.Text = "RJ,SP"
         editor.txtEmail.Text = email
         Using m As New Mensagens
             editor.btnSalvar.PerformClick()
@@ -361,5 +409,10 @@ Public Class PedidosTests
         Dim linha = lista.dtgDados.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("email").Value = email)
         Assert.Equal(60, CInt(linha.Cells("diasSemCompras").Value))
         Assert.Equal("X", linha.Cells("ativo").Value)
+        DuploClique(lista.dtgDados, linha.Index)
+        Using m As New Mensagens
+            Forms.frmCadastrarRelatorioRecuperacaoCliente.btnSalvar.PerformClick()
+        End Using
+        Assert.Equal("1500.50|'RJ','SP'", Sql("SELECT ticket_medio_minimo || '|' || estado FROM relatorio_recuperacao_cliente WHERE email=@p0", email))
     End Sub
 End Class

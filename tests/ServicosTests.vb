@@ -12,7 +12,7 @@ Public Class ServicosTests
     ''' <summary>A company of stubs/Server/cnpj.json that no other test uses.</summary>
     Private Const CnpjConhecido As String = "45678901000175"
 
-    Private Shared ReadOnly Property StubDir As String
+    Friend Shared ReadOnly Property StubDir As String
         Get
             Return If(Environment.GetEnvironmentVariable("STUB_DIR"), "/tmp/simgalrovio-stubs")
         End Get
