@@ -98,7 +98,7 @@ Public Class ConsultasMenuTests
     <Fact>
     Public Sub TabelasDePrecoListamPorTabelaEPorReferenciaEAbremATabela()
         Dim lic = NovoLicenciado(), semTabela = NovoLicenciado(), referencia = "REF-" & Unico(), nome = "TABELA " & Unico()
-        Dim tabela = CInt(Sql("INSERT INTO sim_tabela_preco (licensed_id, sim_nome, sim_descricao, sim_active, sim_data_inicial, sim_data_final) VALUES (@p0, @p1, 'Tabela da consulta', TRUE, @p2, @p3) RETURNING id",
+        Dim tabela = CInt(Sql("INSERT INTO sim_tabela_preco (id, licensed_id, sim_nome, sim_descricao, sim_active, sim_data_inicial, sim_data_final) SELECT COALESCE(MAX(id), 0) + 1, @p0, @p1, 'Tabela da consulta', TRUE, @p2, @p3 FROM sim_tabela_preco RETURNING id",
                               lic, nome, Mes, Mes.AddYears(1)))
         For Each precos In {({100D, 80D}), ({120D, 90D})}
             Sql("INSERT INTO sim_tabela_preco_itens (sim_tabela_id, sim_product_integrationid, sim_preco, sim_preco_franquia, sim_active) VALUES (@p0, @p1, @p2, @p3, TRUE)",
@@ -226,7 +226,7 @@ Public Class ConsultasMenuTests
     <Fact>
     Public Sub AnalisePrecoMinimoMostraAVendaAbaixoDoMinimoComADiferencaEADiferencaDeRoyalties()
         Dim lic = NovoLicenciado(), referencia = "REF-" & Unico(), franquia = NovaInscricao(), multi = Digitos(14)
-        Dim tabela = CInt(Sql("INSERT INTO sim_tabela_preco (licensed_id, sim_nome, sim_active, sim_data_inicial, sim_data_final) VALUES (@p0, 'MINIMOS', TRUE, @p1, @p2) RETURNING id",
+        Dim tabela = CInt(Sql("INSERT INTO sim_tabela_preco (id, licensed_id, sim_nome, sim_active, sim_data_inicial, sim_data_final) SELECT COALESCE(MAX(id), 0) + 1, @p0, 'MINIMOS', TRUE, @p1, @p2 FROM sim_tabela_preco RETURNING id",
                               lic, Mes.AddMonths(-1), Ultis.lastDayOfMonth(Mes)))
         Dim itens As New List(Of String)
         For Each precos In {({100D, 80D}), ({120D, 90D})}
