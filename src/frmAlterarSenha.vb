@@ -15,15 +15,16 @@ Public Class frmAlterarSenha
             MsgBox("A confirmação não confere com a nova senha.", MsgBoxStyle.Exclamation, "SIM Galrovio")
             Exit Sub
         End If
+        Dim novaMd5 As String = GetMd5Hash(txtNovaSenha.Text)
         Using conn As NpgsqlConnection = ConexaoDB.GetConnection("")
             conn.Open()
             Using cmd As New NpgsqlCommand("UPDATE users SET senha=@senha WHERE id=@id", conn)
-                cmd.Parameters.AddWithValue("@senha", GetMd5Hash(txtNovaSenha.Text))
+                cmd.Parameters.AddWithValue("@senha", novaMd5)
                 cmd.Parameters.AddWithValue("@id", frmMenu.usuarioLogadoID)
                 cmd.ExecuteNonQuery()
             End Using
         End Using
-        frmMenu.usuarioLogadoSenhaMd5 = GetMd5Hash(txtNovaSenha.Text)
+        frmMenu.usuarioLogadoSenhaMd5 = novaMd5
         MsgBox("Senha alterada.", MsgBoxStyle.Information, "SIM Galrovio")
         Me.Close()
     End Sub
