@@ -16,6 +16,10 @@ INSERT INTO profile_permission (profile_id, permissions_id) SELECT 1, p FROM (VA
   ('planejamento_edit'), ('planejamento_view'), ('priceTable_edit'), ('priceTable_view'), ('product_add'), ('product_edit'), ('product_img_add'), ('product_view'),
   ('productweb_view'), ('produtoFechamento_view'), ('profile_view'), ('recalcularoyalties_edit'), ('royaltyClientRule_edit'), ('royaltyClientRule_view'), ('royaltyMktClientRule_view'), ('royaltyProductClientRule_edit'),
   ('royaltyProductRule_edit'), ('storeGroup_view'), ('subcategory_view'), ('taxaadesao_edit'), ('user_view'), ('vitrine_view')) AS v(p);
+-- Classifications the code names by id: 6 franchises (closings, frmDetalhaCliente's mail), 47 export (closings, Clientes
+-- Exportação), 74 to be classified (frmPainelConferencia). New ones start past 80, the other id frmDetalhaCliente takes as a franchise.
+INSERT INTO classification (id, name, active) VALUES (6, 'FRANQUIAS', true), (47, 'EXPORTAÇÃO', true), (74, 'PARA CLASSIFICAR', true);
+DO $$ BEGIN PERFORM setval(pg_get_serial_sequence('classification', 'id'), 80); END $$;
 -- GalrovioMod.validaToken reads acesso_controle.token into a Double: the row must exist with a number.
 INSERT INTO acesso_controle (token) VALUES ('0');
 -- frmCfgEmailsRelaatorios only updates these rows (one per report the code sends); each has a local recipient (enviarEmail

@@ -44,8 +44,8 @@ Public Class ClientesTests
     Public Sub CadastroDoClienteCarregaCadaCampoQueSalvarGrava()
         Dim colunas = "corporatename, tradename, email, phone, street, state, neighborhood, city, zipcode, country, classification_id, galroviopartner, " &
             "perc_royalties, perc_marketing, valor_servidor, cobrar_sell_out, bloqueio_grande_mercado, bloqueio_canada_epi"
-        ' Ids 6 and 80 are franchise classifications, whose save also e-mails; this one stays clear of them.
-        Dim classificacao = CInt(Sql("INSERT INTO classification (id, name, active) SELECT GREATEST(MAX(id), 100) + 1, 'Classe ' || @p0, TRUE FROM classification RETURNING id", Unico()))
+        ' Ids 6 and 80 are franchise classifications, whose save also e-mails; a new one stays clear of them.
+        Dim classificacao = CInt(Sql("INSERT INTO classification (name, active) VALUES ('Classe ' || @p0, TRUE) RETURNING id", Unico()))
         Dim id = CInt(Sql("INSERT INTO client (inscription, corporatename, tradename, email, phone, street, state, neighborhood, city, zipcode, country, " &
             "classification_id, galroviopartner, perc_royalties, perc_marketing, valor_servidor, cobrar_sell_out, bloqueio_grande_mercado, bloqueio_canada_epi, active) " &
             "VALUES (@p0, 'Razao Salva', 'Fantasia Salva', 'loja@x.com', '1133334444', 'Rua A, 10', 'SP', 'Centro', 'Santos', '11000-000', 'ARGENTINA', " &

@@ -101,7 +101,7 @@ Public Class ConsultasMenuTests
         Dim tabela = CInt(Sql("INSERT INTO sim_tabela_preco (id, licensed_id, sim_nome, sim_descricao, sim_active, sim_data_inicial, sim_data_final) SELECT COALESCE(MAX(id), 0) + 1, @p0, @p1, 'Tabela da consulta', TRUE, @p2, @p3 FROM sim_tabela_preco RETURNING id",
                               lic, nome, Mes, Mes.AddYears(1)))
         For Each precos In {({100D, 80D}), ({120D, 90D})}
-            Sql("INSERT INTO sim_tabela_preco_itens (sim_tabela_id, sim_product_integrationid, sim_preco, sim_preco_franquia, sim_active) VALUES (@p0, @p1, @p2, @p3, TRUE)",
+            Sql("INSERT INTO sim_tabela_preco_itens (id, sim_tabela_id, sim_product_integrationid, sim_preco, sim_preco_franquia, sim_active) SELECT id, @p0, @p1, @p2, @p3, TRUE FROM product WHERE integrationid=@p1",
                 tabela, NovoProduto(lic, referencia), precos(0), precos(1))
         Next
         Dim porReferencia = Consultar(Of frmConsultaTabela)(Function(m) m.ReferênciaToolStripMenuItem, lic)
@@ -231,7 +231,7 @@ Public Class ConsultasMenuTests
         Dim itens As New List(Of String)
         For Each precos In {({100D, 80D}), ({120D, 90D})}
             itens.Add(NovoProduto(lic, referencia))
-            Sql("INSERT INTO sim_tabela_preco_itens (sim_tabela_id, sim_product_integrationid, sim_preco, sim_preco_franquia, sim_active) VALUES (@p0, @p1, @p2, @p3, TRUE)", tabela, itens.Last, precos(0), precos(1))
+            Sql("INSERT INTO sim_tabela_preco_itens (id, sim_tabela_id, sim_product_integrationid, sim_preco, sim_preco_franquia, sim_active) SELECT id, @p0, @p1, @p2, @p3, TRUE FROM product WHERE integrationid=@p1", tabela, itens.Last, precos(0), precos(1))
         Next
         Sql("INSERT INTO client (inscription, corporatename, city, state, classification_id) VALUES (@p0, 'Franquia Abaixo', 'Blumenau', 'SC', 6), (@p1, 'Multimarca Abaixo', 'Joinville', 'SC', 1)", franquia, multi)
         NovaVenda(lic, franquia, itens(0), Mes, 5, 70, 8)

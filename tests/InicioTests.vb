@@ -63,7 +63,10 @@ Public Class InicioTests
         Assert.True(Entrar(nome, "segredo"))
         Dim pendencias = Menu.tbcGuias.TabPages(0).Controls.OfType(Of frmPendencias).Single()
         Assert.Equal("Pendências", Menu.tbcGuias.TabPages(0).Text)
-        Assert.Equal({"aberta"}, pendencias.dtgPendencias.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("referencia").Value))
+        ' Other tests' pendências default to user 7, which this user may be.
+        Dim referencias = pendencias.dtgPendencias.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("referencia").Value)).ToList()
+        Assert.Contains("aberta", referencias)
+        Assert.DoesNotContain("baixada", referencias)
     End Sub
 
     <Fact>

@@ -218,7 +218,7 @@ Public Class PedidosTests
         Dim ativa = Unico("TABELA ")
         ' The next id as the program takes it (MAX + 1), not the serial's.
         Dim idAtiva = CInt(Sql("INSERT INTO sim_tabela_preco (id, licensed_id, sim_nome, sim_active) SELECT COALESCE(MAX(id), 0) + 1, @p0, @p1, TRUE FROM sim_tabela_preco RETURNING id", lic, ativa))
-        Sql("INSERT INTO sim_tabela_preco_itens (sim_tabela_id, sim_product_integrationid, sim_active) VALUES (@p0, @p1, TRUE)", idAtiva, integracao)
+        Sql("INSERT INTO sim_tabela_preco_itens (id, sim_tabela_id, sim_product_integrationid, sim_active) SELECT id, @p0, @p1, TRUE FROM product WHERE integrationid=@p1", idAtiva, integracao)
 
         Dim tabela = GerarTabelaDosPendentes(lic)
         tabela.txtNome.Text = Unico("NOVA ")
