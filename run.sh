@@ -13,6 +13,7 @@ dpkg -s libgdiplus >/dev/null 2>&1 || need+=(libgdiplus)
 dpkg -s locales >/dev/null 2>&1 || need+=(locales)
 command -v soffice >/dev/null || need+=(libreoffice-calc-nogui)
 command -v pdftotext >/dev/null || need+=(poppler-utils)
+command -v xdg-open >/dev/null || need+=(xdg-utils)
 if [ ${#need[@]} -gt 0 ]; then
   apt-get update -qq
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null
@@ -28,8 +29,12 @@ if [ "$MODE" = test ]; then
   bash stubs/firebird/setup.sh
   bash stubs/Server/start.sh
   RUNNER="$(find "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3" -name xunit.console.exe -path '*net472*' | head -1)"
+  # The tests hand their saved files to an xdg-open that only logs them: the desktop's would start viewers under Xvfb.
+  OPENER="${STUB_DIR:-/tmp/simgalrovio-stubs}/bin"
+  mkdir -p "$OPENER"
+  printf '#!/bin/sh\nprintf "%%s\\n" "$1" >> "%s/xdg-open.log"\n' "$OPENER" > "$OPENER/xdg-open" && chmod +x "$OPENER/xdg-open"
   rc=0
-  xvfb-run -a mono "$RUNNER" tests/bin/Release/net48/SIMGalrovio.Tests.dll -parallel none -noshadow -xml tests/bin/resultados.xml || rc=$?
+  PATH="$OPENER:$PATH" xvfb-run -a mono "$RUNNER" tests/bin/Release/net48/SIMGalrovio.Tests.dll -parallel none -noshadow -xml tests/bin/resultados.xml || rc=$?
   python3 - <<'PY'
 import xml.etree.ElementTree as ET
 a = ET.parse("tests/bin/resultados.xml").getroot().find("assembly")

@@ -300,9 +300,9 @@ Public Class frmCadastrarChamado
                     ' Extensions listed in PATHEXT are only shown selected in Explorer and are not
                     ' run. All other files open with their associated program.
                     If ExtensaoExecutavel(Path.GetExtension(arquivoAnexo)) Then
-                        System.Diagnostics.Process.Start("explorer.exe", "/select,""" & arquivoAnexo & """")
+                        Process.Start("explorer.exe", "/select,""" & arquivoAnexo & """")
                     Else
-                        System.Diagnostics.Process.Start(arquivoAnexo)
+                        Process.Start(arquivoAnexo)
                     End If
                 Catch erro As Exception
                     MsgBox("Erro ao abrir anexo: " & vbCrLf & vbCrLf & erro.Message)

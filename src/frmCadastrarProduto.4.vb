@@ -57,7 +57,7 @@ Partial Public Class frmCadastrarProduto
                         File.WriteAllBytes(caminhoTemp & "anexo." & dtgAnexos.Item("extensao", e.RowIndex).Value, arquivoBytes)
                         ' Opens the temp copy with the program Windows associates with its
                         ' extension.
-                        System.Diagnostics.Process.Start(caminhoTemp & "anexo." & dtgAnexos.Item("extensao", e.RowIndex).Value)
+                        Process.Start(caminhoTemp & "anexo." & dtgAnexos.Item("extensao", e.RowIndex).Value)
 
                     ElseIf e.ColumnIndex = baixar.Index Then
                         Try

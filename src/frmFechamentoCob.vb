@@ -287,7 +287,7 @@ Public Class frmFechamentoCob
             Marshal.ReleaseComObject(pastaTrabalho)
             Marshal.ReleaseComObject(AppExcel)
 
-            System.Diagnostics.Process.Start(IO.Path.GetTempPath() & "COB" & ".xlsx")
+            Process.Start(IO.Path.GetTempPath() & "COB" & ".xlsx")
         Else
             Console.WriteLine("Planilha não encontrada.")
         End If

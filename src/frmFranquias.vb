@@ -349,7 +349,7 @@ Public Class frmFranquias
         ' in a separate process with its associated program.
         word.Quit()
 
-        System.Diagnostics.Process.Start(System.IO.Path.GetTempPath() & "franquia.docx")
+        Process.Start(System.IO.Path.GetTempPath() & "franquia.docx")
 
     End Sub
 

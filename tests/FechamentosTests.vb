@@ -360,11 +360,7 @@ Public Class FechamentosTests
             cob.cbxLicenciado.SelectedItem = cob.cbxLicenciado.Items.OfType(Of MeuItemData).Single(Function(i) CInt(i.Valor) = lic)
             cob.dtpInicial.Value = Mes
             cob.dtpFinal.Value = Mes
-            Try
-                cob.btnGerarRelatorio.PerformClick()
-            Catch ex As ComponentModel.Win32Exception
-                ' Opening the written file needs a program associated with .xlsx, which this machine lacks.
-            End Try
+            cob.btnGerarRelatorio.PerformClick()
         End Using
         Using livro As New XLWorkbook(arquivo)
             Dim planilha = livro.Worksheet("Analítico")

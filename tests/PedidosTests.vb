@@ -93,11 +93,7 @@ Public Class PedidosTests
         IO.File.Delete(arquivo)
 
         Dim detalhe = AbrirPedido(codigo)
-        Try
-            detalhe.btnGerarRelatorio.PerformClick()
-        Catch ex As ComponentModel.Win32Exception
-            ' Process.Start finds no PDF viewer here; the file is written before it.
-        End Try
+        detalhe.btnGerarRelatorio.PerformClick()
 
         Dim conteudo = Text.Encoding.GetEncoding(1252).GetString(New PdfReader(arquivo).GetPageContent(1))
         Assert.Contains("(Produto " & referencia & ")Tj", conteudo)

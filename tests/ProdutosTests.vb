@@ -149,11 +149,7 @@ Public Class ProdutosTests
         Using r As New Respostas
             Dim editor = EditarPelaLista(c, referencia)
             editor.TabControl1.SelectedTab = editor.TabPage1
-            Try
-                editor.btnExportar.PerformClick()
-            Catch ex As ComponentModel.Win32Exception
-                ' Opening the written file needs a program associated with .xlsx, which this machine lacks.
-            End Try
+            editor.btnExportar.PerformClick()
             editor.Close()
         End Using
         Using livro As New XLWorkbook(arquivo)

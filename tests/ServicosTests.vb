@@ -107,11 +107,7 @@ Public Class ServicosTests
             anexos.btnAdicionar.PerformClick()
             Assert.Contains("Anexo incluído com sucesso.", r.Textos)
             Assert.Equal({nome}, anexos.dtgAnexos.Rows.Cast(Of DataGridViewRow).Select(Function(l) CStr(l.Cells(0).Value)))
-            Try
-                Clicar(anexos.dtgAnexos, 0, 0)
-            Catch ex As TargetInvocationException When TypeOf ex.InnerException Is ComponentModel.Win32Exception
-                ' No program here opens the downloaded file; it was written before the attempt.
-            End Try
+            Clicar(anexos.dtgAnexos, 0, 0)
             anexos.Close()
             detalhe.Close()
         End Using
