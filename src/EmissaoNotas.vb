@@ -20,7 +20,7 @@ Module EmissaoNotas
 
     ''' <summary>
     ''' The closings of month mes (or, given id, that one closing) with an amount of tipo: id, nome,
-    ''' mes, valor, nota, complemento (the recipient's complement exists), the complement's columns
+    ''' mes, valor, nota (a royalties closing's note number), complemento (the recipient's complement exists), the complement's columns
     ''' and the product's codigo, descricao, centro_custo and plano_contas.
     ''' </summary>
     Public Function fechamentosNota(tipo As String, mes As Date, Optional id As Integer = 0) As DataTable
@@ -45,7 +45,7 @@ Module EmissaoNotas
             If tipo = "Royalties" Then valor = "(COALESCE(f.royalties_saldo, 0) + COALESCE((SELECT SUM(CASE a.tipo WHEN 'A' THEN a.valor WHEN 'D' THEN -a.valor END) FROM fechamento_ajuste a" &
                 " WHERE a.licensed_id=f.licensed_id AND a.mes_fechamento=f.mes_fechamento), 0) - COALESCE((SELECT SUM(an.valor) FROM fechamento_antecipacao an" &
                 " WHERE an.licensed_id=f.licensed_id AND an.mes_fechamento=f.mes_fechamento), 0))"
-            sql = "SELECT f.id, l.name AS nome, f.mes_fechamento AS mes, " & valor & " AS valor, f.nota_fiscal AS nota, l.cnpj AS cnpj_destinatario, x.licensed_id IS NOT NULL AS complemento, x.*" & servico &
+            sql = "SELECT f.id, l.name AS nome, f.mes_fechamento AS mes, " & valor & " AS valor, " & If(tipo = "Royalties", "f.nota_fiscal", "NULL") & " AS nota, l.cnpj AS cnpj_destinatario, x.licensed_id IS NOT NULL AS complemento, x.*" & servico &
                   " FROM fechamento_licenciado f JOIN licensed l ON l.id=f.licensed_id LEFT JOIN licensed_fina x ON x.licensed_id=f.licensed_id" & produto &
                   " WHERE (f.id=@id OR @id=0 AND f.mes_fechamento=@mes) AND " & valor & ">0 ORDER BY l.name"
         End If

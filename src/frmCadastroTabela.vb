@@ -23,6 +23,8 @@ Public Class frmCadastroTabela
         Me.BindingContext = New BindingContext
         pnlDetalhe.Visible = detalhe IsNot Nothing
         carregaGrade(dtgDados)
+        ' The grid enters its first row while the rows are added, before that row's Tag holds its keys.
+        If dtgDados.CurrentRow IsNot Nothing Then mostraDetalhe(dtgDados.CurrentRow.Tag)
     End Sub
 
     Private Function tabelaDa(grade As DataGridView) As TabelaCadastro
@@ -113,33 +115,33 @@ Public Class frmCadastroTabela
 
     ''' <summary>
     ''' Saves the edited cell: a new row is inserted with the values it holds, a saved one updated in
-    ''' that column; both give the row's keys back into its Tag. A row named by a serial id must have a
-    ''' name (the first value column) that no other row has.
+    ''' that column; both give the row's keys back into its Tag. A value the screen refuses (not of the
+    ''' column's type, or a name or key that recusa refuses) goes back to the stored one in its cell.
     ''' </summary>
     Private Sub grade_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dtgDados.CellEndEdit, dtgDetalhe.CellEndEdit
         Dim grade As DataGridView = sender
         Dim t = tabelaDa(grade)
         Dim linha = grade.Rows(e.RowIndex)
         Dim coluna = grade.Columns(e.ColumnIndex).Name
-        Dim valor = converte(linha.Cells(coluna), linha.Cells(coluna).Value)
-        If t.colunasMd5.Contains(coluna) Then
-            ' Leaving the password cell without typing keeps the stored password.
-            If valor & "" = "" Then Exit Sub
-            valor = GetMd5Hash(valor)
-            linha.Cells(coluna).Value = Nothing
-        End If
         Using conn = GetConnection("")
             conn.Open()
-            If t.chaves.Except(t.colunas).Any() Then
-                Dim nome = Trim(linha.Cells(t.colunas(0)).Value & "")
-                If nome = "" Then
-                    MsgBox("Informe o nome do cadastro.", MsgBoxStyle.Exclamation)
-                    Exit Sub
-                End If
-                If Not validaCadastro(conn, t.tabela, t.chaves(0), If(linha.Tag Is Nothing, "0", linha.Tag(0)), t.colunas(0), cSQLString(nome)) Then
-                    MsgBox("Já existe um cadastro com o nome " & nome & ".", MsgBoxStyle.Exclamation)
-                    Exit Sub
-                End If
+            Dim valor, motivo As Object
+            Try
+                valor = converte(linha.Cells(coluna), linha.Cells(coluna).Value)
+                motivo = recusa(conn, t, linha, coluna, valor)
+            Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is OverflowException
+                motivo = "Valor inválido."
+            End Try
+            If motivo IsNot Nothing Then
+                MsgBox(motivo, MsgBoxStyle.Exclamation)
+                linha.Cells(coluna).Value = If(linha.Tag Is Nothing, Nothing, converte(linha.Cells(coluna), comando(conn, t, linha, "SELECT " & coluna & " FROM " & t.tabela).ExecuteScalar(), True))
+                Exit Sub
+            End If
+            If t.colunasMd5.Contains(coluna) Then
+                ' Leaving the password cell without typing keeps the stored password.
+                If valor & "" = "" Then Exit Sub
+                valor = GetMd5Hash(valor)
+                linha.Cells(coluna).Value = Nothing
             End If
             Dim cmd As NpgsqlCommand
             If linha.Tag Is Nothing Then
@@ -164,6 +166,32 @@ Public Class frmCadastroTabela
         End Using
         If grade Is dtgDados Then mostraDetalhe(linha.Tag)
     End Sub
+
+    ''' <summary>
+    ''' Why the row can't take valor in coluna, or Nothing. A row named by a serial id must have a name
+    ''' (the first value column) that no other row has; a row keyed by its own columns, a key that is
+    ''' not empty and that no other row (of the same master row) holds.
+    ''' </summary>
+    Private Function recusa(conn As NpgsqlConnection, t As TabelaCadastro, linha As DataGridViewRow, coluna As String, valor As Object) As String
+        If t.chaves.Except(t.colunas).Any() Then
+            Dim nome = Trim(linha.Cells(t.colunas(0)).Value & "")
+            If nome = "" Then Return "Informe o nome do cadastro."
+            If Not validaCadastro(conn, t.tabela, t.chaves(0), If(linha.Tag Is Nothing, "0", linha.Tag(0)), t.colunas(0), cSQLString(nome)) Then Return "Já existe um cadastro com o nome " & nome & "."
+            Return Nothing
+        End If
+        Dim chave = t.chaves.Select(Function(k) If(k = coluna, valor, converte(linha.Cells(k), linha.Cells(k).Value))).ToArray()
+        If chave.All(Function(v) v & "" = "") Then Return "Informe o nome do cadastro."
+        If linha.Tag IsNot Nothing AndAlso chave.SequenceEqual(linha.Tag) Then Return Nothing
+        Using cmd As New NpgsqlCommand("SELECT COUNT(*) FROM " & t.tabela & " WHERE " & String.Join(" AND ", t.chaves.Select(Function(k, i) k & " IS NOT DISTINCT FROM @v" & i)) &
+                                       If(t.colunaPai Is Nothing, "", " AND " & t.colunaPai & "=@pai"), conn)
+            cmd.Parameters.AddWithValue("@pai", If(idPai, DBNull.Value))
+            For i = 0 To chave.Length - 1
+                cmd.Parameters.AddWithValue("@v" & i, chave(i))
+            Next
+            If CLng(cmd.ExecuteScalar()) = 0 Then Return Nothing
+        End Using
+        Return "Já existe um cadastro com o nome " & String.Join(" - ", t.chaves.Select(Function(k) linha.Cells(k).Value & "")) & "."
+    End Function
 
     Private Sub dtgDados_RowEnter(sender As Object, e As DataGridViewCellEventArgs) Handles dtgDados.RowEnter
         mostraDetalhe(dtgDados.Rows(e.RowIndex).Tag)

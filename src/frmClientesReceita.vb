@@ -257,8 +257,8 @@ Public Class frmClientesReceita
     Private Sub consultaLote_click(sender As Object, e As EventArgs) Handles Button1.Click
         Me.Cursor = Cursors.WaitCursor
 
-        ' The dictionary is keyed by the unmasked number, so Add throws if two checked rows share
-        ' the same number. The integer id is stored as its string form.
+        ' The dictionary is keyed by the client's id, as its string form, so two checked rows with the
+        ' same number (one store, a client of two licensees) are each filled.
         Dim hcnpjCpfLote As Dictionary(Of String, String) = New Dictionary(Of String, String)
         Dim retorno As String
         For number As Integer = 0 To dtgDados.RowCount - 1
@@ -267,7 +267,7 @@ Public Class frmClientesReceita
                 ' The mask is removed because the grid shows the formatted value produced by
                 ' FormatarCnpjCpf.
                 Dim cnpjCpf As String = dtgDados("cnpjCpf", number).Value.ToString().Replace("-", "").Replace(".", "").Replace("/", "")
-                hcnpjCpfLote.Add(cnpjCpf, id)
+                hcnpjCpfLote.Add(id, cnpjCpf)
             End If
         Next
 

@@ -31,6 +31,7 @@ Public Class CadastroTabelaTests
             Digitar(tela.dtgDados, "name", linha, outro)
             Digitar(tela.dtgDados, "name", linha, "")
             Assert.Equal({"Já existe um cadastro com o nome " & outro & ".", "Informe o nome do cadastro."}, r.Textos)
+            Assert.Equal(nome & " B", tela.dtgDados("name", linha).Value)
             Assert.Equal(nome & " B", Sql("SELECT name FROM division WHERE id=@p0", id))
             Clicar(tela.dtgDados, 0, linha)
             Assert.Equal("Deseja remover este cadastro?", r.Textos.Last)
@@ -47,6 +48,10 @@ Public Class CadastroTabelaTests
             tela.btnNovo.PerformClick()
             Dim linha = tela.dtgDados.CurrentRow.Index
             Digitar(tela.dtgDados, "sim_corgalrovio", linha, cor)
+            Digitar(tela.dtgDados, "sim_millenium_id", linha, "doze")
+            Assert.Equal({"Valor inválido."}, r.Textos)
+            Assert.Equal("", tela.dtgDados("sim_millenium_id", linha).Value & "")
+            r.Textos.Clear()
             Digitar(tela.dtgDados, "code", linha, "77")
             tela.btnNovoDetalhe.PerformClick()
             Digitar(tela.dtgDetalhe, "id", 0, licenciado)
@@ -62,6 +67,29 @@ Public Class CadastroTabelaTests
         End Using
     End Sub
 
+    ''' <summary>Filiais, keyed by licensee and code: a key that another row holds, or none, is refused and the cell goes back; an edit changes only its own row.</summary>
+    <Fact>
+    Public Sub FilialRecusaChaveRepetidaOuVaziaEAlteraSoASuaLinha()
+        Dim licenciado = "Licenciado " & Unico(), semChave = "Sem chave " & Unico()
+        Dim lic = CInt(Sql("INSERT INTO licensed (name, cnpj) VALUES (@p0, @p1) RETURNING id", licenciado, Digitos(14)))
+        Sql("INSERT INTO licensed_filiais (licensed_id, codigo_filial, descricao) VALUES (@p0, '001', 'Matriz')", lic)
+        Using r As New Respostas
+            Dim tela = AbrirPeloMenu(Of frmCadastroTabela)(Function(m) m.FiliaisToolStripMenuItem)
+            tela.btnNovo.PerformClick()
+            Dim linha = tela.dtgDados.CurrentRow.Index
+            Digitar(tela.dtgDados, "descricao", linha, semChave)
+            Assert.Equal("", tela.dtgDados("descricao", linha).Value & "")
+            Digitar(tela.dtgDados, "licensed_id", linha, licenciado)
+            Digitar(tela.dtgDados, "codigo_filial", linha, "001")
+            Assert.Equal("", tela.dtgDados("codigo_filial", linha).Value & "")
+            Digitar(tela.dtgDados, "codigo_filial", linha, "002")
+            Digitar(tela.dtgDados, "descricao", linha, "Loja")
+            Assert.Equal({"Informe o nome do cadastro.", "Já existe um cadastro com o nome " & licenciado & " - 001."}, r.Textos)
+        End Using
+        Assert.Equal("001 Matriz|002 Loja", Sql("SELECT string_agg(codigo_filial || ' ' || descricao, '|' ORDER BY codigo_filial) FROM licensed_filiais WHERE licensed_id=@p0", lic))
+        Assert.Equal(0L, Sql("SELECT COUNT(*) FROM licensed_filiais WHERE descricao=@p0", semChave))
+    End Sub
+
     ''' <summary>A profile made in Perfis with one permission, a user made in Usuários in it: the user logs in and sees only that item.</summary>
     <Fact>
     Public Sub UsuarioCadastradoEntraEVeOsItensDoPerfil()
@@ -75,6 +103,8 @@ Public Class CadastroTabelaTests
             Digitar(perfis.dtgDetalhe, "permissions_id", 0, "cfop_view")
 
             Dim usuarios = AbrirPeloMenu(Of frmCadastroTabela)(Function(m) m.UsuáriosToolStripMenuItem)
+            Assert.True(usuarios.pnlDetalhe.Enabled)
+            Assert.Equal(Sql("SELECT COUNT(*) FROM users_profile WHERE users_id=@p0", usuarios.dtgDados.CurrentRow.Tag(0)), CLng(usuarios.dtgDetalhe.RowCount))
             usuarios.btnNovo.PerformClick()
             Dim linha = usuarios.dtgDados.CurrentRow.Index
             Digitar(usuarios.dtgDados, "name", linha, usuario)

@@ -373,6 +373,25 @@ Public Class ClientesTests
         Assert.Equal("JARDIM SAO JOSE,", regra.txtBairros.Text)
     End Sub
 
+    ''' <summary>Atualizar Receita > Consulta RF Lote: one store, a client of two licensees (a row each), fills both rows.</summary>
+    <Fact>
+    Public Sub ConsultaRfLoteDeDuasLinhasComOMesmoCnpjPreencheAsDuas()
+        Const cnpj = "31323334000120"
+        Dim ids = Enumerable.Range(0, 2).Select(Function(i) CInt(Sql("INSERT INTO client (inscription, corporatename, active) VALUES (@p0, 'A consultar', TRUE) RETURNING id", cnpj))).ToArray()
+        Dim receita = AbrirPeloMenu(Of frmClientesReceita)(Function(m) m.AtualizarReceitaToolStripMenuItem)
+        receita.cbxCidade.SelectedIndex = -1
+        receita.txtCnpjCpf.Text = cnpj
+        receita.btnConsultar.PerformClick()
+        For Each linha As DataGridViewRow In receita.dtgDados.Rows
+            linha.Cells(receita.cCheck.Index).Value = True
+        Next
+        Using r As New Respostas
+            receita.Button1.PerformClick()
+            Assert.Equal({"Concluído"}, r.Textos)
+        End Using
+        Assert.Equal(0L, Sql("SELECT COUNT(*) FROM client WHERE id = ANY(@p0) AND corporatename='A consultar'", ids))
+    End Sub
+
     <Fact>
     Public Sub FranquiaSalvaAvisaODestinatarioDaConfiguracao()
         Dim nome = "FRANQUIA" & Unico() ' Without spaces: the subject comes Q-encoded, spaces as =20.

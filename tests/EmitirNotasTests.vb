@@ -73,6 +73,16 @@ Public Class EmitirNotasTests
     End Sub
 
     <Fact>
+    Public Sub NotaDeRoyaltiesSoApareceNaListaDeRoyalties()
+        Dim f = NovoFechamento(NovoLicenciado("30"), royalties:=200, marketing:=90)
+        Sql("UPDATE fechamento_licenciado SET nota_fiscal='4321' WHERE id=@p0", f)
+        Dim royalties = AbrirPeloMenu(Of frmEmitirNotas)(Function(m) m.EmitirNotasRoyaltiesToolStripMenuItem)
+        Assert.Equal("4321", royalties.dtgDados("cNota", Linha(royalties, f)).Value)
+        Dim marketing = AbrirPeloMenu(Of frmEmitirNotas)(Function(m) m.EmitirNotasMarketingToolStripMenuItem)
+        Assert.Equal("", marketing.dtgDados("cNota", Linha(marketing, f)).Value)
+    End Sub
+
+    <Fact>
     Public Sub FechamentoSemComplementoAvisaENaoPostaNada()
         NovoProduto("Pirataria")
         Dim nome = "Licenciado Sem Complemento " & Unico()
