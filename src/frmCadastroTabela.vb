@@ -245,7 +245,8 @@ End Class
 ''' <summary>
 ''' The table a frmCadastroTabela grid edits, as the menu handler names it. The keys name a row in
 ''' UPDATE and DELETE. A key that is no value column is the table's serial id, which the INSERT
-''' returns; such a table's first value column is the row's name, never empty nor repeated.
+''' returns; such a table's first value column is the row's name, never empty nor repeated. Other
+''' tables' keys are never all empty nor repeated (within the master row).
 ''' </summary>
 Public Class TabelaCadastro
     Public tabela As String
