@@ -100,13 +100,13 @@ Public Class frmCadastroTabela
         Return If(opcoes.Rows.Cast(Of DataRow).FirstOrDefault(Function(o) o(de) & "" = valor & "")?(1 - de), DBNull.Value)
     End Function
 
-    ''' <summary>A command on the grid's table: with the row's keys as its WHERE once the row is saved, and @pai for the detail's parent.</summary>
-    Private Function comando(conn As NpgsqlConnection, t As TabelaCadastro, linha As DataGridViewRow, sql As String) As NpgsqlCommand
+    ''' <summary>A command on the grid's table: with the keys given (a row's Tag, Nothing before the row is saved) as its WHERE, and @pai for the detail's parent.</summary>
+    Private Function comando(conn As NpgsqlConnection, t As TabelaCadastro, chaves As Object(), sql As String) As NpgsqlCommand
         Dim cmd As New NpgsqlCommand(sql, conn)
         cmd.Parameters.AddWithValue("@pai", If(idPai, DBNull.Value))
-        If linha.Tag Is Nothing Then Return cmd
+        If chaves Is Nothing Then Return cmd
         For i = 0 To t.chaves.Length - 1
-            cmd.Parameters.AddWithValue("@k" & i, linha.Tag(i))
+            cmd.Parameters.AddWithValue("@k" & i, chaves(i))
         Next
         cmd.CommandText &= " WHERE " & String.Join(" AND ", t.chaves.Select(Function(k, i) k & " IS NOT DISTINCT FROM @k" & i)) &
                            If(t.colunaPai Is Nothing, "", " AND " & t.colunaPai & "=@pai")
@@ -134,7 +134,7 @@ Public Class frmCadastroTabela
             End Try
             If motivo IsNot Nothing Then
                 MsgBox(motivo, MsgBoxStyle.Exclamation)
-                linha.Cells(coluna).Value = If(linha.Tag Is Nothing, Nothing, converte(linha.Cells(coluna), comando(conn, t, linha, "SELECT " & coluna & " FROM " & t.tabela).ExecuteScalar(), True))
+                linha.Cells(coluna).Value = If(linha.Tag Is Nothing, Nothing, converte(linha.Cells(coluna), comando(conn, t, linha.Tag, "SELECT " & coluna & " FROM " & t.tabela).ExecuteScalar(), True))
                 Exit Sub
             End If
             If t.colunasMd5.Contains(coluna) Then
@@ -146,13 +146,13 @@ Public Class frmCadastroTabela
             Dim cmd As NpgsqlCommand
             If linha.Tag Is Nothing Then
                 Dim colunas = If(t.colunaPai Is Nothing, t.colunas, t.colunas.Concat({t.colunaPai}).ToArray())
-                cmd = comando(conn, t, linha, "INSERT INTO " & t.tabela & " (" & String.Join(", ", colunas) & ") VALUES (" &
+                cmd = comando(conn, t, Nothing, "INSERT INTO " & t.tabela & " (" & String.Join(", ", colunas) & ") VALUES (" &
                                               String.Join(", ", colunas.Select(Function(c, i) If(c = t.colunaPai, "@pai", "@c" & i))) & ")")
                 For i = 0 To t.colunas.Length - 1
                     cmd.Parameters.AddWithValue("@c" & i, If(t.colunas(i) = coluna, valor, converte(linha.Cells(t.colunas(i)), linha.Cells(t.colunas(i)).Value)))
                 Next
             Else
-                cmd = comando(conn, t, linha, "UPDATE " & t.tabela & " SET " & coluna & "=@valor")
+                cmd = comando(conn, t, linha.Tag, "UPDATE " & t.tabela & " SET " & coluna & "=@valor")
                 cmd.Parameters.AddWithValue("@valor", valor)
             End If
             cmd.CommandText &= " RETURNING " & String.Join(", ", t.chaves)
@@ -182,14 +182,7 @@ Public Class frmCadastroTabela
         Dim chave = t.chaves.Select(Function(k) If(k = coluna, valor, converte(linha.Cells(k), linha.Cells(k).Value))).ToArray()
         If chave.All(Function(v) v & "" = "") Then Return "Informe o nome do cadastro."
         If linha.Tag IsNot Nothing AndAlso chave.SequenceEqual(linha.Tag) Then Return Nothing
-        Using cmd As New NpgsqlCommand("SELECT COUNT(*) FROM " & t.tabela & " WHERE " & String.Join(" AND ", t.chaves.Select(Function(k, i) k & " IS NOT DISTINCT FROM @v" & i)) &
-                                       If(t.colunaPai Is Nothing, "", " AND " & t.colunaPai & "=@pai"), conn)
-            cmd.Parameters.AddWithValue("@pai", If(idPai, DBNull.Value))
-            For i = 0 To chave.Length - 1
-                cmd.Parameters.AddWithValue("@v" & i, chave(i))
-            Next
-            If CLng(cmd.ExecuteScalar()) = 0 Then Return Nothing
-        End Using
+        If CLng(comando(conn, t, chave, "SELECT COUNT(*) FROM " & t.tabela).ExecuteScalar()) = 0 Then Return Nothing
         Return "Já existe um cadastro com o nome " & String.Join(" - ", t.chaves.Select(Function(k) linha.Cells(k).Value & "")) & "."
     End Function
 
@@ -218,7 +211,7 @@ Public Class frmCadastroTabela
         If MsgBox("Deseja remover este cadastro?", vbYesNo) = vbYes Then
             Using conn = GetConnection("")
                 conn.Open()
-                comando(conn, tabelaDa(grade), grade.Rows(e.RowIndex), "DELETE FROM " & tabelaDa(grade).tabela).ExecuteNonQuery()
+                comando(conn, tabelaDa(grade), grade.Rows(e.RowIndex).Tag, "DELETE FROM " & tabelaDa(grade).tabela).ExecuteNonQuery()
             End Using
             grade.Rows.RemoveAt(e.RowIndex)
         End If
