@@ -3,7 +3,8 @@
 ' it with its associated program; Mono 6.8 never starts the desktop's opener for it and throws
 ' instead. This type, in the program's root namespace, is found before System.Diagnostics.Process
 ' (a project import), so those calls come here: on Unix the name goes to xdg-open as its one
-' argument, without a shell and without waiting; elsewhere, and for every other form of Start, to
+' argument, without a shell and without waiting, its "\" turned into "/" as Mono does for the file
+' itself (the Windows shell takes such names); elsewhere, and for every other form of Start, to
 ' System.Diagnostics.Process unchanged.
 Namespace SIM_Galrovio
 
@@ -14,7 +15,7 @@ Namespace SIM_Galrovio
         Public Shared Function Start(fileName As String) As Global.System.Diagnostics.Process
             If Environment.OSVersion.Platform <> PlatformID.Unix Then Return Global.System.Diagnostics.Process.Start(fileName)
             ' Mono splits the arguments as a POSIX shell would: in single quotes only a quote needs escaping.
-            Return Global.System.Diagnostics.Process.Start(New Global.System.Diagnostics.ProcessStartInfo("xdg-open", "'" & fileName.Replace("'", "'\''") & "'") With {.UseShellExecute = False})
+            Return Global.System.Diagnostics.Process.Start(New Global.System.Diagnostics.ProcessStartInfo("xdg-open", "'" & fileName.Replace("\", "/").Replace("'", "'\''") & "'") With {.UseShellExecute = False})
         End Function
 
         Public Shared Function Start(fileName As String, arguments As String) As Global.System.Diagnostics.Process

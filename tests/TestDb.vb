@@ -1,6 +1,20 @@
 Imports FirebirdSql.Data.FirebirdClient
 Imports Npgsql
 
+<Assembly: SemContextoDeSincronizacao>
+
+''' <summary>
+''' What My.Application's Startup does before the first form, which the tests show without it: no
+''' WindowsFormsSynchronizationContext, in which Mono would now and then leave a SIM Master call waiting.
+''' </summary>
+Friend NotInheritable Class SemContextoDeSincronizacaoAttribute
+    Inherits Xunit.Sdk.BeforeAfterTestAttribute
+
+    Public Overrides Sub Before(metodo As Reflection.MethodInfo)
+        WindowsFormsSynchronizationContext.AutoInstall = False
+    End Sub
+End Class
+
 ''' <summary>Rows a test inserts into the local databases and reads back, and the ways a test reaches the program's screens.</summary>
 Friend Module TestDb
     Friend Function Conectar() As NpgsqlConnection

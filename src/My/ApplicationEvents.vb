@@ -6,6 +6,10 @@ Namespace My
         ''' the check, cancels the start, so the login never shows.
         ''' </summary>
         Private Sub MyApplication_Startup(sender As Object, e As ApplicationServices.StartupEventArgs) Handles Me.Startup
+            ' No WindowsFormsSynchronizationContext on the UI thread: the screens call SIM Master blocking
+            ' there, and Mono's HTTP stack now and then posts a step of the reply to that context, which the
+            ' blocked thread never runs, so the call waits out its timeout. Nothing of the program uses it.
+            System.Windows.Forms.WindowsFormsSynchronizationContext.AutoInstall = False
             Dim recusou As EventHandler = Sub() e.Cancel = True
             AddHandler System.Windows.Forms.Application.Idle, recusou
             validaToken()
