@@ -169,8 +169,8 @@ Public Class frmCadastroTabela
 
     ''' <summary>
     ''' Why the row can't take valor in coluna, or Nothing. A row named by a serial id must have a name
-    ''' (the first value column) that no other row has; a row keyed by its own columns, a key that is
-    ''' not empty and that no other row (of the same master row) holds.
+    ''' (the first value column) that no other row has; a row keyed by its own columns, a key with some
+    ''' value set (a list's blank value is one) that no other row (of the same master row) holds.
     ''' </summary>
     Private Function recusa(conn As NpgsqlConnection, t As TabelaCadastro, linha As DataGridViewRow, coluna As String, valor As Object) As String
         If t.chaves.Except(t.colunas).Any() Then
@@ -180,7 +180,7 @@ Public Class frmCadastroTabela
             Return Nothing
         End If
         Dim chave = t.chaves.Select(Function(k) If(k = coluna, valor, converte(linha.Cells(k), linha.Cells(k).Value))).ToArray()
-        If chave.All(Function(v) v & "" = "") Then Return "Informe o nome do cadastro."
+        If chave.All(Function(v) IsDBNull(v)) Then Return "Informe o nome do cadastro."
         If linha.Tag IsNot Nothing AndAlso chave.SequenceEqual(linha.Tag) Then Return Nothing
         If CLng(comando(conn, t, chave, "SELECT COUNT(*) FROM " & t.tabela).ExecuteScalar()) = 0 Then Return Nothing
         Return "Já existe um cadastro com o nome " & String.Join(" - ", t.chaves.Select(Function(k) linha.Cells(k).Value & "")) & "."

@@ -90,7 +90,7 @@ Public Class CadastroTabelaTests
         Assert.Equal(0L, Sql("SELECT COUNT(*) FROM licensed_filiais WHERE descricao=@p0", semChave))
     End Sub
 
-    ''' <summary>A profile made in Perfis with one permission, a user made in Usuários in it: the user logs in and sees only that item.</summary>
+    ''' <summary>A profile made in Perfis with the blank permission and one other, a user made in Usuários in it: the user logs in and sees only their items.</summary>
     <Fact>
     Public Sub UsuarioCadastradoEntraEVeOsItensDoPerfil()
         Dim perfil = "PERFIL " & Unico(), usuario = "USUARIO " & Unico()
@@ -100,7 +100,9 @@ Public Class CadastroTabelaTests
             perfis.btnNovo.PerformClick()
             Digitar(perfis.dtgDados, "name", perfis.dtgDados.CurrentRow.Index, perfil)
             perfis.btnNovoDetalhe.PerformClick()
-            Digitar(perfis.dtgDetalhe, "permissions_id", 0, "cfop_view")
+            Digitar(perfis.dtgDetalhe, "permissions_id", 0, "")
+            perfis.btnNovoDetalhe.PerformClick()
+            Digitar(perfis.dtgDetalhe, "permissions_id", 1, "cfop_view")
 
             Dim usuarios = AbrirPeloMenu(Of frmCadastroTabela)(Function(m) m.UsuáriosToolStripMenuItem)
             Assert.True(usuarios.pnlDetalhe.Enabled)
@@ -116,6 +118,7 @@ Public Class CadastroTabelaTests
             Assert.Empty(r.Textos)
         End Using
         Assert.Equal(GetMd5Hash("segredo"), Sql("SELECT senha FROM users WHERE name=@p0", usuario))
+        Assert.Equal(",cfop_view", Sql("SELECT string_agg(permissions_id, ',' ORDER BY permissions_id) FROM profile_permission pp JOIN profile p ON p.id=pp.profile_id WHERE p.name=@p0", perfil))
 
         Forms.frmMenu = Nothing
         Using msgs As New Mensagens, login As New frmLogin
@@ -125,6 +128,7 @@ Public Class CadastroTabelaTests
             login.btnEntrar.PerformClick()
             Assert.True(Forms.frmMenu.Visible)
             Assert.True(Forms.frmMenu.CFOPToolStripMenuItem.Available)
+            Assert.True(Forms.frmMenu.ConsultaSaldoPedidosToolStripMenuItem.Available)
             Assert.False(Forms.frmMenu.ConsultaToolStripMenuItem.Available)
             Forms.frmMenu = Nothing
         End Using
