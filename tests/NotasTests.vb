@@ -99,15 +99,9 @@ Public Class NotasTests
         End Get
     End Property
 
-    ''' <summary>Waits (pumping messages) until the SIM Master stand-in has logged linha the given number of times.</summary>
+    ''' <summary>Waits until the SIM Master stand-in has logged linha the given number of times.</summary>
     Private Shared Function SimMasterRecebeu(linha As String, vezes As Integer) As Boolean
-        Dim limite = Now.AddSeconds(15)
-        Do
-            If File.Exists(LogSimMaster) AndAlso File.ReadAllLines(LogSimMaster).Count(Function(l) l = linha) >= vezes Then Return True
-            Application.DoEvents()
-            Threading.Thread.Sleep(100)
-        Loop While Now < limite
-        Return False
+        Return Registrou(LogSimMaster, linha, vezes)
     End Function
 
     <Fact>

@@ -92,9 +92,9 @@ Public Class PedidosTests
         Dim arquivo = IO.Path.Combine(Application.StartupPath, "relatorioPedido.pdf")
         IO.File.Delete(arquivo)
 
-        ' The xdg-open first on PATH is run.sh's, which logs each name it is given.
-        Dim registro = IO.Path.Combine(Environment.GetEnvironmentVariable("PATH").Split(":"c).First(Function(d) IO.File.Exists(IO.Path.Combine(d, "xdg-open"))), "xdg-open.log")
-        Dim antes = If(IO.File.Exists(registro), IO.File.ReadAllLines(registro).Length, 0)
+        ' run.sh gives the tests an xdg-open that logs each name it is given.
+        Dim registro = IO.Path.Combine(If(Environment.GetEnvironmentVariable("STUB_DIR"), "/tmp/simgalrovio-stubs"), "bin", "xdg-open.log")
+        Dim antes = If(IO.File.Exists(registro), IO.File.ReadAllLines(registro).Count(Function(l) l = arquivo), 0)
 
         Dim detalhe = AbrirPedido(codigo)
         detalhe.btnGerarRelatorio.PerformClick()
@@ -102,11 +102,7 @@ Public Class PedidosTests
         Dim conteudo = Text.Encoding.GetEncoding(1252).GetString(New PdfReader(arquivo).GetPageContent(1))
         Assert.Contains("(Produto " & referencia & ")Tj", conteudo)
         Assert.Contains("(60,00)Tj", conteudo)
-        Dim limite = Date.Now.AddSeconds(10)
-        Do Until (IO.File.Exists(registro) AndAlso IO.File.ReadAllLines(registro).Skip(antes).Contains(arquivo)) OrElse Date.Now > limite
-            Threading.Thread.Sleep(100)
-        Loop
-        Assert.Contains(arquivo, IO.File.ReadAllLines(registro).Skip(antes))
+        Assert.True(Registrou(registro, arquivo, antes + 1))
     End Sub
 
     ''' <summary>

@@ -58,6 +58,17 @@ Friend Module TestDb
         End Using
     End Function
 
+    ''' <summary>Waits (pumping messages) until the log file holds linha the given number of times.</summary>
+    Friend Function Registrou(log As String, linha As String, vezes As Integer) As Boolean
+        Dim limite = Now.AddSeconds(15)
+        Do
+            If IO.File.Exists(log) AndAlso IO.File.ReadAllLines(log).Count(Function(l) l = linha) >= vezes Then Return True
+            Application.DoEvents()
+            Threading.Thread.Sleep(100)
+        Loop While Now < limite
+        Return False
+    End Function
+
     ''' <summary>Ten upper-case hex characters, for names no other row holds.</summary>
     Friend Function Unico() As String
         Return Guid.NewGuid.ToString("N").Substring(0, 10).ToUpper
