@@ -22,12 +22,15 @@ Public Module FileEncryption
     Private Sub HandleCryptoWork(ByVal fileName As String, ByVal encryptionFileName As String, ByVal method As ICryptoTransform)
         Dim arr As Byte() = FileToByteArr(fileName)
         Dim encryptionStream = New FileStream(encryptionFileName, FileMode.Create, FileAccess.Write)
-        Dim encryptStream = New CryptoStream(encryptionStream, method, CryptoStreamMode.Write)
-        encryptStream.Write(arr, 0, arr.Length)
-        ' Closing the CryptoStream writes the final padded block, so it must close before the file
-        ' stream.
-        encryptStream.Close()
-        encryptionStream.Close()
+        Try
+            Dim encryptStream = New CryptoStream(encryptionStream, method, CryptoStreamMode.Write)
+            encryptStream.Write(arr, 0, arr.Length)
+            ' Closing the CryptoStream writes the final padded block, so it must close before the file
+            ' stream.
+            encryptStream.Close()
+        Finally
+            encryptionStream.Close()
+        End Try
         method.Dispose()
     End Sub
 
