@@ -74,7 +74,7 @@ Public Class ITextEvents
         End With
         ' WriteSelectedRows needs an absolute width. The table is written at x=50 with its top 15
         ' points below the page top.
-        oTable.TotalWidth = oDocument.PageSize.Width - 10
+        oTable.TotalWidth = oDocument.PageSize.Width - 100
         oTable.WriteSelectedRows(0, -1, 50, oDocument.PageSize.Height - 15, oWriter.DirectContent)
         ' And finally, a line
         moCB.MoveTo(45, oDocument.PageSize.Height - 45)
@@ -110,7 +110,7 @@ Public Class ITextEvents
         'num pagina
         Dim iPageNum As Integer = oWriter.PageNumber
 
-        sTxt = "Página: " & iPageNum
+        sTxt = "Página: " & iPageNum & "/"
 
         iLen = moBF.GetWidthPoint(sTxt, 8)
         moCB.BeginText()
@@ -119,6 +119,7 @@ Public Class ITextEvents
         moCB.SetTextMatrix(oDocument.PageSize.Width - 90, 30)
         moCB.ShowText(sTxt)
         moCB.EndText()
+        moCB.AddTemplate(moTemplate, oDocument.PageSize.Width - 90 + iLen, 30)
 
         ' Draw a line above the footer info
         moCB.MoveTo(45, 45)
@@ -215,6 +216,7 @@ Public Class ITextEvents
         headerTable.AddCell(headerCell2)
         headerTable.AddCell(headerCell1)
         headerTable.AddCell(headerCell5)
+        headerTable.CompleteRow()
 
         ' TotalWidth is the width WriteSelectedRows uses when it positions the table absolutely.
         headerTable.TotalWidth = document.PageSize.Width - 80
