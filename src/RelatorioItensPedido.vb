@@ -234,9 +234,9 @@ Public Class RelatorioItensPedido
                     End If
                 Next
             Next
-            ' This must be set before Add. The first two table rows repeat at the top of each
-            ' page, the first being the column titles.
-            table.HeaderRows = 2
+            ' This must be set before Add. The first table row, the column titles, repeats at
+            ' the top of each page.
+            table.HeaderRows = 1
             oDocument.Add(table)
 
             ' Closing the document runs OnCloseDocument and finishes the PDF, so it has to happen
