@@ -105,7 +105,7 @@ Public Class frmAlteraClassificacao
                     ' Joins area code and number, e.g. "11" and "12345678" give "11-12345678".
                     txtTelefoneRF.Text = r("st_ddd1") & "-" & r("st_telefone1") & ""
                     ' Country is shown only when a municipality name came back.
-                    If txtCidadeRF.Text & "" <> "" Then txtPaisRF.Text = "Brasil"
+                    If txtCidadeRF.Text & "" <> "" Then txtPaisRF.Text = If(r("st_pais") & "" <> "", r("st_pais") & "", "Brasil")
                 Loop
                 r.Close()
             End Using
