@@ -301,8 +301,8 @@ Public Class frmAlterarEanNotaPedido
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnCheckPed.Click
         For lin As Integer = 0 To dtgPedidos.RowCount - 1
-            ' This ticks every row, including closed rows whose check cell is read-only.
-            dtgPedidos.Item(cpCheck.Index, lin).Value = True
+            ' This ticks every row except closed rows, whose check cell is read-only.
+            If Not dtgPedidos.Item(cpCheck.Index, lin).ReadOnly Then dtgPedidos.Item(cpCheck.Index, lin).Value = True
         Next
     End Sub
 
@@ -314,7 +314,7 @@ Public Class frmAlterarEanNotaPedido
 
     Private Sub btnCheckNota_Click(sender As Object, e As EventArgs) Handles btnCheckNota.Click
         For lin As Integer = 0 To dtgNotas.RowCount - 1
-            dtgNotas.Item(cnCheck.Index, lin).Value = True
+            If Not dtgNotas.Item(cnCheck.Index, lin).ReadOnly Then dtgNotas.Item(cnCheck.Index, lin).Value = True
         Next
     End Sub
 
