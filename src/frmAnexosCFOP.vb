@@ -85,18 +85,19 @@ Public Class frmAnexosCFOP
         End If
 
 
-        ' The type comes from the last three characters of the path and keeps their case, so
-        ' "foto.JPG" is stored as "JPG" and "foto.jpeg" gives "PEG" and is rejected.
-        Dim extensao As String = csfile.Substring(csfile.Length - 3, 3)
+        ' The type is the file's extension and keeps its case, so "foto.JPG" is stored as "JPG"
+        ' and "foto.jpeg" as "jpg".
+        Dim extensao As String = System.IO.Path.GetExtension(csfile).TrimStart("."c)
+        If UCase(extensao) = "JPEG" Then extensao = "jpg"
 
 
         If UCase(extensao) = "JPG" Then
             ' Se for jpg, armazena o bitstream dela
-            pbxPreview.Image = System.Drawing.Image.FromFile(csfile)
+            TrocaImagemPreview(System.Drawing.Image.FromStream(New MemoryStream(System.IO.File.ReadAllBytes(csfile))))
             Dim ms As New MemoryStream
             ' salva a image no memory stream
             pbxPreview.Image.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
-            bytes = ms.GetBuffer
+            bytes = ms.ToArray
 
             ' exibe a imagem
             pbxPreview.Visible = True
@@ -197,14 +198,13 @@ Public Class frmAnexosCFOP
                 bytes = TryCast(cmd.ExecuteScalar(), Byte())
             End Using
 
-            ' This comparison is case-sensitive, so only rows whose extension is exactly "jpg" or
-            ' "pdf" get a preview.
-            If dtgAnexos.Item("extensao", e.RowIndex).Value = "jpg" Then
+            ' Both the jpg and the pdf comparisons ignore case.
+            If UCase(dtgAnexos.Item("extensao", e.RowIndex).Value) = "JPG" Then
                 Dim ms As Stream = New MemoryStream(bytes)
-                pbxPreview.Image = System.Drawing.Image.FromStream(ms)
+                TrocaImagemPreview(System.Drawing.Image.FromStream(ms))
                 pbxPreview.Visible = True
                 pdfPreview.Visible = False
-            ElseIf dtgAnexos.Item("extensao", e.RowIndex).Value = "pdf" Then
+            ElseIf UCase(dtgAnexos.Item("extensao", e.RowIndex).Value) = "PDF" Then
                 ' The path is the temp folder plus "anexo" plus "anexo.pdf", e.g.
                 ' "...\Temp\anexoanexo.pdf", and it is overwritten on every click.
                 System.IO.File.WriteAllBytes(path & "anexo." & dtgAnexos.Item("extensao", e.RowIndex).Value, bytes)
@@ -235,6 +235,12 @@ Public Class frmAnexosCFOP
 
         End If
 
+    End Sub
+
+    Private Sub TrocaImagemPreview(img As System.Drawing.Image)
+        Dim anterior As System.Drawing.Image = pbxPreview.Image
+        pbxPreview.Image = img
+        If anterior IsNot Nothing Then anterior.Dispose()
     End Sub
 
     Private Sub AdicionaParametroCFOP(cmd As Npgsql.NpgsqlCommand)
