@@ -31,7 +31,7 @@ Public Class frmAnexosCliente
         ftp.Credentials = New NetworkCredential(cFTP.ftpLogin, cFTP.ftpPass)
         ftp.Method = WebRequestMethods.Ftp.ListDirectory
         Try
-            Dim sr As New StreamReader(ftp.GetResponse().GetResponseStream())
+            Using resp As WebResponse = ftp.GetResponse(), sr As New StreamReader(resp.GetResponseStream())
 
             Dim line As String = sr.ReadLine()
             Dim arr As New ArrayList()
@@ -47,8 +47,9 @@ Public Class frmAnexosCliente
                     dtgAnexos(0, dtgAnexos.RowCount - 1).Value = itm.ToString
                 End If
             Next
+            End Using
         Catch ex As Exception
-
+            Call MsgBox("Erro ao carregar anexos: " & ex.Message)
         End Try
 
         dtgAnexos.AutoResizeColumns()
@@ -68,7 +69,7 @@ Public Class frmAnexosCliente
         ftp.Credentials = New NetworkCredential(cFTP.ftpLogin, cFTP.ftpPass)
         ftp.Method = WebRequestMethods.Ftp.ListDirectory
         Try
-            Dim sr As New StreamReader(ftp.GetResponse().GetResponseStream())
+            Using resp As WebResponse = ftp.GetResponse(), sr As New StreamReader(resp.GetResponseStream())
 
             Dim line As String = sr.ReadLine()
             Dim arr As New ArrayList()
@@ -81,15 +82,21 @@ Public Class frmAnexosCliente
                 If Split(itm, "-")(0) = cnpj Then
                     ' Names follow "cnpj-order-name". If the listing holds "X-1-a.pdf" and
                     ' "X-3-b.pdf", the highest order is 3, so the new file is uploaded as
-                    ' "X-4-c.pdf". If the listing fails, the order stays 0 and the upload gets
-                    ' number 1.
+                    ' "X-4-c.pdf". If the listing fails (other than that answer), nothing is
+                    ' uploaded.
                     If mCInt(Split(itm, "-")(1)) > maiorOrdem Then
                         maiorOrdem = mCInt(Split(itm, "-")(1))
                     End If
                 End If
             Next
+            End Using
+        Catch ex As WebException When TypeOf ex.Response Is FtpWebResponse AndAlso
+                (DirectCast(ex.Response, FtpWebResponse).StatusCode = FtpStatusCode.ActionNotTakenFileUnavailable OrElse
+                 DirectCast(ex.Response, FtpWebResponse).StatusCode = FtpStatusCode.ActionNotTakenFileUnavailableOrBusy)
+            ' Some servers answer an empty folder's listing with 450/550: the order stays 0.
         Catch ex As Exception
-
+            Call MsgBox("Erro ao listar anexos: " & ex.Message)
+            Exit Sub
         End Try
 
         My.Computer.Network.UploadFile(arquivo, cFTP.ftp + cFTP.ftpFolderClienteAttach + cnpj + "-" + CStr(maiorOrdem + 1) + "-" + f.Name, cFTP.ftpLogin, cFTP.ftpPass)
@@ -110,12 +117,17 @@ Public Class frmAnexosCliente
                 ftp.Credentials = New System.Net.NetworkCredential(cFTP.ftpLogin, cFTP.ftpPass)
 
 
-                Dim ftpResponse As FtpWebResponse = DirectCast(ftp.GetResponse(), FtpWebResponse)
+                Try
+                Using ftpResponse As FtpWebResponse = DirectCast(ftp.GetResponse(), FtpWebResponse)
+                End Using
                 ' GetResponse throws when the server refuses the delete, so the grid row is only
                 ' removed after a successful delete.
                 dtgAnexos.Rows.RemoveAt(dtgAnexos.CurrentCell.RowIndex)
 
                 Call MsgBox("Anexo excluído com sucesso.")
+                Catch ex As Exception
+                    Call MsgBox("Erro ao excluir anexo: " & ex.Message)
+                End Try
             End If
         End If
     End Sub
@@ -129,7 +141,7 @@ Public Class frmAnexosCliente
         ' keeps the download target inside caminhoPadraoAnexos.
         If String.IsNullOrEmpty(nomeArquivo) OrElse nomeArquivo = "." OrElse nomeArquivo = ".." OrElse nomeArquivo.IndexOfAny(Path.GetInvalidFileNameChars()) >= 0 Then Exit Sub
 
-        My.Computer.Network.DownloadFile(cFTP.ftp + cFTP.ftpFolderClienteAttach & nomeArquivo, cFTP.caminhoPadraoAnexos & nomeArquivo)
+        My.Computer.Network.DownloadFile(cFTP.ftp + cFTP.ftpFolderClienteAttach & nomeArquivo, cFTP.caminhoPadraoAnexos & nomeArquivo, cFTP.ftpLogin, cFTP.ftpPass, False, 100000, True)
         Process.Start(cFTP.caminhoPadraoAnexos & nomeArquivo)
     End Sub
 End Class

@@ -3,7 +3,7 @@
 ' photos) use. Passive mode only (PASV/EPSV), binary and ASCII transfers alike. Commands: USER,
 ' PASS, SYST, FEAT, OPTS, PWD, CWD, CDUP, TYPE, MODE, STRU, NOOP, PASV, EPSV, NLST, LIST, RETR,
 ' STOR, APPE, DELE, MKD, RMD, SIZE, MDTM, QUIT. Login: the configured user and password, or
-' "anonymous" (DownloadFile in frmAnexosCliente sends no credentials). The FTP root is a folder;
+' "anonymous". The FTP root is a folder;
 ' the two folders the callers write to, anexos_clientes and galrovio, are created at start.
 Module FtpServer
     Private raiz As String
