@@ -54,15 +54,16 @@ Public Class frmAnexosLicenciado
 
         If arquivo = "" Then Exit Sub
 
-        ' The last three characters decide the type, and the comparison is exact, so only "jpg"
-        ' and "pdf" pass.
-        Dim extension As String = arquivo.Substring(arquivo.Length - 3, 3)
+        Dim extension As String = Path.GetExtension(arquivo).TrimStart("."c).ToLowerInvariant()
+        If extension = "jpeg" Then extension = "jpg"
 
         If extension = "jpg" Then
-            pbxPreview.Image = Image.FromFile(arquivo)
+            Dim imagemAnterior As Image = pbxPreview.Image
+            pbxPreview.Image = Image.FromStream(New MemoryStream(System.IO.File.ReadAllBytes(arquivo)))
+            If imagemAnterior IsNot Nothing Then imagemAnterior.Dispose()
             Dim tempStream As New System.IO.MemoryStream()
             pbxPreview.Image.Save(tempStream, ImageFormat.Jpeg)
-            bytes = tempStream.GetBuffer
+            bytes = tempStream.ToArray
 
             pbxPreview.Visible = True
             pdfPreview.Visible = False
@@ -121,6 +122,7 @@ Public Class frmAnexosLicenciado
     End Sub
 
     Private Sub btnRemover_Click(sender As Object, e As EventArgs) Handles btnRemover.Click
+        If dtgAnexos.CurrentCell Is Nothing Then Exit Sub
         If MsgBox("Deseja remover este anexo?", MsgBoxStyle.YesNo, "Confirma") = vbYes Then
 
             Using pgconnection As NpgsqlConnection = ConexaoDB.GetConnection("")
