@@ -94,15 +94,18 @@ Public Class frmAnexosNotas
         End If
 
         Dim tipo As String
-        ' The type is the last three characters of the path. Only names ending in jpg or pdf, in
-        ' any case, pass. A ".jpeg" file gives "PEG" and is rejected.
-        tipo = y.Substring(y.Length - 3, 3)
+        ' The type is the file's extension. Only jpg (or jpeg, stored as "jpg") or pdf, in any
+        ' case, pass.
+        tipo = Path.GetExtension(y).TrimStart("."c)
+        If UCase(tipo) = "JPEG" Then tipo = "jpg"
         '----------------------VALIDAR FORMATO------------------------------------------------'
         If UCase(tipo) = "JPG" Then
-            pbxPreview.Image = Image.FromFile(y)
+            Dim imagemAnterior As Image = pbxPreview.Image
+            pbxPreview.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(y)))
+            If imagemAnterior IsNot Nothing Then imagemAnterior.Dispose()
             Dim ms As New System.IO.MemoryStream()
             pbxPreview.Image.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
-            bytes = ms.GetBuffer()
+            bytes = ms.ToArray()
             pbxPreview.Visible = True
 
 
@@ -227,9 +230,8 @@ Public Class frmAnexosNotas
                 bytes = TryCast(comm.ExecuteScalar(), Byte())
             End Using
 
-            ' Extensions are compared exactly in lowercase. A row whose stored extension differs
-            ' in case gets neither a preview nor an external open.
-            If dtgAnexos.Item("extensao", e.RowIndex).Value = "jpg" Then
+            ' Extensions are compared ignoring case, so "JPG" previews like "jpg".
+            If LCase(dtgAnexos.Item("extensao", e.RowIndex).Value) = "jpg" Then
                 Dim stream As New MemoryStream(bytes)
                 pbxPreview.Image = Image.FromStream(stream)
                 pbxPreview.Visible = True
@@ -237,7 +239,7 @@ Public Class frmAnexosNotas
             End If
 
 
-            If dtgAnexos.Item("extensao", e.RowIndex).Value = "pdf" Then
+            If LCase(dtgAnexos.Item("extensao", e.RowIndex).Value) = "pdf" Then
                 File.WriteAllBytes(arquivo & "anexo." & dtgAnexos.Item("extensao", e.RowIndex).Value, bytes)
                 Dim fi As System.IO.FileInfo
                 fi = New System.IO.FileInfo(arquivo & "anexo." & dtgAnexos.Item("extensao", e.RowIndex).Value)
@@ -250,7 +252,7 @@ Public Class frmAnexosNotas
                 pbxPreview.Visible = False
                 Exit Sub
             End If
-            If dtgAnexos.Item("extensao", e.RowIndex).Value = "gz" Then
+            If LCase(dtgAnexos.Item("extensao", e.RowIndex).Value) = "gz" Then
                 File.WriteAllBytes(arquivo & "anexo." & dtgAnexos.Item("extensao", e.RowIndex).Value, bytes)
                 Dim base As New FileInfo(arquivo & "anexo." & dtgAnexos.Item("extensao", e.RowIndex).Value)
                 base = New FileInfo(extrairArquivo(base))
@@ -284,13 +286,13 @@ Public Class frmAnexosNotas
                 bytes = TryCast(comm.ExecuteScalar(), Byte())
             End Using
 
-            If dtgAnexos.Item("extensao", e.RowIndex).Value = "pdf" Then
+            If LCase(dtgAnexos.Item("extensao", e.RowIndex).Value) = "pdf" Then
                 File.WriteAllBytes(arquivo & "anexo." & dtgAnexos.Item("extensao", e.RowIndex).Value, bytes)
                 Process.Start(arquivo & "anexo." & dtgAnexos.Item("extensao", e.RowIndex).Value)
                 Exit Sub
             End If
 
-            If dtgAnexos.Item("extensao", e.RowIndex).Value = "gz" Then
+            If LCase(dtgAnexos.Item("extensao", e.RowIndex).Value) = "gz" Then
                 File.WriteAllBytes(arquivo & "anexo." & dtgAnexos.Item("extensao", e.RowIndex).Value, bytes)
                 Dim base As New FileInfo(arquivo & "anexo." & dtgAnexos.Item("extensao", e.RowIndex).Value)
                 base = New FileInfo(extrairArquivo(base))
