@@ -65,17 +65,18 @@ Public Class frmAnexosRegraCliente
             Exit Sub
         End If
 
-        ' The extension is the last three characters, compared case-sensitively. A file ending in
-        ' "JPG" or ".jpeg" reaches the format error message.
-        Dim extensao As String = path.Substring(path.Length - 3, 3)
+        Dim extensao As String = System.IO.Path.GetExtension(path).TrimStart("."c).ToLowerInvariant()
+        If extensao = "jpeg" Then extensao = "jpg"
 
         If extensao = "jpg" Then
-            pbxPreview.Image = Image.FromFile(path)
+            Dim imagemAnterior As Image = pbxPreview.Image
+            pbxPreview.Image = Image.FromStream(New MemoryStream(System.IO.File.ReadAllBytes(path)))
+            If imagemAnterior IsNot Nothing Then imagemAnterior.Dispose()
             Dim ms As New MemoryStream()
             pbxPreview.Image.Save(ms, Imaging.ImageFormat.Jpeg)
             ' The bytes field holds the most recently loaded attachment. Both adding and clicking
             ' replace it.
-            bytes = ms.GetBuffer()
+            bytes = ms.ToArray()
             pbxPreview.Visible = True
             pdfPreview.Visible = False
         ElseIf extensao = "pdf" Then
@@ -124,6 +125,7 @@ Public Class frmAnexosRegraCliente
     End Sub
 
     Private Sub btnRemover_Click(sender As Object, e As EventArgs) Handles btnRemover.Click
+        If dtgAnexos.CurrentCell Is Nothing Then Exit Sub
         If MsgBox("Deseja remover este anexo?", MsgBoxStyle.YesNo, "Confirma") = MsgBoxResult.Yes Then
             Using cn As NpgsqlConnection = ConexaoDB.GetConnection("")
                 cn.Open()
@@ -149,10 +151,10 @@ Public Class frmAnexosRegraCliente
         ' The last column ("abrir") opens the file in its default program. Any other column
         ' previews it.
         If e.ColumnIndex < dtgAnexos.ColumnCount - 1 Then
-            ' The path becomes the temp folder plus "anexo" plus "anexo.<ext>", for example
-            ' "...\Temp\anexoanexo.pdf". Every preview or open of the same extension overwrites
-            ' this file.
-            Dim filename As String = System.IO.Path.GetTempPath & "anexo"
+            ' The path becomes the temp folder plus "anexo", a unique suffix and "anexo.<ext>", for
+            ' example "...\Temp\anexo<suffix>anexo.pdf". Every preview or open writes its own
+            ' file.
+            Dim filename As String = System.IO.Path.GetTempPath & "anexo" & Guid.NewGuid().ToString("N")
 
             Using cn As NpgsqlConnection = ConexaoDB.GetConnection("")
                 cn.Open()
@@ -181,7 +183,7 @@ Public Class frmAnexosRegraCliente
                 pbxPreview.Visible = False
             End If
         Else
-            Dim filename As String = System.IO.Path.GetTempPath & "anexo"
+            Dim filename As String = System.IO.Path.GetTempPath & "anexo" & Guid.NewGuid().ToString("N")
 
             Using cn As NpgsqlConnection = ConexaoDB.GetConnection("")
                 cn.Open()
