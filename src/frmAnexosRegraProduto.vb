@@ -77,17 +77,16 @@ Public Class frmAnexosRegraProduto
             Exit Sub
         End If
 
-        ' This takes the last three characters and compares them case-sensitively, so only names
-        ' ending in lowercase "jpg" or "pdf" are accepted.
-        Dim extensaoArquivo As String = strArquivo.Substring(strArquivo.Length - 3, 3)
+        Dim extensaoArquivo As String = Path.GetExtension(strArquivo).TrimStart("."c).ToLowerInvariant()
+        If extensaoArquivo = "jpeg" Then extensaoArquivo = "jpg"
 
         If extensaoArquivo = "jpg" Then
             ' The JPG is stored as the re-encoded image from the picture box, not as the original
             ' file bytes.
-            Me.pbxPreview.Image = Image.FromFile(strArquivo)
+            Me.pbxPreview.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(strArquivo)))
             Dim MS As New MemoryStream()
             Me.pbxPreview.Image.Save(MS, System.Drawing.Imaging.ImageFormat.Jpeg)
-            Me.bytes = MS.GetBuffer
+            Me.bytes = MS.ToArray
             Me.pbxPreview.Visible = True
             Me.pdfPreview.Visible = False
         ElseIf extensaoArquivo = "pdf" Then
