@@ -72,14 +72,17 @@ Public Class frmAnexosRegraProdutoCliente
             Exit Sub
         End If
 
-        extensao = caminho.Substring(caminho.Length - 3, 3)
+        extensao = Path.GetExtension(caminho).TrimStart("."c).ToLowerInvariant()
+        If extensao = "jpeg" Then extensao = "jpg"
 
         If extensao = "jpg" Then
-            pbxPreview.Image = Image.FromFile(caminho)
+            Dim imagemAnterior As Image = pbxPreview.Image
+            pbxPreview.Image = Image.FromStream(New MemoryStream(System.IO.File.ReadAllBytes(caminho)))
+            If imagemAnterior IsNot Nothing Then imagemAnterior.Dispose()
             Dim stream As New MemoryStream
             pbxPreview.Image.Save(stream, System.Drawing.Imaging.ImageFormat.Jpeg)
 
-            bytes = stream.GetBuffer()
+            bytes = stream.ToArray()
             pbxPreview.Visible = True
             pdfPreview.Visible = False
         ElseIf extensao = "pdf" Then
@@ -134,6 +137,9 @@ Public Class frmAnexosRegraProdutoCliente
     End Sub
 
     Private Sub btnRemover_Click(sender As Object, e As EventArgs) Handles btnRemover.Click
+        If dtgAnexos.CurrentCell Is Nothing Then
+            Exit Sub
+        End If
         If MsgBox("Deseja remover este anexo?", MsgBoxStyle.YesNo, "Confirma") <> MsgBoxResult.Yes Then
             Exit Sub
         End If
