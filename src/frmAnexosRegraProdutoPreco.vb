@@ -68,17 +68,17 @@ Public Class frmAnexosRegraProdutoPreco
             Exit Sub
         End If
 
-        ' The extension is taken from the last three characters and compared case-sensitively.
-        ' Only lowercase "jpg" and "pdf" are accepted, so names like ".JPG" or ".jpeg" fall into
-        ' the error branch.
-        Dim extensao As String = arquivo.Substring(arquivo.Length - 3, 3)
+        Dim extensao As String = Path.GetExtension(arquivo).TrimStart("."c).ToLowerInvariant()
+        If extensao = "jpeg" Then extensao = "jpg"
         If extensao = "jpg" Then
-            pbxPreview.Image = Image.FromFile(arquivo)
+            Dim imgAnterior As Image = pbxPreview.Image
+            pbxPreview.Image = Image.FromStream(New MemoryStream(System.IO.File.ReadAllBytes(arquivo)))
+            If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
             Dim ms As New MemoryStream
             ' JPG files are re-encoded from the loaded image, so the stored bytes are this JPEG
             ' encoding rather than the original file bytes.
             pbxPreview.Image.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
-            bytes = ms.GetBuffer
+            bytes = ms.ToArray
             pbxPreview.Visible = True
             pdfPreview.Visible = False
         ElseIf extensao = "pdf" Then
@@ -128,6 +128,7 @@ Public Class frmAnexosRegraProdutoPreco
 
     Private Sub btnRemover_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemover.Click
 
+        If dtgAnexos.CurrentCell Is Nothing Then Exit Sub
         If MsgBox("Deseja remover este anexo?", vbYesNo, "Confirma") = vbYes Then
             Using pgcnn As NpgsqlConnection = ConexaoDB.GetConnection("")
                 pgcnn.Open()
