@@ -84,14 +84,15 @@ Public Class frmAnexosRegraTipoNota
         End If
 
         Dim extensao As String
-        ' The extension is the last three characters of the path and is compared exactly. Names
-        ' like "x.JPG" or "x.jpeg" reach the format error below.
-        extensao = caminhoArquivo.Substring(caminhoArquivo.Length - 3, 3)
+        extensao = Path.GetExtension(caminhoArquivo).TrimStart("."c).ToLowerInvariant()
+        If extensao = "jpeg" Then extensao = "jpg"
 
         If extensao = "jpg" Then
             ' A JPG is decoded and re-saved as JPEG, so the stored bytes are the re-encoded image.
             ' A PDF is stored byte for byte.
-            pbxPreview.Image = Image.FromFile(caminhoArquivo)
+            Dim imagemAnterior As Image = pbxPreview.Image
+            pbxPreview.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(caminhoArquivo)))
+            If imagemAnterior IsNot Nothing Then imagemAnterior.Dispose()
             Dim MS As New MemoryStream
             pbxPreview.Image.Save(MS, System.Drawing.Imaging.ImageFormat.Jpeg)
             bytes = MS.ToArray
@@ -203,7 +204,9 @@ Public Class frmAnexosRegraTipoNota
 
             If dtgAnexos.Item("extensao", e.RowIndex).Value = "jpg" Then
                 Dim stream As Stream = New MemoryStream(bytes)
+                Dim imagemAnterior As Image = pbxPreview.Image
                 pbxPreview.Image = Image.FromStream(stream)
+                If imagemAnterior IsNot Nothing Then imagemAnterior.Dispose()
 
                 pbxPreview.Visible = True
                 pdfPreview.Visible = False
