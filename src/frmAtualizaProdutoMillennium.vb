@@ -176,22 +176,29 @@ Public Class frmAtualizaProdutoMillennium
         httpReq.ContentLength = requestBody.Length
         ' Errors from opening or writing the stream happen before the Try and are not caught by
         ' the handler below.
-        Dim requestStream As Stream = httpReq.GetRequestStream()
-        requestStream.Write(requestBody, 0, requestBody.Length)
+        Using requestStream As Stream = httpReq.GetRequestStream()
+            requestStream.Write(requestBody, 0, requestBody.Length)
+        End Using
         Try
 
             ' A non-success HTTP status is raised as a WebException, and its body is read in the
             ' handler below.
-            Dim response As HttpWebResponse = DirectCast(httpReq.GetResponse(), HttpWebResponse)
-            Dim reader As StreamReader = New StreamReader(response.GetResponseStream())
-            Dim Resp As String = reader.ReadToEnd()
-            MsgBox(Resp)
+            Using response As HttpWebResponse = DirectCast(httpReq.GetResponse(), HttpWebResponse)
+                Using reader As StreamReader = New StreamReader(response.GetResponseStream())
+                    Dim Resp As String = reader.ReadToEnd()
+                    MsgBox(Resp)
+                End Using
+            End Using
         Catch ex As WebException
             ' Response is Nothing when no HTTP reply arrived, such as on a timeout; then only the
             ' exception message is shown.
             If ex.Response IsNot Nothing Then
-                Dim resp As String = New StreamReader(ex.Response.GetResponseStream()).ReadToEnd()
-                MsgBox(resp)
+                Using errorResponse As WebResponse = ex.Response
+                    Using errorReader As StreamReader = New StreamReader(errorResponse.GetResponseStream())
+                        Dim resp As String = errorReader.ReadToEnd()
+                        MsgBox(resp)
+                    End Using
+                End Using
             End If
             MsgBox(ex.Message)
         End Try
