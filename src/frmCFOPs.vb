@@ -30,6 +30,9 @@ Public Class frmCFOPs
 
         End If
 
+        If Me.dtgDados.ContextMenuStrip IsNot Nothing Then
+            Me.dtgDados.ContextMenuStrip.Dispose()
+        End If
         cms = New ContextMenuStrip
         cms.Items.Add("Pesquisar esta célula.")
         ' The menu is rebuilt on every key press. Each handler is bound to the item added just
@@ -44,10 +47,12 @@ Public Class frmCFOPs
     End Sub
 
     Public Sub filtracelula()
+        If dtgDados.CurrentCell Is Nothing Then Exit Sub
         Call FiltraValorCelula(dtgDados, dtgDados.CurrentCell.Value, dtgDados.CurrentCell.ColumnIndex)
     End Sub
 
     Public Sub digitarTexto()
+        If dtgDados.CurrentCell Is Nothing Then Exit Sub
         Call FiltraValorDigitado(dtgDados, dtgDados.CurrentCell.ColumnIndex)
     End Sub
 
