@@ -8,6 +8,7 @@ Public Class frmCadastrarChamado
     Dim existe As Boolean
     Dim bytes() As Byte
     Dim extensao As String
+    Dim interacaoSalva As Boolean
     Public viewMode As Boolean = False
     Dim usuarioAbertura, usuarioResponsavel As Integer
 
@@ -255,11 +256,13 @@ Public Class frmCadastrarChamado
                 MsgBox("Erro ao salvar chamado." & vbCrLf & vbCrLf & erroSQL, MsgBoxStyle.Critical, "Erro")
                 Exit Sub
             End If
+            existe = True
         End Using
 
         ' This runs after the ticket row is written and reads the id from lblId.Text, so the id
         ' must already be set. The description text is also stored as an interaction.
         salvarInteracao()
+        If Not interacaoSalva Then Exit Sub
         MsgBox("Chamado cadastrado com sucesso.", MsgBoxStyle.Information, "Sucesso")
         Me.Close()
     End Sub
@@ -288,15 +291,16 @@ Public Class frmCadastrarChamado
                     ' GetTempPath ends with a separator, so this gives %TEMP%\anexoanexo.pdf.
                     ' Every opened attachment overwrites that one file.
                     Dim arquivoAnexo As String = filePath & "anexo." & extensaoAnexo
+                    Dim bytesAnexo() As Byte
                     Using conn As Npgsql.NpgsqlConnection = ConexaoDB.GetConnection("")
                         conn.Open()
                         ' The grid row index stands in for sequencia: row 0 reads sequencia 1.
                         ' This holds only while rows stay in load order (ORDER BY sequencia) and
                         ' sequencias run 1, 2, 3 with no gaps, as salvarInteracao assigns them.
                         Dim cmd As Npgsql.NpgsqlCommand = New Npgsql.NpgsqlCommand("SELECT anexo FROM chamado_interacao WHERE chamado_id=" & chamadoID & " AND sequencia=" & e.RowIndex + 1, conn)
-                        bytes = TryCast(cmd.ExecuteScalar, Byte())
+                        bytesAnexo = TryCast(cmd.ExecuteScalar, Byte())
                     End Using
-                    System.IO.File.WriteAllBytes(arquivoAnexo, bytes)
+                    System.IO.File.WriteAllBytes(arquivoAnexo, bytesAnexo)
                     ' Extensions listed in PATHEXT are only shown selected in Explorer and are not
                     ' run. All other files open with their associated program.
                     If ExtensaoExecutavel(Path.GetExtension(arquivoAnexo)) Then
@@ -329,6 +333,7 @@ Public Class frmCadastrarChamado
 
         Ldados.Clear()
         Lchaves.Clear()
+        interacaoSalva = False
         Dim sequencia As Integer = 0
         Using conn As NpgsqlConnection = ConexaoDB.GetConnection("")
             conn.Open()
@@ -360,6 +365,7 @@ Public Class frmCadastrarChamado
                 MsgBox("Erro ao salvar interação." & vbCrLf & vbCrLf & erroSQL, MsgBoxStyle.Critical, "Erro")
                 Exit Sub
             End If
+            interacaoSalva = True
 
             ' Extensao is set only by Button1_Click_1. A Nothing or empty value means no
             ' attachment. The bytes go in as a parameter, on the row that was just inserted.
@@ -476,8 +482,10 @@ Public Class frmCadastrarChamado
         If Not existe Then
 
             salvarChamado()
+            If Not existe Then Exit Sub
         End If
         salvarInteracao()
+        If Not interacaoSalva Then Exit Sub
         Using conn As NpgsqlConnection = ConexaoDB.GetConnection("")
             conn.Open()
 
