@@ -246,10 +246,13 @@ Public Class frmCadastrarExclusividadeVendas
                         Me.strSQL = $"INSERT INTO exclusividade_venda_client (regra_id,cnpj) VALUES({newRuleID},@cnpj);"
 
                         Try
+                            transaction.Save("cnpj_afetado")
                             Dim command As NpgsqlCommand = New NpgsqlCommand() With {.CommandText = Me.strSQL, .Connection = conexao, .Transaction = transaction}
                             command.Parameters.AddWithValue("@cnpj", CnpjAValidar & "")
                             command.ExecuteNonQuery()
                         Catch ex As Exception
+                            ' Desfaz somente a inserção que falhou, mantendo a transação utilizável
+                            transaction.Rollback("cnpj_afetado")
                             ' Preenche a lista de Cnpj problemáticos, a ser lançada a exceção
                             If Not Me.listProblematicCnpj.Contains(CnpjAValidar) Then
                                 Me.listProblematicCnpj.Add(CnpjAValidar)
@@ -275,10 +278,13 @@ Public Class frmCadastrarExclusividadeVendas
                         Me.strSQL = $"INSERT INTO exclusividade_venda_client_desconsiderar (regra_id,cnpj) VALUES({newRuleID},@cnpj);"
 
                         Try
+                            transaction.Save("cnpj_desconsiderar")
                             Dim command As NpgsqlCommand = New NpgsqlCommand() With {.CommandText = Me.strSQL, .Connection = conexao, .Transaction = transaction}
                             command.Parameters.AddWithValue("@cnpj", CnpjAValidarDesconsiderar & "")
                             command.ExecuteNonQuery()
                         Catch ex As Exception
+                            ' Desfaz somente a inserção que falhou, mantendo a transação utilizável
+                            transaction.Rollback("cnpj_desconsiderar")
                             ' Preenche a lista de Cnpj problemáticos, a ser lançada a exceção
                             If Not Me.listProblematicCnpjDesconsiderar.Contains(CnpjAValidarDesconsiderar) Then
                                 Me.listProblematicCnpjDesconsiderar.Add(CnpjAValidarDesconsiderar)
@@ -366,7 +372,7 @@ Public Class frmCadastrarExclusividadeVendas
 
                     ' Executa o comando SQL de inserção
                     Dim command As NpgsqlCommand = New NpgsqlCommand() With {.CommandText = Me.strSQL, .Connection = conexao, .Transaction = transaction}
-                    command.Parameters.AddWithValue("@email", email)
+                    command.Parameters.AddWithValue("@email", email.Trim())
                     command.ExecuteNonQuery()
                 Next
 
@@ -876,6 +882,13 @@ Public Class frmCadastrarExclusividadeVendas
             existeAlgumaConfiguracaoNoStep2 = True
         End If
 
+        ' Verifica se algum CNPJ afetado foi marcado na lista
+        For Each row As DataGridViewRow In Me.dtgCnpjAfetado.Rows
+            If row.Cells(Me.cSelecioneCnpjAfetado.Index).Value = True Then
+                existeAlgumaConfiguracaoNoStep2 = True
+            End If
+        Next
+
         ' Caso não exista nenhuma outra configuração, não há como validar e protege o sistema nesse ponto,
         ' forçando a necessidade do usuário vincular alguma configuração, já que a regra não terá efeito
         If existeAlgumaConfiguracaoNoStep2 = False Then
@@ -1041,6 +1054,7 @@ Public Class frmCadastrarExclusividadeVendas
 
             ' Carrega os dados das referências
             For Each idReferencia In Me.txtReferencias.Text.Split(vbLf)
+                idReferencia = idReferencia.Trim()
 
                 ' Caso o ID da referência esteja vazio, não considera. Não processa
                 If String.IsNullOrWhiteSpace(idReferencia) Then
