@@ -100,11 +100,11 @@ WHERE fk_marketplace=" & DirectCast(cbxMarketplace.SelectedItem, MeuItemData).Va
     End Sub
 
     Private Sub btnSalvar_Click(sender As Object, e As EventArgs) Handles btnSalvar.Click
-        If (cbxMarketplace.Text & "") = "" Then
+        If (cbxMarketplace.Text & "") = "" OrElse cbxMarketplace.SelectedItem Is Nothing Then
             MsgBox("Marketplace inválido.", MsgBoxStyle.Critical)
             Exit Sub
         End If
-        If (cbxLoja.Text & "") = "" Then
+        If (cbxLoja.Text & "") = "" OrElse cbxLoja.SelectedItem Is Nothing Then
             MsgBox("Loja inválido.", MsgBoxStyle.Critical)
             Exit Sub
         End If
@@ -158,13 +158,13 @@ WHERE fk_marketplace=" & DirectCast(cbxMarketplace.SelectedItem, MeuItemData).Va
     End Sub
 
     Private Sub cbxLoja_Leave(sender As Object, e As EventArgs) Handles cbxLoja.Leave
-        If rbtLojas.Checked And (cbxLoja.Text & "") <> "" Then
+        If rbtLojas.Checked AndAlso (cbxLoja.Text & "") <> "" AndAlso cbxLoja.SelectedItem IsNot Nothing Then
             carregarRelacaoDaLoja()
         End If
     End Sub
 
     Private Sub cbxMarketplace_Leave(sender As Object, e As EventArgs) Handles cbxMarketplace.Leave
-        If rbtMkt.Checked And (cbxMarketplace.Text & "") <> "" Then
+        If rbtMkt.Checked AndAlso (cbxMarketplace.Text & "") <> "" AndAlso cbxMarketplace.SelectedItem IsNot Nothing Then
             carregarRelacaoDoMkt()
         End If
     End Sub
