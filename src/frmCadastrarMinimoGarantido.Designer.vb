@@ -202,7 +202,7 @@ Partial Class frmCadastrarMinimoGarantido
         Me.btnSalvar.Location = New System.Drawing.Point(283, 112)
         Me.btnSalvar.Name = "btnSalvar"
         Me.btnSalvar.Size = New System.Drawing.Size(162, 40)
-        Me.btnSalvar.TabIndex = 2
+        Me.btnSalvar.TabIndex = 12
         Me.btnSalvar.Text = "Salvar"
         Me.btnSalvar.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.btnSalvar.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
