@@ -61,6 +61,7 @@ Public Class frmCadastrarMinimoGarantido
 
             If returnSQL <> "" Then
                 returnSQL = SalvarSql(pgcn, sqlWhere, sqlValues, strTable, True)
+                If returnSQL <> "" Then Throw New Exception(returnSQL)
             End If
 
             carregarPlanejamento()
@@ -142,8 +143,12 @@ Public Class frmCadastrarMinimoGarantido
             Return
         End If
 
-        cadastrarMinimos()
-        MsgBox("Mínimos cadastrados com sucesso.", vbInformation, "Sucesso")
+        Try
+            cadastrarMinimos()
+            MsgBox("Mínimos cadastrados com sucesso.", vbInformation, "Sucesso")
+        Catch ex As Exception
+            MsgBox(ex.Message, vbCritical, "Impossível salvar")
+        End Try
 
 
     End Sub
@@ -169,6 +174,7 @@ Public Class frmCadastrarMinimoGarantido
     Private Sub dtgMinimos_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dtgMinimos.CellContentClick
 
         If e.RowIndex < 0 Then Return
+        If viewmode Then Return
 
         If e.ColumnIndex = cRemover.Index Then
             Dim rst = MsgBox("Deseja excluir este cadastro?", vbYesNo)
@@ -182,7 +188,7 @@ Public Class frmCadastrarMinimoGarantido
                     MsgBox("Cadastro excluído com sucesso.", vbInformation)
                     carregarPlanejamento()
                 Catch ex As Exception
-
+                    MsgBox(ex.Message, vbCritical, "Erro")
                 End Try
             End If
         End If
