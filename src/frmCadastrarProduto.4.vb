@@ -9,7 +9,7 @@ Partial Public Class frmCadastrarProduto
     Private Sub dtgAnexos_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dtgAnexos.CellClick
         ' Clicks on the header row (RowIndex -1) are ignored.
         If e.RowIndex >= 0 Then
-            ' An exception in any branch below ends the handler without a message. Only the
+            ' An exception in any branch below ends the handler with a message. The
             ' download branch reports its own errors.
             Try
                 ' The preview is cleared first, so a failed load leaves it blank rather than
@@ -134,7 +134,7 @@ Partial Public Class frmCadastrarProduto
                     End If
                 End If
             Catch ex As Exception
-
+                MsgBox("Erro ao processar arquivo." & vbNewLine & vbNewLine & ex.Message)
             End Try
         End If
     End Sub
@@ -561,19 +561,23 @@ Partial Public Class frmCadastrarProduto
                 Exit Sub
             End If
 
-            ' The extension is the last three characters of the path, e.g. "foto.jpg" gives "jpg".
-            ' A ".jpeg" file gives "peg" and is refused.
-            extFile = caminhoCompleto.Substring(caminhoCompleto.Length - 3, 3)
+            ' The extension keeps its case, e.g. "foto.jpg" gives "jpg"; a ".jpeg" file gives "jpg".
+            extFile = Path.GetExtension(caminhoCompleto).TrimStart("."c)
+            If UCase(extFile) = "JPEG" Then extFile = "jpg"
 
             Select Case UCase(extFile)
 
                 Case "JPG"
                     ' The picture is loaded and re-encoded as JPEG. The stored bytes are this
                     ' re-encoding, not the original file.
-                    pbxPreview.Image = Bitmap.FromFile(caminhoCompleto)
+                    Dim imagemAnterior As Image = pbxPreview.Image
+                    pbxPreview.Image = Bitmap.FromStream(New MemoryStream(File.ReadAllBytes(caminhoCompleto)))
+                    If imagemAnterior IsNot Nothing Then
+                        imagemAnterior.Dispose()
+                    End If
                     Dim ms As New MemoryStream
                     pbxPreview.Image.Save(ms, Imaging.ImageFormat.Jpeg)
-                    arquivoBytes = ms.GetBuffer
+                    arquivoBytes = ms.ToArray
                     pbxPreview.Visible = True
                 Case Else
                     MsgBox("O arquivo deve estar no formato jpg.", MsgBoxStyle.Critical, "Erro")
