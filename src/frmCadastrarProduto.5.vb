@@ -307,6 +307,7 @@ Partial Public Class frmCadastrarProduto
                 binary.Credentials = New NetworkCredential(New CfgFTP().ftpLogin, New CfgFTP().ftpPass)
                 Try
                     Dim resp As FtpWebResponse = binary.GetResponse()
+                    resp.Close()
                 Catch ex As Exception
                     Exit For
                 End Try
@@ -335,14 +336,16 @@ Partial Public Class frmCadastrarProduto
                     resp.Close()
                 Catch ex As WebException
                     Dim ftp_reposponse As FtpWebResponse = TryCast(ex.Response, FtpWebResponse)
-                    Throw New Exception(ftp_reposponse.StatusDescription)
+                    Throw New Exception(If(ftp_reposponse IsNot Nothing, ftp_reposponse.StatusDescription, ex.Message), ex)
                 End Try
             Next
         Next
         ' Runs once, after all references are uploaded. Each key was quoted by cSQLString when it
         ' was added to reflist.
-        strSQL = "UPDATE product set integradoftpomni='t' WHERE reference IN (" & String.Join(",", reflist) & ")"
-        Call ConexaoDB.executaSqlNonQuery(strSQL)
+        If reflist.Count > 0 Then
+            strSQL = "UPDATE product set integradoftpomni='t' WHERE reference IN (" & String.Join(",", reflist) & ")"
+            Call ConexaoDB.executaSqlNonQuery(strSQL)
+        End If
         MsgBox("Imagens enviadas com sucesso.", MsgBoxStyle.Information)
 
     End Sub
