@@ -760,7 +760,7 @@ Partial Class frmCadastrarProduto
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(80, 16)
         Me.Label11.TabIndex = 55
-        Me.Label11.Text = "Preço Sell Out:"
+        Me.Label11.Text = "Preço Sell In:"
         '
         'txtPrecoSellIn
         '
