@@ -177,12 +177,14 @@ Public Class frmCadastrarRoyaltiesMktTipoNota
 
     Sub filtracelula()
 
+        If dtgRegraCadastro.CurrentCell Is Nothing Then Exit Sub
         FiltraValorCelula(dtgRegraCadastro, dtgRegraCadastro.CurrentCell.Value, dtgRegraCadastro.CurrentCell.ColumnIndex)
 
     End Sub
 
     Sub digitarTexto()
 
+        If dtgRegraCadastro.CurrentCell Is Nothing Then Exit Sub
         FiltraValorDigitado(dtgRegraCadastro, dtgRegraCadastro.CurrentCell.ColumnIndex)
 
     End Sub
@@ -338,8 +340,8 @@ Public Class frmCadastrarRoyaltiesMktTipoNota
         Dim valido As Boolean = True
 
         ' id<>regraID keeps the rule being edited from matching its own name. Stored names are
-        ' trimmed and compared with the typed name after trim and upper case.
-        strSQL = "Select COUNT(0) FROM sim_regra_mkt_royalties_tipo_nota WHERE id<>" & regraID & " And TRIM(sim_nome)=" & cSQLString(UCase(Trim(txtNome.Text)))
+        ' trimmed and upper-cased and compared with the typed name after trim and upper case.
+        strSQL = "Select COUNT(0) FROM sim_regra_mkt_royalties_tipo_nota WHERE id<>" & regraID & " And UPPER(TRIM(sim_nome))=" & cSQLString(UCase(Trim(txtNome.Text)))
 
         Using cn As NpgsqlConnection = ConexaoDB.GetConnection("")
             cn.Open()
@@ -561,6 +563,10 @@ Public Class frmCadastrarRoyaltiesMktTipoNota
                         If ret.ToLower.Contains("duplicar") Or ret.ToLower.Contains("duplicate") Then
                             ret = ""
                             ret = SalvarSql(cn, Valor, Campos, strTabela, True)
+                        End If
+                        If Not ret = "" Then
+                            MsgBox("Erro ao salvar regra.", MsgBoxStyle.Critical, "Erro")
+                            Exit Sub
                         End If
 
                     Next x
