@@ -179,10 +179,12 @@ Public Class frmCadastrarRoyaltiesTipoNota
     End Sub
 
     Public Sub filtracelula()
+        If Me.dtgRegraCadastro.CurrentCell Is Nothing Then Exit Sub
         FiltraValorCelula(Me.dtgRegraCadastro, Me.dtgRegraCadastro.CurrentCell.Value, Me.dtgRegraCadastro.CurrentCell.ColumnIndex)
     End Sub
 
     Public Sub digitarTexto()
+        If Me.dtgRegraCadastro.CurrentCell Is Nothing Then Exit Sub
         FiltraValorDigitado(Me.dtgRegraCadastro, Me.dtgRegraCadastro.CurrentCell.ColumnIndex)
     End Sub
 
@@ -340,7 +342,7 @@ Public Class frmCadastrarRoyaltiesTipoNota
 
         ' The rule's own id is excluded, so re-saving a rule under its current name passes. The
         ' input is trimmed and upper-cased before comparing.
-        strSQL = "Select COUNT(0) FROM sim_regra_royalties_tipo_nota WHERE id<>" & Me.regraID & " And TRIM(sim_nome)=" & cSQLString(UCase(Trim(txtNome.Text)))
+        strSQL = "Select COUNT(0) FROM sim_regra_royalties_tipo_nota WHERE id<>" & Me.regraID & " And UPPER(TRIM(sim_nome))=" & cSQLString(UCase(Trim(txtNome.Text)))
         Dim noExists As Boolean = True
 
         Using consulta As NpgsqlConnection = ConexaoDB.GetConnection("")
@@ -576,6 +578,11 @@ Public Class frmCadastrarRoyaltiesTipoNota
                 If retorno.ToLower.Contains("duplicar") Or retorno.ToLower.Contains("duplicate") Then
                     retorno = ""
                     retorno = SalvarSql(consulta, camposc, camposn, nomeTabela, True)
+                End If
+
+                If retorno <> "" Then
+                    MsgBox("Erro ao salvar regra.", MsgBoxStyle.Critical, "Erro")
+                    Exit Sub
                 End If
             Next
         End Using
