@@ -79,8 +79,8 @@ Public Class frmCadastrarSubcategoria
                 End If
 
                 existe = True
-                ' The name is locked on edit, which is why the duplicate check below runs only for
-                ' new records.
+                ' The name is locked on edit, but the category can still change, so the duplicate
+                ' check below also runs on edit.
                 txtName.Enabled = False
 
             End If
@@ -116,23 +116,21 @@ Public Class frmCadastrarSubcategoria
                     dr.Close()
                 End If
 
-                If Not existe Then
-                    Dim encontrou As Boolean = False
-                    ' The name is matched in upper case because it is always stored with UCase.
-                    strSQL = "SELECT COUNT(id) FROM subcategory WHERE category_id=" & mCInt(DirectCast(cbxCategoria.SelectedItem, MeuItemData).Valor) & " AND name = " & cSQLString(UCase(txtName.Text))
-                    Using dr2 As IDataReader = getReader(conn, strSQL)
-                        Do While dr2.Read()
-                            If mCInt(dr2(0)) > 0 Then
-                                encontrou = True
-                            End If
-                        Loop
-                        dr2.Close()
-                    End Using
+                Dim encontrou As Boolean = False
+                ' The name is matched in upper case because it is always stored with UCase.
+                strSQL = "SELECT COUNT(id) FROM subcategory WHERE category_id=" & mCInt(DirectCast(cbxCategoria.SelectedItem, MeuItemData).Valor) & " AND name = " & cSQLString(UCase(txtName.Text)) & " AND id <> " & SubcategoriaID
+                Using dr2 As IDataReader = getReader(conn, strSQL)
+                    Do While dr2.Read()
+                        If mCInt(dr2(0)) > 0 Then
+                            encontrou = True
+                        End If
+                    Loop
+                    dr2.Close()
+                End Using
 
-                    If encontrou Then
-                        MsgBox("Já possui uma subcategoria com este nome nesta categoria.", vbCritical)
-                        Exit Sub
-                    End If
+                If encontrou Then
+                    MsgBox("Já possui uma subcategoria com este nome nesta categoria.", vbCritical)
+                    Exit Sub
                 End If
 
                 If MsgBox("Confirma cadastro?", vbOKCancel, "Confirmação") = vbCancel Then
@@ -230,13 +228,13 @@ Public Class frmCadastrarSubcategoria
         Dim listaSubcategoria As New Dictionary(Of Integer, SubCategoria)
         listaSubcategoria = getSubCategorias()
         Dim subCategoria1 As New SubCategoria
-        If SubcategoriaID > 0 Then
+        If SubcategoriaID > 0 AndAlso listaSubcategoria.ContainsKey(SubcategoriaID) Then
             subCategoria1 = listaSubcategoria(SubcategoriaID)
         End If
 
         For Each licenciado In Categoria_1.listaLicencas.Values
             chkLicenciados.Items.Add(licenciado.id & "-" & licenciado.razaoSocial)
-            If SubcategoriaID > 0 Then
+            If SubcategoriaID > 0 AndAlso listaSubcategoria.ContainsKey(SubcategoriaID) Then
                 ' Links that already exist are ticked again, so saving without changes keeps them.
                 If subCategoria1.listaLicenciados.ContainsKey(licenciado.id) Then
                     chkLicenciados.SetItemChecked(chkLicenciados.Items.Count - 1, True)
