@@ -199,12 +199,13 @@ Public Class frmClassificarClientesGrandeMercado
                 url &= "&ignore_db=true"
 
                 Dim req As System.Net.HttpWebRequest = TryCast(System.Net.WebRequest.Create(url), System.Net.HttpWebRequest)
-                Dim resp As System.Net.HttpWebResponse = CType(req.GetResponse(), System.Net.HttpWebResponse)
                 req.ContentType = "application/xml"
-
-                Dim sr As New IO.StreamReader(resp.GetResponseStream(), System.Text.Encoding.UTF8)
-                Dim retorno As String = sr.ReadToEnd()
-                resp.Close()
+                Dim retorno As String
+                Using resp As System.Net.HttpWebResponse = CType(req.GetResponse(), System.Net.HttpWebResponse)
+                    Using sr As New IO.StreamReader(resp.GetResponseStream(), System.Text.Encoding.UTF8)
+                        retorno = sr.ReadToEnd()
+                    End Using
+                End Using
 
                 Dim doc As New Xml.XmlDocument()
                 doc.LoadXml(retorno)
@@ -215,7 +216,7 @@ Public Class frmClassificarClientesGrandeMercado
                 If ObterValor(nav, "/xml/result/nome") = "" Then
                     MsgBox("A consulta não retornou dados." & ControlChars.NewLine & ControlChars.NewLine & retorno, vbCritical)
 
-                    Return
+                    Continue For
                 End If
 
                 Dim idErro As String = ObterValor(nav, "/XmlDados/Arquivo/Registro/Retorno/Controle")
@@ -230,7 +231,7 @@ Public Class frmClassificarClientesGrandeMercado
 
                         If UCase(ObterValor(nav, "/xml/result/situacao")) = "BAIXADA" Or UCase(ObterValor(nav, "/xml/result/situacao")) = "INAPTA" Then
                             MsgBox("Cliente baixado.", vbInformation, "BAIXADO")
-                            Return
+                            Continue For
                         End If
 
                         Dim cep As String = ObterValor(nav, "/xml/result/cep").Replace(".", "")
@@ -294,7 +295,7 @@ Public Class frmClassificarClientesGrandeMercado
                     Return
                 End If
             Catch ex As Exception
-
+                MsgBox("Erro ao consultar cliente " & cliente.Value & ": " & ex.Message, vbCritical, "Erro")
             End Try
 
         Next
