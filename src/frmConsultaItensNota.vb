@@ -61,13 +61,15 @@ Public Class frmConsultaItensNota
 
     End Sub
     ''' <summary>
-    ''' This relies on a current cell, so the grid must have one when the menu is used.
+    ''' This relies on a current cell, and does nothing when the grid has none.
     ''' </summary>
     Sub filtracelula()
+        If dtgDados.CurrentCell Is Nothing Then Exit Sub
         FiltraValorCelula(dtgDados, dtgDados.CurrentCell.Value, dtgDados.CurrentCell.ColumnIndex)
     End Sub
 
     Sub digitarTexto()
+        If dtgDados.CurrentCell Is Nothing Then Exit Sub
         FiltraValorDigitado(dtgDados, dtgDados.CurrentCell.ColumnIndex)
     End Sub
 
