@@ -65,8 +65,10 @@ Partial Public Class frmConsultaNotas
                 End Using
             End Using
         Catch ex As Exception
-            ' Errors go only to the console; rows read before the failure stay in the list.
+            ' Errors are written to the console and shown to the user; rows read before the failure
+            ' stay in the list.
             Console.Write(ex.Message)
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
         ' Always returns Nothing; the result is only available through listaCodigosEAN.
         Return Nothing
