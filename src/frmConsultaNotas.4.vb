@@ -278,11 +278,13 @@ Partial Public Class frmConsultaNotas
     End Function
 
     Public Sub filtracelula()
-        ' The filter uses the value and column of the current cell, so a cell must be current.
+        ' The filter uses the value and column of the current cell, and does nothing without one.
+        If dtgDados.CurrentCell Is Nothing Then Exit Sub
         FiltraValorCelula(dtgDados, CStr(dtgDados.CurrentCell.Value), dtgDados.CurrentCell.ColumnIndex)
     End Sub
 
     Public Sub digitarTexto()
+        If dtgDados.CurrentCell Is Nothing Then Exit Sub
         FiltraValorDigitado(dtgDados, dtgDados.CurrentCell.ColumnIndex)
     End Sub
 
