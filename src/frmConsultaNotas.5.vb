@@ -71,12 +71,12 @@ Partial Public Class frmConsultaNotas
 
             'Alterções realizadas para a busca do PEDIDO.
             'devido a tabela orders_items_order_item estar desatualizada e o relacionamento com a nota estar defeituoso
-            strSQL &= "LEFT join invoice_item_order_item inv_order " & vbCrLf
-            strSQL &= "on item.id = inv_order.invoice_item_id  " & vbCrLf
-            strSQL &= "left join order_item  orderItem " & vbCrLf
+            strSQL &= "LEFT JOIN LATERAL (SELECT string_agg(ord_i.code, chr(10)) AS code " & vbCrLf
+            strSQL &= "FROM invoice_item_order_item inv_order " & vbCrLf
+            strSQL &= "join order_item  orderItem " & vbCrLf
             strSQL &= "on orderItem.id = inv_order.orderitems_id " & vbCrLf
-            strSQL &= "left join orders ord " & vbCrLf
-            strSQL &= " on ord.id = orderItem.order_id " & vbCrLf
+            strSQL &= "join orders ord_i " & vbCrLf
+            strSQL &= " on ord_i.id = orderItem.order_id WHERE inv_order.invoice_item_id = item.id) ord ON TRUE " & vbCrLf
 
             strSQL &= "LEFT JOIN licensed_filiais fil" & vbCrLf
             strSQL &= "ON inv.licensed_id=fil.licensed_id" & vbCrLf
