@@ -233,7 +233,7 @@ Partial Public Class frmConsultaNotas
                     executaSqlNonQuery(Sql)
                 Next
                 For Each code In listaCodigoPedidos
-                    Dim listaSqlItem1 As String = " delete from order_item where order_id in (select id from invoice  where trim(leading   '0' from number) = trim(leading  '0' from " + cSQLString(code.ToString()) + ") and clientinscriptiononclient = " + cSQLString(inscription.ToString()) + " );"
+                    Dim listaSqlItem1 As String = " delete from order_item where order_id in (select id from orders  where trim(leading   '0' from code) = trim(leading  '0' from " + cSQLString(code.ToString()) + ") and clientinscriptiononclient = " + cSQLString(inscription.ToString()) + " );"
                     ' Order codes are matched with leading zeros stripped, the same way as invoice
                     ' numbers, and queued for the licensee's system.
                     Dim listaSqlItem2 As String = " delete from orders  where trim(leading   '0' from code) =  trim(leading   '0' from " + cSQLString(code.ToString()) + ") and clientinscriptiononclient = " + cSQLString(inscription.ToString()) + " ;"
