@@ -8,6 +8,7 @@ Partial Public Class frmConsultaNotas
     Inherits System.Windows.Forms.Form
 
     Private Sub btnMensagens_Click(sender As System.Object, e As System.EventArgs) Handles btnMensagens.Click
+        If dtgDados.CurrentCell Is Nothing Then Exit Sub
         ' Disposing the default instance makes the next reference create a new form, so each click
         ' starts from an empty message grid.
         frmListaMensagens.Dispose()
