@@ -111,10 +111,10 @@ Partial Public Class frmDetalhaCliente
                         strSQL = "UPDATE orders set type_id=2 WHERE clientinscriptiononclient=" & cSQLString(cnpj) & " AND (type_id IS NULL OR type_id=5)"
                 End Select
 
-                ' Any exception from the order retype is discarded, so the client save still runs.
+                ' Any exception from the order retype is reported; the client save still runs.
                 ConexaoDB.executaSqlNonQuery(strSQL)
             Catch ex As Exception
-
+                MsgBox("Erro ao atualizar tipo de mercado dos pedidos pendentes: " & ex.Message, MsgBoxStyle.Critical, "Erro")
             End Try
 
             msgErro = SalvarSql(connection, id, valores, tablename, True)
@@ -217,13 +217,12 @@ Partial Public Class frmDetalhaCliente
             End If
 
             Dim requestXml As HttpWebRequest = TryCast(WebRequest.Create(url), HttpWebRequest)
-            Dim objResponse As HttpWebResponse = DirectCast(requestXml.GetResponse(), HttpWebResponse)
-
             requestXml.ContentType = "application/xml"
-            Dim requestReader As New StreamReader(objResponse.GetResponseStream(), System.Text.Encoding.UTF8)
 
             Dim retorno As String
-            retorno = requestReader.ReadToEnd()
+            Using objResponse As HttpWebResponse = DirectCast(requestXml.GetResponse(), HttpWebResponse), requestReader As New StreamReader(objResponse.GetResponseStream(), System.Text.Encoding.UTF8)
+                retorno = requestReader.ReadToEnd()
+            End Using
 
             xmlDoc = New XmlDocument()
             xmlDoc.LoadXml(retorno)
