@@ -26,18 +26,18 @@ Partial Public Class frmDetalhaItensPedido
 
                 Using Rs
                     ' Only the last row read is kept. If no row matches, the grid gets False, 0
-                    ' and an empty name. Any exception, including a NULL in a column, skips the
-                    ' grid update without a message.
+                    ' and an empty name. An order with no validation flag or no type gets False, 0
+                    ' and an empty name. Any exception skips the grid update and shows a message.
                     While Rs.Read
-                        validated = Rs(0)
-                        cod_Type = Rs(1)
-                        nome_Type = Rs(2)
+                        validated = Not IsDBNull(Rs(0)) AndAlso CBool(Rs(0))
+                        cod_Type = If(IsDBNull(Rs(1)), 0, CInt(Rs(1)))
+                        nome_Type = If(IsDBNull(Rs(2)), String.Empty, CStr(Rs(2)))
                     End While
                 End Using
                 ' linhaSelecionada must be the row index of this order in the order list.
                 frmConsultaPedidos.AtualizaGridCliente(linhaSelecionada, validated, cod_Type, nome_Type)
             Catch ex As Exception
-
+                MsgBox("Erro ao Atualizar." & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Erro")
             End Try
         End Using
 
