@@ -73,12 +73,13 @@ Public Class frmFechamentoComissaoManual
                 Else
                     MsgBox("Erro ao salvar." & vbNewLine & vbNewLine & msg, vbCritical)
                 End If
+                Exit Sub
             Else
                 MsgBox("Salvo com sucesso.", vbInformation)
             End If
         End Using
-        ' The query screen is refreshed and this window is closed whether the save succeeded or
-        ' failed.
+        ' The query screen is refreshed and this window is closed only after a successful
+        ' save.
         My.Forms.frmConsultaComissoes.btnConsultar_Click(sender, e)
         Me.Close()
     End Sub
