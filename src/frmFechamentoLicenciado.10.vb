@@ -32,7 +32,7 @@ Partial Public Class frmFechamentoLicenciado
                 strSQL = strSQL + ",c.corporatename" & vbCrLf
                 strSQL = strSQL + ",inv.information" & vbCrLf
                 strSQL = strSQL + ",inv.forceorderautocreation" & vbCrLf
-                strSQL = strSQL + ",t.sim_tipo_movimento" & vbCrLf
+                strSQL = strSQL + ",MAX(t.sim_tipo_movimento) As sim_tipo_movimento" & vbCrLf
                 strSQL = strSQL + ",inv.paymentconditionnameonclient" & vbCrLf
                 strSQL = strSQL + "FROM invoice inv" & vbCrLf
                 strSQL = strSQL + "LEFT JOIN invoice_item i" & vbCrLf
@@ -42,10 +42,10 @@ Partial Public Class frmFechamentoLicenciado
                 strSQL = strSQL + "LEFT JOIN sim_tipo_nota t" & vbCrLf
                 strSQL = strSQL + "ON t.id= i.type_id" & vbCrLf
                 strSQL = strSQL + "WHERE inv.id=" & invoice_id & vbCrLf
-                ' sim_tipo_movimento comes from each item, so items of different movement types
-                ' yield one row per type. Each row's ValorNota covers only that type's items and
-                ' adds the freight again.
-                strSQL = strSQL + "GROUP BY inv.number, inv.date, inv.serie, inv.validated, inv.clientinscriptiononclient, inv.eletronickey , inv.complementarinfo, inv.conferred, inv.aditionalinfo, inv.freightvalue, inv.cancellationreason, inv.currency, c.corporatename, inv.information, inv.forceorderautocreation, t.sim_tipo_movimento, inv.paymentconditionnameonclient" & vbCrLf
+                ' sim_tipo_movimento is aggregated over the items, so items of different movement
+                ' types still yield one row. Its ValorNota covers all the items and adds the
+                ' freight once.
+                strSQL = strSQL + "GROUP BY inv.number, inv.date, inv.serie, inv.validated, inv.clientinscriptiononclient, inv.eletronickey , inv.complementarinfo, inv.conferred, inv.aditionalinfo, inv.freightvalue, inv.cancellationreason, inv.currency, c.corporatename, inv.information, inv.forceorderautocreation, inv.paymentconditionnameonclient" & vbCrLf
 
                 Using dr = GalrovioMod.getReader(FConnPG, strSQL)
                     Do While dr.Read
