@@ -107,11 +107,13 @@ Partial Public Class frmFechamentoLicenciado
         End Using
     End Sub
     Public Sub filtracelula()
-        ' Requires a current cell in the grid.
+        ' Uses the grid's current cell and does nothing without one.
+        If dtgVendas.CurrentCell Is Nothing Then Exit Sub
         FiltraValorCelula(dtgVendas, dtgVendas.CurrentCell.Value, dtgVendas.CurrentCell.ColumnIndex)
 
     End Sub
     Public Sub digitarTexto()
+        If dtgVendas.CurrentCell Is Nothing Then Exit Sub
         FiltraValorDigitado(dtgVendas, dtgVendas.CurrentCell.ColumnIndex)
 
     End Sub
@@ -119,9 +121,11 @@ Partial Public Class frmFechamentoLicenciado
         mostrarTudo(dtgVendas)
     End Sub
     Public Sub filtracelulaDev()
+        If dtgDevolucao.CurrentCell Is Nothing Then Exit Sub
         FiltraValorCelula(dtgDevolucao, dtgDevolucao.CurrentCell.Value, dtgDevolucao.CurrentCell.ColumnIndex)
     End Sub
     Public Sub digitarTextoDev()
+        If dtgDevolucao.CurrentCell Is Nothing Then Exit Sub
         FiltraValorDigitado(dtgDevolucao, dtgDevolucao.CurrentCell.ColumnIndex)
     End Sub
     Public Sub exibirtudoDev()
@@ -363,12 +367,12 @@ Partial Public Class frmFechamentoLicenciado
             End If
 
             If minimoGarantidoFaturamento > 0 Then
-                If minimoGarantidoFaturamento < baseFaturamento Then
+                If minimoGarantidoFaturamento > baseFaturamento Then
                     MsgBox("O licenciado possui um mínimo garantido de faturamento de R$ " & Format(minimoGarantidoFaturamento, "N2") & " que não foi atingido neste mês")
                 End If
             End If
             If minimoGarantidoRoyalties > 0 Then
-                If minimoGarantidoRoyalties < mCDec(dtgResumo("royaltiesSaldo", 3).Value) Then
+                If minimoGarantidoRoyalties > mCDec(dtgResumo("royaltiesSaldo", 3).Value) Then
                     MsgBox("O licenciado possui um mínimo garantido de royalties de R$ " & Format(minimoGarantidoRoyalties, "N2") & " que não foi atingido neste mês")
                 End If
             End If
@@ -458,7 +462,7 @@ Partial Public Class frmFechamentoLicenciado
                     ' gives 500; with 300 charged, 200 is exempted.
                     dtgRegraVenda("cIsentado", dtgRegraVenda.RowCount - 1).Value = (mCDec(reader!Valor_Base) * mCDec(reader!perc_padrao) / 100) - mCDec(reader!Royalties)
                     dtgRegraVenda("cIsentado", dtgRegraVenda.RowCount - 1).Style.Format = "N2"
-                    dicRegraRoy.Add(regra, 0)
+                    dicRegraRoy(regra) = 0
                 End While
                 reader.Close()
             End Using
