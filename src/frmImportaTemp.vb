@@ -31,6 +31,7 @@ Public Class frmImportaTemp
             sql.Parameters.AddWithValue("@document", dr("document"))
             sql.Parameters.AddWithValue("@anexo", streamExcel)
             sql.Parameters.AddWithValue("@extension", dr("extension"))
+            sql.ExecuteNonQuery()
 
         Loop
         dr.Close()
