@@ -14,6 +14,10 @@ Public Class frmImportarGrade
 
     End Sub
 
+    Private Sub frmImportarGrade_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        conexaoMillenium.Close()
+    End Sub
+
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         dtgDados.Columns.Clear()
