@@ -209,7 +209,7 @@ Partial Public Class frmMenu
 
     Private Sub tbcGuias_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs)
         Try
-            Dim closeImage As Image = New Bitmap(ImageList1.Images("Cross.png"))
+            Dim closeImage As Image = ImageList1.Images("Cross.png")
             Dim _tabImageRect As Rectangle = e.Bounds
             _tabImageRect = Me.tbcGuias.GetTabRect(e.Index)
             _tabImageRect.Offset(2, 2)
@@ -220,6 +220,8 @@ Partial Public Class frmMenu
             e.Graphics.DrawString(tabTitle, font, brush, New PointF(_tabImageRect.X, _tabImageRect.Y))
             ' The cross is drawn 20 px left of the tab's right edge, at a fixed y of 5.
             e.Graphics.DrawImage(closeImage, New Point(_tabImageRect.X + (Me.tbcGuias.GetTabRect(e.Index).Width - 20), 5))
+            brush.Dispose()
+            closeImage.Dispose()
         Catch Excp As Exception
             MsgBox(Excp.Message)
         End Try
