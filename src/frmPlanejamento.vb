@@ -45,10 +45,12 @@ Public Class frmPlanejamento
 
 
     Public Sub filtracelula()
+        If dtgPlanejamento.CurrentCell Is Nothing Then Exit Sub
         FiltraValorCelula(dtgPlanejamento, dtgPlanejamento.CurrentCell.Value, dtgPlanejamento.CurrentCell.ColumnIndex)
     End Sub
 
     Public Sub digitarTexto()
+        If dtgPlanejamento.CurrentCell Is Nothing Then Exit Sub
         FiltraValorDigitado(dtgPlanejamento, dtgPlanejamento.CurrentCell.ColumnIndex)
     End Sub
 
@@ -224,6 +226,7 @@ Public Class frmPlanejamento
                 End If
                 frmCadastrarPlanejamento.Dispose()
                 frmCadastrarPlanejamento.planejamentoID = dtgPlanejamento("licensed_id", e.RowIndex).Value
+                frmCadastrarPlanejamento.anoSelecao = CInt(dtgPlanejamento("ano", e.RowIndex).Value)
                 frmCadastrarPlanejamento.acao = "visualizar"
                 frmCadastrarPlanejamento.viewmode = True
                 frmCadastrarPlanejamento.usarConexao = usarConexao
