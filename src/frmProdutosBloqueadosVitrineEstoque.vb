@@ -36,10 +36,10 @@ Public Class frmProdutosBloqueadosVitrineEstoque
             ' The row is removed locally, so the grid matches the hidden list without running the
             ' query again.
             dtgDados.Rows.RemoveAt(dtgDados.CurrentCell.RowIndex)
+            MsgBox("Produto adicionado.", MsgBoxStyle.Information)
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
-        MsgBox("Produto adicionado.", MsgBoxStyle.Information)
     End Sub
 
     Sub carregarLoja()
