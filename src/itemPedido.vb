@@ -66,9 +66,9 @@ Public Class ItemPedido
             If Me.qtdeCancelada = Me.quantidade Then
                 result = 0
             Else
-                ' Spreads ipi over the uncancelled quantity, rounded to 2 places. For example, ipi
-                ' 30, quantidade 10 and qtdeCancelada 4 give 5.00.
-                result = CDec(Math.Round(CDbl(Me.ipi) / (Me.quantidade - Me.qtdeCancelada), 2))
+                ' Takes the ipi share of the uncancelled quantity, rounded to 2 places. For example, ipi
+                ' 30, quantidade 10 and qtdeCancelada 4 give 18.00.
+                result = CDec(Math.Round(CDbl(Me.ipi) * (Me.quantidade - Me.qtdeCancelada) / Me.quantidade, 2))
             End If
 
         Else
