@@ -81,9 +81,11 @@ Public Class frmCadastrarPlanejamento
     End Sub
 
     Public Sub filtracelula()
+        If dtgPlanejamento.CurrentCell Is Nothing Then Exit Sub
         FiltraValorCelula(dtgPlanejamento, dtgPlanejamento.CurrentCell.Value, dtgPlanejamento.CurrentCell.ColumnIndex)
     End Sub
     Public Sub digitarTexto()
+        If dtgPlanejamento.CurrentCell Is Nothing Then Exit Sub
         FiltraValorDigitado(dtgPlanejamento, dtgPlanejamento.CurrentCell.ColumnIndex)
     End Sub
     Public Sub exibirtudo()
