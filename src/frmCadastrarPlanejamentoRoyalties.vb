@@ -116,6 +116,7 @@ Public Class frmCadastrarPlanejamentoRoyalties
     Public Sub filtracelula()
 
         'Aplica o filtro
+        If dtgPlanejamento.CurrentCell Is Nothing Then Exit Sub
         FiltraValorCelula(dtgPlanejamento, dtgPlanejamento.CurrentCell.Value, dtgPlanejamento.CurrentCell.ColumnIndex)
 
 
@@ -123,6 +124,7 @@ Public Class frmCadastrarPlanejamentoRoyalties
 
     Public Sub digitarTexto()
         'Aplica o filtro
+        If dtgPlanejamento.CurrentCell Is Nothing Then Exit Sub
         FiltraValorDigitado(dtgPlanejamento, dtgPlanejamento.CurrentCell.ColumnIndex)
 
     End Sub
