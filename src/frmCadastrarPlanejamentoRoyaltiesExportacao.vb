@@ -80,9 +80,11 @@ Public Class frmCadastrarPlanejamentoRoyaltiesExportacao
         dtgPlanejamento.AutoResizeColumns()
     End Sub
     Sub filtracelula()
+        If dtgPlanejamento.CurrentCell Is Nothing Then Exit Sub
         Call FiltraValorCelula(dtgPlanejamento, dtgPlanejamento.CurrentCell.Value, dtgPlanejamento.CurrentCell.ColumnIndex)
     End Sub
     Sub digitarTexto()
+        If dtgPlanejamento.CurrentCell Is Nothing Then Exit Sub
         Call FiltraValorDigitado(dtgPlanejamento, dtgPlanejamento.CurrentCell.ColumnIndex)
     End Sub
     Sub exibirtudo()
