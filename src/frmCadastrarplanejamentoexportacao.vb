@@ -93,10 +93,12 @@ Public Class frmCadastrarplanejamentoexportacao
     End Sub
 
     Public Sub filtracelula()
-        ' This needs a current cell; the menu is opened on the grid.
+        ' This uses the current cell and does nothing without one.
+        If dtgPlanejamento.CurrentCell Is Nothing Then Exit Sub
         FiltraValorCelula(dtgPlanejamento, dtgPlanejamento.CurrentCell.Value(), dtgPlanejamento.CurrentCell.ColumnIndex)
     End Sub
     Public Sub digitarTexto()
+        If dtgPlanejamento.CurrentCell Is Nothing Then Exit Sub
         FiltraValorDigitado(dtgPlanejamento, dtgPlanejamento.CurrentCell.ColumnIndex)
     End Sub
 
