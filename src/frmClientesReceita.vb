@@ -95,10 +95,12 @@ Public Class frmClientesReceita
     End Sub
 
     Public Sub filtracelula()
+        If dtgDados.CurrentCell Is Nothing Then Exit Sub
         FiltraValorCelula(dtgDados, dtgDados.CurrentCell.Value, dtgDados.CurrentCell.ColumnIndex)
     End Sub
 
     Public Sub digitarTexto()
+        If dtgDados.CurrentCell Is Nothing Then Exit Sub
         FiltraValorDigitado(dtgDados, dtgDados.CurrentCell.ColumnIndex)
     End Sub
 
