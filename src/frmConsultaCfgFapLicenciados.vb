@@ -17,9 +17,11 @@ Public Class frmConsultaCfgFapLicenciados
         dtgLicenciados.ContextMenuStrip = localmenu
     End Sub
     Public Sub filtracelula()
+        If dtgLicenciados.CurrentCell Is Nothing Then Exit Sub
         Call FiltraValorCelula(dtgLicenciados, dtgLicenciados.CurrentCell.Value, dtgLicenciados.CurrentCell.ColumnIndex)
     End Sub
     Public Sub digitarTexto()
+        If dtgLicenciados.CurrentCell Is Nothing Then Exit Sub
         Call FiltraValorDigitado(dtgLicenciados, dtgLicenciados.CurrentCell.ColumnIndex)
     End Sub
     Public Sub exibirtudo()
