@@ -72,10 +72,12 @@ Public Class frmFranquias
     End Sub
 
     Public Sub filtracelula()
+        If dtgDados.CurrentCell Is Nothing Then Exit Sub
         Call FiltraValorCelula(dtgDados, CStr(dtgDados.CurrentCell.Value), dtgDados.CurrentCell.ColumnIndex)
     End Sub
 
     Public Sub digitarTexto()
+        If dtgDados.CurrentCell Is Nothing Then Exit Sub
         Call FiltraValorDigitado(dtgDados, dtgDados.CurrentCell.ColumnIndex)
     End Sub
 
