@@ -49,9 +49,11 @@ Public Class frmTaxaDeAdesao
         Me.dtgDados.AutoResizeColumns()
     End Sub
     Sub filtracelula()
+        If Me.dtgDados.CurrentCell Is Nothing Then Exit Sub
         FiltraValorCelula(Me.dtgDados, Me.dtgDados.CurrentCell.Value, Me.dtgDados.CurrentCell.ColumnIndex)
     End Sub
     Sub digitarTexto()
+        If Me.dtgDados.CurrentCell Is Nothing Then Exit Sub
         FiltraValorDigitado(Me.dtgDados, Me.dtgDados.CurrentCell.ColumnIndex)
     End Sub
     Sub exibirtudo()
