@@ -540,13 +540,6 @@ Public Class frmDetalhaItensNota
         strSQL += "LEFT JOIN product pro" & vbCrLf
         strSQL += "ON pro.id=item.product_id" & vbCrLf
 
-        strSQL += "LEFT join invoice_item_order_item inv_order " & vbCrLf
-        strSQL += "on item.id = inv_order.invoice_item_id  " & vbCrLf
-        strSQL += "left join order_item  orderItem " & vbCrLf
-        strSQL += "on orderItem.id = inv_order.orderitems_id " & vbCrLf
-        strSQL += "left join orders ord " & vbCrLf
-        strSQL += " on ord.id = orderItem.order_id " & vbCrLf
-
         strSQL += "WHERE 1=1" & vbCrLf
         strSQL += " and inv.licensed_id = " & licenciado & vbCrLf
         If nota <> "" Then
@@ -627,10 +620,12 @@ Public Class frmDetalhaItensNota
     End Sub
 
     Public Sub filtracelula()
+        If dtgDados.CurrentCell Is Nothing Then Exit Sub
         FiltraValorCelula(dtgDados, dtgDados.CurrentCell.Value, dtgDados.CurrentCell.ColumnIndex)
     End Sub
 
     Public Sub digitarTexto()
+        If dtgDados.CurrentCell Is Nothing Then Exit Sub
         FiltraValorDigitado(dtgDados, dtgDados.CurrentCell.ColumnIndex)
     End Sub
 
