@@ -253,7 +253,7 @@ Public Class frmCadastrarRepresentantes
             strSQL = "SELECT COUNT(0)" &
                   " FROM agent" &
                   " WHERE id<>" & Me.representantesID &
-                  " AND TRIM(corporatename)=" & cSQLString(UCase(Trim(txtRazaoSocial.Text)))
+                  " AND UPPER(TRIM(corporatename))=" & cSQLString(UCase(Trim(txtRazaoSocial.Text)))
 
             Dim dr As IDataReader
             dr = getReader(cn, strSQL)
@@ -468,12 +468,11 @@ Public Class frmCadastrarRepresentantes
                 url = url & "&ignore_db=true"
             End If
             Dim httpRequest = TryCast(WebRequest.Create(url), HttpWebRequest)
-            Dim httpResponse As HttpWebResponse = CType(httpRequest.GetResponse(), HttpWebResponse)
-
-
             httpRequest.ContentType = "application/xml"
-            Dim reader As New StreamReader(httpResponse.GetResponseStream(), Encoding.UTF8)
-            Dim xmlString As String = reader.ReadToEnd()
+            Dim xmlString As String
+            Using httpResponse As HttpWebResponse = CType(httpRequest.GetResponse(), HttpWebResponse), reader As New StreamReader(httpResponse.GetResponseStream(), Encoding.UTF8)
+                xmlString = reader.ReadToEnd()
+            End Using
 
             Dim doc As New XmlDocument
             doc.LoadXml(xmlString)
