@@ -187,7 +187,7 @@ Public Class frmCadastrarRoyaltiesClienteTemp
             nConn.Open()
 
             'VERIFICAR SE JÁ EXISTE REGRA COM O MESMO NOME EM VIGOR
-            strSQL = "SELECT COUNT(0) FROM sim_regra_royalties_cliente WHERE id<>" & regraID & " AND TRIM(sim_nome)=" & GalrovioMod.cSQLString(UCase(Trim(txtNome.Text))) & " AND sim_data_validade_final>=" & GalrovioMod.cDateSQL(txtDataValidadeInicial.Text)
+            strSQL = "SELECT COUNT(0) FROM sim_regra_royalties_cliente WHERE id<>" & regraID & " AND UPPER(TRIM(sim_nome))=" & GalrovioMod.cSQLString(UCase(Trim(txtNome.Text))) & " AND sim_data_validade_final>=" & GalrovioMod.cDateSQL(txtDataValidadeInicial.Text)
             Dim dd As IDataReader
             Dim n As NpgsqlConnection = nConn
             dd = GalrovioMod.getReader(n, strSQL)
@@ -321,6 +321,11 @@ Public Class frmCadastrarRoyaltiesClienteTemp
                 If erro.ToLower.Contains("duplicar") Or erro.ToLower.Contains("duplicate") Then
                     erro = ""
                     erro = GalrovioMod.SalvarSql(nConn, campoKey, campos, tabela, True)
+                End If
+                If erro <> "" Then
+                    MsgBox("Erro ao salvar regra.", vbCritical, Title:="Erro")
+                    existe = True
+                    Exit Sub
                 End If
             Next
         End Using
