@@ -221,7 +221,8 @@ Public Class frmCadastrarTabelaPreco
                     If retorno.ToLower.Contains("duplicar") Or retorno.ToLower.Contains("duplicate") Then
                         retorno = ""
                         retorno = SalvarSql(sqlCon, parametros, valores, tabela, True)
-                    ElseIf retorno <> "" Then
+                    End If
+                    If retorno <> "" Then
                         MsgBox("Erro ao salvar item." & vbNewLine & vbNewLine & retorno, vbCritical, "Erro") : Exit Sub
                     End If
                     ' After an item is saved, its pending entry is removed from the temp table by
