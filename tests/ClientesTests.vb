@@ -302,19 +302,20 @@ Public Class ClientesTests
         Dim classificacao = CInt(Sql("INSERT INTO classification (name, active) VALUES ('Grande Mercado ' || @p0, TRUE) RETURNING id", Unico()))
         Dim lic = CInt(Sql("INSERT INTO licensed (name, grande_mercado) VALUES ('Lic GM ' || @p0, TRUE) RETURNING id", Unico()))
         Dim ids As New List(Of Integer)
-        For Each cnpj In {"11222333000181", "45678901000175", "20212223000120"}
-            ids.Add(CInt(Sql("INSERT INTO client (inscription, corporatename, classification_id) VALUES (@p0, 'A consultar', @p1) RETURNING id", cnpj, classificacao)))
+        ' The closed-down client comes first in the list and is left as it is.
+        For Each cnpj In {"98765432000198", "11222333000181", "45678901000175", "20212223000120"}
+            ids.Add(CInt(Sql("INSERT INTO client (inscription, corporatename, classification_id) VALUES (@p0, @p1, @p2) RETURNING id", cnpj, If(ids.Count = 0, "A baixada", "A consultar"), classificacao)))
             Sql("INSERT INTO orders (licensed_id, code, emissiondate, clientinscriptiononclient) VALUES (@p0, @p1, @p2, @p3)", lic, Unico(), Today, cnpj)
         Next
         Dim tela = AbrirPeloMenu(Of frmClassificarClientesGrandeMercado)(Function(m) m.ClassificarGrandeMercadoToolStripMenuItem)
         tela.cbxClassificacao.SelectedItem = tela.cbxClassificacao.Items.OfType(Of MeuItemData).Single(Function(i) i.Valor = classificacao)
         tela.btnConsultar.PerformClick()
-        Assert.Equal(3, tela.dtgDados.RowCount)
+        Assert.Equal(4, tela.dtgDados.RowCount)
         Using r As New Respostas
             tela.btnConsultaLote.PerformClick()
-            Assert.Equal({"Concluído"}, r.Textos)
+            Assert.Equal({"Cliente baixado.", "Concluído"}, r.Textos)
         End Using
-        Assert.Equal({"CALCADOS MODELO LTDA", "PASSO CERTO COMERCIO DE CALCADOS EIRELI", "GRANDE MERCADO DO SUL S.A."},
+        Assert.Equal({"A baixada", "CALCADOS MODELO LTDA", "PASSO CERTO COMERCIO DE CALCADOS EIRELI", "GRANDE MERCADO DO SUL S.A."},
                      ids.Select(Function(id) CStr(Sql("SELECT corporatename FROM client WHERE id=@p0", id))))
     End Sub
 

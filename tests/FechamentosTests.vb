@@ -95,6 +95,32 @@ Public Class FechamentosTests
     End Sub
 
     <Fact>
+    Public Sub NotaComItensDeDoisMovimentosAbreComOTotalDeTodos()
+        Dim lic = NovoLicenciado(), cliente = NovoCliente("SP")
+        Dim venda = NovaNota(lic, "106", cliente)
+        Dim entrada = Sql("INSERT INTO sim_tipo_nota (sim_tipo, sim_descricao, sim_tipo_movimento) VALUES ('ENTRADA 106', 'Teste', 'ENTRADA') RETURNING id")
+        Sql("INSERT INTO invoice_item (invoice_id, amount, unitvalue, discount, ipi, icmss, suframavalue, type_id) VALUES (@p0, 1, 100, 0, 0, 0, 0, @p1)", venda, entrada)
+        Using msgs As New Mensagens, frm = AbrirMes(lic)
+            Clicar(frm.dtgVendas, 0, 0, duplo:=True)
+            Assert.Equal(Format(1100, "N2"), Forms.frmDetalhaItensNota.txtVlrTotalNota.Text)
+            Forms.frmDetalhaItensNota.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RegraComDoisPercentuaisFicaEmDuasLinhasDoMes()
+        Dim lic = NovoLicenciado(), cliente = NovoCliente("SP")
+        ' A code of its own: the month's sales also join sim_cfop by code, for every licensee.
+        Dim cfop = Sql("INSERT INTO sim_cfop (id, licensed_id, sim_codigo) SELECT COALESCE(MAX(id), 0) + 1, @p0, @p1 FROM sim_cfop RETURNING id", lic, CInt("5" & Digitos(7)))
+        For Each percentual In {5, 8}
+            Sql("UPDATE invoice_item SET sim_cfop_id=@p1, sim_regra_royalties='REGRA X', sim_perc_royalties=@p2 WHERE invoice_id=@p0", NovaNota(lic, "10" & percentual, cliente), cfop, percentual)
+        Next
+        Using msgs As New Mensagens, frm = AbrirMes(lic)
+            Assert.Equal({"REGRA X", "REGRA X"}, Coluna(frm.dtgRegraVenda, "regra"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PreviaRegistradaPrendeAsNotasECanceladaAsSolta()
         Dim lic = NovoLicenciado(), cliente = NovoCliente("SP")
         Dim venda = NovaNota(lic, "102", cliente)

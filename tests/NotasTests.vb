@@ -155,6 +155,24 @@ Public Class NotasTests
     End Sub
 
     <Fact>
+    Public Sub ItemLigadoADoisItensDePedidoNaoDobraANota()
+        Dim lic = NovoLicenciado(), numero = Digitos(9)
+        Dim nota = NovaNota(lic, numero, Today.AddDays(-1))
+        Dim pedido = Sql("INSERT INTO orders (licensed_id, code) VALUES (@p0, @p1) RETURNING id", lic, "PED-" & numero)
+        For i = 1 To 2
+            Dim item = Sql("INSERT INTO order_item (order_id, amount) VALUES (@p0, 1) RETURNING id", pedido)
+            Sql("INSERT INTO invoice_item_order_item (invoice_item_id, orderitems_id) SELECT id, @p1 FROM invoice_item WHERE invoice_id=@p0", nota, item)
+        Next
+        Using msgs As New Mensagens
+            Dim frm = ConsultarNotas(lic, Today.AddDays(-5), Today)
+            Assert.Equal("100,00", LinhaDaNota(frm, numero).Cells("valorTotalNota").Value)
+            frm.txtPedido.Text = "PED-" & numero
+            frm.btnConsultar.PerformClick()
+            Assert.Equal("100,00", LinhaDaNota(frm, numero).Cells("valorTotalNota").Value)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub BrindePendenteSeAutorizaPeloDetalheDaNota()
         Dim lic = NovoLicenciado(), numero = Digitos(9), tipo = "Brinde " & Digitos(6)
         Dim nota = NovaNota(lic, numero, Today.AddDays(-1), "5910")

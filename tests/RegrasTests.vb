@@ -78,7 +78,7 @@ Public Class RegrasTests
     Public Sub TipoNotaCriaRegraPeloNovoEAbreParaEdicaoPelaLista()
         Dim licenciado = NovoLicenciado()
         Dim tipoNota = NovoTipoNota()
-        Dim nome = Unico("REGRA TIPO")
+        Dim nome = Unico("Regra Tipo")
         Using r As New Respostas, lista = AbrirPeloMenu(Of frmRoyaltiesTipoNota)(Function(m) m.TipoNotaToolStripMenuItem)
             lista.btnNovo.PerformClick()
             Dim editor = Aberta(Of frmCadastrarRoyaltiesTipoNota)()
@@ -98,6 +98,17 @@ Public Class RegrasTests
             editor = Aberta(Of frmCadastrarRoyaltiesTipoNota)()
             Assert.Equal(nome, editor.txtNome.Text)
             Assert.Equal(tipoNota, editor.dtgRegraCadastro("id", 0).Value)
+            editor.Close()
+
+            ' The same name in capitals is the same rule.
+            lista.btnNovo.PerformClick()
+            editor = Aberta(Of frmCadastrarRoyaltiesTipoNota)()
+            editor.txtNome.Text = nome.ToUpper()
+            editor.txtDescricao.Text = "Regra do teste"
+            Escolher(editor.cbxLicenciado, Sql("SELECT name FROM licensed WHERE id = @p0", licenciado))
+            editor.cbxTipoPessoa.SelectedItem = "J"
+            editor.btnSalvar.PerformClick()
+            Assert.Contains("Esta regra ja existe no sistema.", r.Textos)
             editor.Close()
         End Using
     End Sub
@@ -284,18 +295,25 @@ Public Class RegrasTests
     <Fact>
     Public Sub ProdutoXClienteAbreOsAnexosDaRegra()
         Dim id = CInt(Sql("INSERT INTO sim_regra_royalties_pxc (sim_licensed_id) VALUES (@p0) RETURNING id", NovoLicenciado()))
+        Dim foto = IO.Path.Combine(IO.Path.GetTempPath(), Unico("FOTO") & ".JPG")
         Using imagem As New Drawing.Bitmap(2, 2), ms As New IO.MemoryStream
             imagem.Save(ms, Drawing.Imaging.ImageFormat.Jpeg)
             Sql("INSERT INTO sim_regra_royalties_pxc_anexo (sim_regra_id, sim_sequencia, sim_anexo, sim_extensao) VALUES (@p0, 1, @p1, 'jpg')", id, ms.ToArray())
+            imagem.Save(foto, Drawing.Imaging.ImageFormat.Jpeg)
         End Using
-        Using r As New Respostas, lista = AbrirPeloMenu(Of frmRoyaltiesProduto)(Function(m) m.ProdutoXClienteToolStripMenuItem)
+        Using r As New Respostas(foto), lista = AbrirPeloMenu(Of frmRoyaltiesProduto)(Function(m) m.ProdutoXClienteToolStripMenuItem)
             Selecionar(lista.dtgRegras, "id", id)
             lista.btnAnexos.PerformClick()
             Using anexos = Aberta(Of frmAnexosRegraProdutoCliente)()
                 Assert.Equal(1, anexos.dtgAnexos.RowCount)
                 Assert.Equal("jpg", anexos.dtgAnexos("extensao", 0).Value)
+                anexos.btnAdicionar.PerformClick()
+                Assert.Equal({"jpg", "jpg"}, Coluna(anexos.dtgAnexos, "extensao"))
             End Using
         End Using
+        ' Only the JPEG's own bytes are stored, up to its end marker.
+        Dim anexo = DirectCast(Sql("SELECT sim_anexo FROM sim_regra_royalties_pxc_anexo WHERE sim_regra_id = @p0 AND sim_sequencia = 2", id), Byte())
+        Assert.Equal({&HFF, &HD9}, anexo.Skip(anexo.Length - 2).Select(Function(b) CInt(b)))
     End Sub
 
     ''' <summary>A rule of tabela with one observation in observacoes, and one of no rule; the list of the item opens the rule's observations.</summary>
@@ -402,6 +420,10 @@ Public Class RegrasTests
         Using r As New Respostas, lista = AbrirPeloMenu(Of frmPlanejamento)(Function(m) m.PlanejamentoToolStripMenuItem1)
             Selecionar(lista.dtgPlanejamento, "licensed_id", licenciado)
             Assert.Equal(12D, CDec(lista.dtgPlanejamento.CurrentRow.Cells("total").Value))
+            Evento(lista.dtgPlanejamento, "OnCellContentClick", New DataGridViewCellEventArgs(lista.dtgPlanejamento.Columns("visualizar").Index, lista.dtgPlanejamento.CurrentRow.Index))
+            Using visualizacao = Aberta(Of frmCadastrarPlanejamento)()
+                Assert.Equal(CStr(Today.Year), visualizacao.cbxAno.Text)
+            End Using
         End Using
     End Sub
 

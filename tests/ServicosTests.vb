@@ -108,6 +108,7 @@ Public Class ServicosTests
             Assert.Contains("Anexo incluído com sucesso.", r.Textos)
             Assert.Equal({nome}, anexos.dtgAnexos.Rows.Cast(Of DataGridViewRow).Select(Function(l) CStr(l.Cells(0).Value)))
             Clicar(anexos.dtgAnexos, 0, 0)
+            Clicar(anexos.dtgAnexos, 0, 0)
             anexos.Close()
             detalhe.Close()
         End Using
