@@ -2,9 +2,9 @@
 ' FtpWebRequest and My.Computer.Network.UploadFile/DownloadFile) and frmCadastrarProduto (product
 ' photos) use. Passive mode only (PASV/EPSV), binary and ASCII transfers alike. Commands: USER,
 ' PASS, SYST, FEAT, OPTS, PWD, CWD, CDUP, TYPE, MODE, STRU, NOOP, PASV, EPSV, NLST, LIST, RETR,
-' STOR, APPE, DELE, MKD, RMD, SIZE, MDTM, QUIT. Login: the configured user and password, or
-' "anonymous". The FTP root is a folder;
-' the two folders the callers write to, anexos_clientes and galrovio, are created at start.
+' STOR, APPE, DELE, MKD, RMD, SIZE, MDTM, QUIT. Login: the configured user and password. The
+' FTP root is a folder; the two folders the callers write to, anexos_clientes and galrovio, are
+' created at start.
 Module FtpServer
     Private raiz As String
     Private usuarioConf As String
@@ -85,8 +85,7 @@ Module FtpServer
                     logado = False
                     Responder("331 Please specify the password.")
                 Case "PASS"
-                    Dim anonimo As Boolean = usuario.ToLowerInvariant() = "anonymous" OrElse usuario.ToLowerInvariant() = "ftp"
-                    logado = anonimo OrElse (usuario = usuarioConf AndAlso arg = senhaConf)
+                    logado = usuario = usuarioConf AndAlso arg = senhaConf
                     Responder(If(logado, "230 Login successful.", "530 Login incorrect."))
                 Case "SYST"
                     Responder("215 UNIX Type: L8")
