@@ -650,7 +650,7 @@ Public Class frmDetalhaItensNota
         End Try
 
         ' 2 is the Cancel result of the OK/Cancel box.
-        If MsgBox("Confirma alteração dos itens da nota?", vbOKCancel, "Confirmação") = 2 Then
+        If MsgBox("Confirma alteração dos itens da nota?", vbOKCancel, "Confirmação") = MsgBoxResult.Cancel Then
             Exit Sub
         End If
 
@@ -1125,7 +1125,7 @@ Public Class frmDetalhaItensNota
     ''' are written, then royalties are recalculated per item.
     ''' </summary>
     Private Sub btnSalvarTipoNota_Click(sender As Object, e As EventArgs) Handles btnSalvarTipoNota.Click
-        If MsgBox("Confirma alteração dos itens da nota?", vbOKCancel, "Confirmação") = 2 Then
+        If MsgBox("Confirma alteração dos itens da nota?", vbOKCancel, "Confirmação") = MsgBoxResult.Cancel Then
             Exit Sub
         End If
 

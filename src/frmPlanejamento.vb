@@ -61,7 +61,7 @@ Public Class frmPlanejamento
 
     Private Sub frmPlanejamento_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
 
-        If e.KeyCode = 27 Then 'Se apertar a tecla "ESC ", o Formulário é fechado.
+        If e.KeyCode = Keys.Escape Then 'Se apertar a tecla "ESC ", o Formulário é fechado.
 
             ' The form sits in a tab of frmMenu, so its page is removed before closing.
             frmMenu.tbcGuias.TabPages.Remove(Parent)
