@@ -1201,10 +1201,10 @@ Public Class frmExportacaoMillenium
                     strSQL += " , @DEPARTAMENTO"
                     strSQL += " , @COLECAO"
                     strSQL += " ," & GalrovioMod.cSQLString(UCase(Trim(CType(Me.dtgProdutos.Item("ICMS", ii).Value, String))))
-                    strSQL += " ," & CType(Ultis.mCInt(Me.dtgProdutos.Item("AL_ICMS", ii).Value), Integer)
-                    strSQL += " ," & CType(Ultis.mCInt(Me.dtgProdutos.Item("AL_IPI", ii).Value), Integer)
-                    strSQL += " ," & CType(Ultis.mCInt(Me.dtgProdutos.Item("RED_ICMS", ii).Value), Integer)
-                    strSQL += " ," & CType(Ultis.mCInt(Me.dtgProdutos.Item("RED_IPI", ii).Value), Integer)
+                    strSQL += " ," & Ultis.mCInt(Me.dtgProdutos.Item("AL_ICMS", ii).Value)
+                    strSQL += " ," & Ultis.mCInt(Me.dtgProdutos.Item("AL_IPI", ii).Value)
+                    strSQL += " ," & Ultis.mCInt(Me.dtgProdutos.Item("RED_ICMS", ii).Value)
+                    strSQL += " ," & Ultis.mCInt(Me.dtgProdutos.Item("RED_IPI", ii).Value)
                     strSQL += " ," & GalrovioMod.cSQLString(UCase(Trim(CType(Me.dtgProdutos.Item("DESCRICAO1", ii).Value, String))))
                     strSQL += " ," & GalrovioMod.cSQLString(UCase(Trim(CType(Me.dtgProdutos.Item("DESCRICAO2", ii).Value, String))))
                     strSQL += " , @GRUPO"
@@ -1296,11 +1296,11 @@ Public Class frmExportacaoMillenium
                     strSQL += " , " & Me.dtgImpostos.Item("PRODUTO", ii).Value
                     strSQL += " ," & GalrovioMod.cSQLString(UCase(Trim(CType(Me.dtgImpostos.Item("ICMS", ii).Value, String))))
                     strSQL += " ," & GalrovioMod.cSQLString(UCase(Trim(CType(Me.dtgImpostos.Item("IPI", ii).Value, String))))
-                    strSQL += " ," & CType(Ultis.mCInt(Me.dtgImpostos.Item("AL_ICMS", ii).Value), Integer)
-                    strSQL += " ," & CType(Ultis.mCInt(Me.dtgImpostos.Item("AL_IPI", ii).Value), Integer)
-                    strSQL += " ," & CType(Ultis.mCInt(Me.dtgImpostos.Item("RED_ICMS", ii).Value), Integer)
-                    strSQL += " ," & CType(Ultis.mCInt(Me.dtgImpostos.Item("RED_IPI", ii).Value), Integer)
-                    strSQL += " ," & CType(Ultis.mCInt(Me.dtgImpostos.Item("SUBST_ICMS", ii).Value), Integer)
+                    strSQL += " ," & Ultis.mCInt(Me.dtgImpostos.Item("AL_ICMS", ii).Value)
+                    strSQL += " ," & Ultis.mCInt(Me.dtgImpostos.Item("AL_IPI", ii).Value)
+                    strSQL += " ," & Ultis.mCInt(Me.dtgImpostos.Item("RED_ICMS", ii).Value)
+                    strSQL += " ," & Ultis.mCInt(Me.dtgImpostos.Item("RED_IPI", ii).Value)
+                    strSQL += " ," & Ultis.mCInt(Me.dtgImpostos.Item("SUBST_ICMS", ii).Value)
                     strSQL += " ," & GalrovioMod.cSQLString(UCase(Trim(CType(Me.dtgImpostos.Item("IPI_INCIDE_ICMS", ii).Value, String))))
                     strSQL += " ," & GalrovioMod.cSQLString(UCase(Trim(CType(Me.dtgImpostos.Item("ESTADO", ii).Value, String))))
                     strSQL += " )"
@@ -1358,11 +1358,11 @@ Public Class frmExportacaoMillenium
 
             '############# CONFERE E INCLUI A Lista de Cor X Tamanho Na tabela Cor_Prod
             For ii As Integer = 0 To Me.dtgCor.RowCount - 1
-                strSQL = "SELECT COUNT(1) FROM COR_PROD WHERE PRODUTO=" & Me.dtgCor.Item("PRODUTO", ii).Value & " AND COR=" & CType(Ultis.mCInt(Me.dtgCor.Item("COR", ii).Value), Integer)
+                strSQL = "SELECT COUNT(1) FROM COR_PROD WHERE PRODUTO=" & Me.dtgCor.Item("PRODUTO", ii).Value & " AND COR=" & Ultis.mCInt(Me.dtgCor.Item("COR", ii).Value)
                 Dim rdd As IDataReader = GalrovioMod.getReaderFB(Me.conexaoMillenium, strSQL)
                 Dim existe As Boolean = False
                 If rdd.Read Then
-                    If CType(Ultis.mCInt(rdd.Item(0)), Integer) > 0 Then
+                    If Ultis.mCInt(rdd.Item(0)) > 0 Then
                         existe = True
                     End If
                 End If
@@ -1399,7 +1399,7 @@ Public Class frmExportacaoMillenium
                 Dim rdd2 As IDataReader = GalrovioMod.getReaderFB(Me.conexaoMillenium, strSQL)
                 existe = False
                 If rdd2.Read Then
-                    If CType(Ultis.mCInt(rdd2.Item(0)), Integer) > 0 Then
+                    If Ultis.mCInt(rdd2.Item(0)) > 0 Then
                         existe = True
                     End If
                 End If
