@@ -75,7 +75,7 @@ Public Class frmFechamentosPrevisao
         ' Truncating to the day makes both picker dates inclusive whole days.
         strSQL &= "WHERE date_trunc('day', inv.date)>=" & GalrovioMod.cDateSQL(dtpInicial.Value) & vbCrLf
         strSQL &= "AND date_trunc('day', inv.date)<=" & GalrovioMod.cDateSQL(dtpFinal.Value)
-        ' The blank first item added at 308 means all licensees, and no filter is applied for it.
+        ' The blank first item added in carregarLicenciados means all licensees, and no filter is applied for it.
         If cbxLicenciado.Text.ToString <> "" Then
             strSQL &= " AND inv.licensed_id=" & DirectCast(cbxLicenciado.SelectedItem, MeuItemData).Valor
         End If
@@ -104,7 +104,7 @@ Public Class frmFechamentosPrevisao
                     sdev.faturado = mCDec(devolucao("Faturado"))
                     sdev.royalties = mCDec(devolucao("Royalties"))
                     sdev.marketing = mCDec(devolucao("Marketing"))
-                    ' This key must match the one built at 452 exactly. Both use the zero-padded
+                    ' This key must match the one built in the sales loop below exactly. Both use the zero-padded
                     ' to_char text, giving a form like "<year>-03-15" for March and licensee 15.
                     ' Add throws on a duplicate key, and the GROUP BY keeps one row per licensee,
                     ' year and month.
