@@ -111,7 +111,6 @@ Public Class frmDetalhaItensNota
         Dim entrada As String = ""
 
         Dim total_qtde As Double = 0
-        Dim total_icms As Double = 0
         Dim total_cofins As Double = 0
         Dim total_pis As Double = 0
         Dim total_ipi As Double = 0
@@ -119,12 +118,12 @@ Public Class frmDetalhaItensNota
         Dim total_suframa As Double = 0
         Dim total_valor As Double = 0
         Dim total_totalProdutos As Double = 0
-        Dim total_custo As Double = 0
+        Dim total_icms As Double = 0
         Dim total_baseCalc As Double = 0
         Dim total_royalties As Double = 0
         Dim total_discount As Double = 0
 
-        Dim cSQLEntrada As String = ""
+        Dim sqlJoinPedido As String = ""
         Dim originRef_ As String = ""
         Using conn = ConexaoDB.GetConnection("")
             conn.Open()
@@ -165,20 +164,20 @@ Public Class frmDetalhaItensNota
             strSQL += "                  ORDER BY ane.nomearquivo limit 1) As Img," & vbCrLf
             strSQL += "     (SELECT p.licensed_id FROM product p WHERE ean=item.producteanonclient) As OrigemProduto, " & vbCrLf
 
-            cSQLEntrada = ""
+            sqlJoinPedido = ""
             ' What the "Nota Origem" column shows depends on the movement type. "entrada" takes
             ' the cancelled invoice as number-serie. "saida" takes the order code through the
-            ' joins in cSQLEntrada. Any other type gets an empty string. dtgDados_CellContentClick
+            ' joins in sqlJoinPedido. Any other type gets an empty string. dtgDados_CellContentClick
             ' takes the number from the entrada value before the first hyphen.
             If tipoMovimentoNota.ToLower.Equals("entrada") Then
                 strSQL += "     item.canceledinvoicenumber  || '-' || item.canceledinvoiceserie As OrigemNumero," & vbCrLf
             ElseIf tipoMovimentoNota.ToLower.Equals("saida") Then
-                cSQLEntrada = " LEFT join invoice_item_order_item inv_order " & vbCrLf
-                cSQLEntrada += "on item.id = inv_order.invoice_item_id  " & vbCrLf
-                cSQLEntrada += "left join order_item  orderItem " & vbCrLf
-                cSQLEntrada += "on orderItem.id = inv_order.orderitems_id " & vbCrLf
-                cSQLEntrada += "left join orders ord " & vbCrLf
-                cSQLEntrada += " on ord.id = orderItem.order_id " & vbCrLf
+                sqlJoinPedido = " LEFT join invoice_item_order_item inv_order " & vbCrLf
+                sqlJoinPedido += "on item.id = inv_order.invoice_item_id  " & vbCrLf
+                sqlJoinPedido += "left join order_item  orderItem " & vbCrLf
+                sqlJoinPedido += "on orderItem.id = inv_order.orderitems_id " & vbCrLf
+                sqlJoinPedido += "left join orders ord " & vbCrLf
+                sqlJoinPedido += " on ord.id = orderItem.order_id " & vbCrLf
 
                 strSQL += " ord.code As OrigemNumero," & vbCrLf
             Else
@@ -195,7 +194,7 @@ Public Class frmDetalhaItensNota
 
             ' Empty except for "saida". There the order joins sit before the royalty-rule joins
             ' and can return one row per linked order item.
-            strSQL += cSQLEntrada & vbCrLf
+            strSQL += sqlJoinPedido & vbCrLf
             strSQL += " LEFT JOIN sim_regra_royalties_produto regpro" & vbCrLf
             strSQL += " ON regpro.id=item.sim_regra_royalties_produto_id" & vbCrLf
             strSQL += " LEFT JOIN sim_regra_royalties_cliente regcli" & vbCrLf
@@ -334,9 +333,8 @@ Public Class frmDetalhaItensNota
                 End If
 
                 ' Totals are summed here while the cells still hold numbers, because the loop
-                ' after the reader turns every value into an N2 string. total_custo holds the ICMS
-                ' sum and ends up in the icms column of the TOTAL row.
-                total_custo += dtgDados.Item("icms", dtgDados.RowCount - 1).Value
+                ' after the reader turns every value into an N2 string.
+                total_icms += dtgDados.Item("icms", dtgDados.RowCount - 1).Value
                 total_cofins += dtgDados.Item("cofins", dtgDados.RowCount - 1).Value
                 total_pis += dtgDados.Item("pis", dtgDados.RowCount - 1).Value
                 total_ipi += dtgDados.Item("ipi", dtgDados.RowCount - 1).Value
@@ -427,7 +425,7 @@ Public Class frmDetalhaItensNota
         dtgDados.Rows(dtgDados.RowCount - 1).ReadOnly = True
         dtgDados.Rows(dtgDados.RowCount - 1).Tag = "Average"
         dtgDados.Item("referencia", dtgDados.RowCount - 1).Value = "TOTAL:"
-        dtgDados.Item("icms", dtgDados.RowCount - 1).Value = Format(total_custo, "N2")
+        dtgDados.Item("icms", dtgDados.RowCount - 1).Value = Format(total_icms, "N2")
         dtgDados.Item("cofins", dtgDados.RowCount - 1).Value = Format(total_cofins, "N2")
         dtgDados.Item("suframa", dtgDados.RowCount - 1).Value = Format(total_suframa, "N2")
         dtgDados.Item("pis", dtgDados.RowCount - 1).Value = Format(total_pis, "N2")

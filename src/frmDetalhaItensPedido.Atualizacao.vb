@@ -12,7 +12,7 @@ Partial Public Class frmDetalhaItensPedido
             cbxTipoPedido.Items.Clear()
             qtdeCancel = 0
             list.Clear()
-            consultaItensPedido2()
+            consultaItensPedido()
             verificaValidatedOrdes()
         End If
     End Sub

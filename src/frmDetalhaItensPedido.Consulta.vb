@@ -8,7 +8,7 @@ Partial Public Class frmDetalhaItensPedido
     ''' dtgDadosSum and fills the order types. Set those fields and txtCnpj first. Each call appends
     ''' grid rows and combo items without clearing them, and qtdeCancel keeps adding across calls.
     ''' </summary>
-    Public Sub consultaItensPedido2()
+    Public Sub consultaItensPedido()
         dtgDados.AllowUserToAddRows = False
         dtgDados.ReadOnly = True
         dtgDados.AllowUserToResizeRows = False

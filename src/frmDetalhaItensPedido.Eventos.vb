@@ -26,7 +26,7 @@ Partial Public Class frmDetalhaItensPedido
                 End Using
             End Using
         End Using
-        consultaItensPedido2()
+        consultaItensPedido()
         carregaItensAuditados()
         carregando = False
     End Sub

@@ -151,7 +151,7 @@ Partial Public Class frmFechamentoLicenciado
             strSQL &= "ORDER BY inv.validated, inv.date, inv.number, inv.serie, c.inscription, c.corporatename"
 
             Dim ultimaNota As String = ""
-            Dim primeira As Boolean = False
+            Dim notaRepetida As Boolean = False
             Using rsVendas As IDataReader = getReader(conn, strSQL)
                 Do While rsVendas.Read
                     dtgVendas.Rows.Add()
@@ -164,12 +164,12 @@ Partial Public Class frmFechamentoLicenciado
                         dtgVendas.Item("vValido", dtgVendas.RowCount - 1).Value = ImageListXML.Images(0)
                         dtgVendas.Item("vValido", dtgVendas.RowCount - 1).Tag = 1
                     End If
-                    primeira = False
-                    ' primeira is True when this row repeats the previous row's invoice number.
+                    notaRepetida = False
+                    ' notaRepetida is True when this row repeats the previous row's invoice number.
                     ' Its freight was already counted, so it is taken out of Faturado here and in
                     ' the category totals.
                     If ultimaNota = rsVendas("number") & "" Then
-                        primeira = True
+                        notaRepetida = True
                     End If
                     ultimaNota = rsVendas("number") & ""
                     dtgVendas.Item("vNota", dtgVendas.RowCount - 1).Value = Ultis.mCInt(rsVendas("number") & "")
@@ -179,7 +179,7 @@ Partial Public Class frmFechamentoLicenciado
                     dtgVendas.Item("vCnpj", dtgVendas.RowCount - 1).Value = rsVendas("inscription") & ""
                     dtgVendas.Item("vCliente", dtgVendas.RowCount - 1).Value = rsVendas("corporatename") & ""
                     dtgVendas.Item("vFaturado", dtgVendas.RowCount - 1).Value = Ultis.mCDec(rsVendas("Faturado"))
-                    If primeira = True Then
+                    If notaRepetida = True Then
                         dtgVendas.Item("vFaturado", dtgVendas.RowCount - 1).Value -= Ultis.mCDec(rsVendas("Frete"))
                     End If
 
@@ -272,7 +272,7 @@ Partial Public Class frmFechamentoLicenciado
                     ' feeds row 0 (MULTIMARCAS).
                     If Ultis.mCInt(rsVendas("classification_id")) = 6 Then
                         faturadoEmpresa += Ultis.mCDec(rsVendas("Faturado"))
-                        If primeira = True Then
+                        If notaRepetida = True Then
                             faturadoEmpresa -= Ultis.mCDec(rsVendas("Frete"))
                         End If
 
@@ -297,7 +297,7 @@ Partial Public Class frmFechamentoLicenciado
                         icmsEmp += Ultis.mCDec(rsVendas("Icms"))
                     ElseIf Ultis.mCInt(rsVendas("classification_id")) = 47 Then
                         faturadoEmpresaAdicional += Ultis.mCDec(rsVendas("Faturado"))
-                        If primeira = True Then
+                        If notaRepetida = True Then
                             faturadoEmpresaAdicional -= Ultis.mCDec(rsVendas("Frete"))
                         End If
 
@@ -318,7 +318,7 @@ Partial Public Class frmFechamentoLicenciado
                         icmsEmpAdicional += Ultis.mCDec(rsVendas("Icms"))
                     Else
                         faturadoFranquia += Ultis.mCDec(rsVendas("Faturado"))
-                        If primeira = True Then
+                        If notaRepetida = True Then
                             faturadoFranquia -= Ultis.mCDec(rsVendas("Frete"))
                         End If
                         baseFranquia += Ultis.mCDec(rsVendas("Base"))
