@@ -12,56 +12,56 @@ Partial Public Class frmFechamentoLicenciado
         dtgVendas.AllowUserToAddRows = False
         dtgVendas.AllowUserToResizeRows = False
 
-        Dim faturadoEmpresa As Double = 0
-        Dim qtdeEmpresa As Double = 0
-        Dim faturadoFranquia As Double = 0
-        Dim qtdeFranquia As Double = 0
-        Dim baseEmpresa As Double = 0
-        Dim baseFranquia As Double = 0
-        Dim royaltiesEmpresa As Double = 0
-        Dim royaltiesFranquia As Double = 0
-        Dim royaltiesAdcEmpresa As Double = 0
-        Dim royaltiesAdcFranquia As Double = 0
-        Dim marketingEmp As Double = 0
-        Dim marketingFran As Double = 0
-        Dim MktTradeEmp As Double = 0
-        Dim MktTradeFran As Double = 0
-        Dim MktMidiaEmp As Double = 0
-        Dim MktMidiaFran As Double = 0
-        Dim MktFranquiaEmp As Double = 0
-        Dim MktFranquiaFran As Double = 0
-        Dim pisEmp As Double = 0
-        Dim pisFran As Double = 0
-        Dim cofinsEmp As Double = 0
-        Dim cofinsFran As Double = 0
-        Dim stEmp As Double = 0
-        Dim stFran As Double = 0
-        Dim ipiEmp As Double = 0
-        Dim ipiFran As Double = 0
-        Dim descontoEmp As Double = 0
-        Dim descontoFran As Double = 0
-        Dim icmsEmp As Double = 0
-        Dim icmsFran As Double = 0
-        Dim freteEmp As Double = 0
-        Dim freteFran As Double = 0
+        Dim faturadoFranquias As Double = 0
+        Dim qtdeFranquias As Double = 0
+        Dim faturadoMultimarcas As Double = 0
+        Dim qtdeMultimarcas As Double = 0
+        Dim baseFranquias As Double = 0
+        Dim baseMultimarcas As Double = 0
+        Dim royaltiesFranquias As Double = 0
+        Dim royaltiesMultimarcas As Double = 0
+        Dim royaltiesAdcFranquias As Double = 0
+        Dim royaltiesAdcMultimarcas As Double = 0
+        Dim marketingFranquias As Double = 0
+        Dim marketingMultimarcas As Double = 0
+        Dim MktTradeFranquias As Double = 0
+        Dim MktTradeMultimarcas As Double = 0
+        Dim MktMidiaFranquias As Double = 0
+        Dim MktMidiaMultimarcas As Double = 0
+        Dim MktFranquiaFranquias As Double = 0
+        Dim MktFranquiaMultimarcas As Double = 0
+        Dim pisFranquias As Double = 0
+        Dim pisMultimarcas As Double = 0
+        Dim cofinsFranquias As Double = 0
+        Dim cofinsMultimarcas As Double = 0
+        Dim stFranquias As Double = 0
+        Dim stMultimarcas As Double = 0
+        Dim ipiFranquias As Double = 0
+        Dim ipiMultimarcas As Double = 0
+        Dim descontoFranquias As Double = 0
+        Dim descontoMultimarcas As Double = 0
+        Dim icmsFranquias As Double = 0
+        Dim icmsMultimarcas As Double = 0
+        Dim freteFranquias As Double = 0
+        Dim freteMultimarcas As Double = 0
 
 
-        Dim faturadoEmpresaAdicional As Double = 0
-        Dim qtdeEmpresaAdicional As Double = 0
-        Dim baseEmpresaAdicional As Double = 0
-        Dim royaltiesEmpresaAdicional As Double = 0
-        Dim royaltiesAdcEmpresaAdicional As Double = 0
-        Dim marketingEmpAdicional As Double = 0
-        Dim MktTradeEmpAdicional As Double = 0
-        Dim MktMidiaEmpAdicional As Double = 0
-        Dim MktFranquiaEmpAdicional As Double = 0
-        Dim pisEmpAdicional As Double = 0
-        Dim cofinsEmpAdicional As Double = 0
-        Dim stEmpAdicional As Double = 0
-        Dim ipiEmpAdicional As Double = 0
-        Dim descontoEmpAdicional As Double = 0
-        Dim icmsEmpAdicional As Double = 0
-        Dim freteEmpAdicional As Double = 0
+        Dim faturadoExportacao As Double = 0
+        Dim qtdeExportacao As Double = 0
+        Dim baseExportacao As Double = 0
+        Dim royaltiesExportacao As Double = 0
+        Dim royaltiesAdcExportacao As Double = 0
+        Dim marketingExportacao As Double = 0
+        Dim MktTradeExportacao As Double = 0
+        Dim MktMidiaExportacao As Double = 0
+        Dim MktFranquiaExportacao As Double = 0
+        Dim pisExportacao As Double = 0
+        Dim cofinsExportacao As Double = 0
+        Dim stExportacao As Double = 0
+        Dim ipiExportacao As Double = 0
+        Dim descontoExportacao As Double = 0
+        Dim icmsExportacao As Double = 0
+        Dim freteExportacao As Double = 0
 
         Using conn As NpgsqlConnection = ConexaoDB.GetConnection("")
             conn.Open()
@@ -271,71 +271,71 @@ Partial Public Class frmFechamentoLicenciado
                     ' (EXPORTAÇÃO), and every other value, including null converted by mCInt,
                     ' feeds row 0 (MULTIMARCAS).
                     If Ultis.mCInt(rsVendas("classification_id")) = 6 Then
-                        faturadoEmpresa += Ultis.mCDec(rsVendas("Faturado"))
+                        faturadoFranquias += Ultis.mCDec(rsVendas("Faturado"))
                         If notaRepetida = True Then
-                            faturadoEmpresa -= Ultis.mCDec(rsVendas("Frete"))
+                            faturadoFranquias -= Ultis.mCDec(rsVendas("Frete"))
                         End If
 
 
-                        baseEmpresa += Ultis.mCDec(rsVendas("Base"))
-                        qtdeEmpresa += Ultis.mCDec(rsVendas("Qtde"))
+                        baseFranquias += Ultis.mCDec(rsVendas("Base"))
+                        qtdeFranquias += Ultis.mCDec(rsVendas("Qtde"))
                         ' Category royalties use the credit-reduced amount, so royaltiesFat in the
                         ' summary is net of client credit. The marketing totals are read back from
                         ' the grid cells just filled.
-                        royaltiesEmpresa += valorRoyaltis
-                        royaltiesAdcEmpresa += Ultis.mCDec(rsVendas("RoyaltiesAdicional"))
-                        marketingEmp += dtgVendas.Item("vMarketing", dtgVendas.RowCount - 1).Value
-                        MktTradeEmp += dtgVendas.Item("vMktTrade", dtgVendas.RowCount - 1).Value
-                        MktMidiaEmp += dtgVendas.Item("vMktMidia", dtgVendas.RowCount - 1).Value
-                        MktFranquiaEmp += dtgVendas.Item("vMktFranquia", dtgVendas.RowCount - 1).Value
-                        pisEmp += Ultis.mCDec(rsVendas("Pis"))
-                        cofinsEmp += Ultis.mCDec(rsVendas("Cofins"))
-                        descontoEmp += Ultis.mCDec(rsVendas("Desconto"))
-                        stEmp += Ultis.mCDec(rsVendas("St"))
-                        ipiEmp += Ultis.mCDec(rsVendas("Ipi"))
-                        freteEmp += Ultis.mCDec(rsVendas("Frete"))
-                        icmsEmp += Ultis.mCDec(rsVendas("Icms"))
+                        royaltiesFranquias += valorRoyaltis
+                        royaltiesAdcFranquias += Ultis.mCDec(rsVendas("RoyaltiesAdicional"))
+                        marketingFranquias += dtgVendas.Item("vMarketing", dtgVendas.RowCount - 1).Value
+                        MktTradeFranquias += dtgVendas.Item("vMktTrade", dtgVendas.RowCount - 1).Value
+                        MktMidiaFranquias += dtgVendas.Item("vMktMidia", dtgVendas.RowCount - 1).Value
+                        MktFranquiaFranquias += dtgVendas.Item("vMktFranquia", dtgVendas.RowCount - 1).Value
+                        pisFranquias += Ultis.mCDec(rsVendas("Pis"))
+                        cofinsFranquias += Ultis.mCDec(rsVendas("Cofins"))
+                        descontoFranquias += Ultis.mCDec(rsVendas("Desconto"))
+                        stFranquias += Ultis.mCDec(rsVendas("St"))
+                        ipiFranquias += Ultis.mCDec(rsVendas("Ipi"))
+                        freteFranquias += Ultis.mCDec(rsVendas("Frete"))
+                        icmsFranquias += Ultis.mCDec(rsVendas("Icms"))
                     ElseIf Ultis.mCInt(rsVendas("classification_id")) = 47 Then
-                        faturadoEmpresaAdicional += Ultis.mCDec(rsVendas("Faturado"))
+                        faturadoExportacao += Ultis.mCDec(rsVendas("Faturado"))
                         If notaRepetida = True Then
-                            faturadoEmpresaAdicional -= Ultis.mCDec(rsVendas("Frete"))
+                            faturadoExportacao -= Ultis.mCDec(rsVendas("Frete"))
                         End If
 
-                        baseEmpresaAdicional += Ultis.mCDec(rsVendas("Base"))
-                        qtdeEmpresaAdicional += Ultis.mCDec(rsVendas("Qtde"))
-                        royaltiesEmpresaAdicional += valorRoyaltis
-                        royaltiesAdcEmpresaAdicional += Ultis.mCDec(rsVendas("RoyaltiesAdicional"))
-                        marketingEmpAdicional += dtgVendas.Item("vMarketing", dtgVendas.RowCount - 1).Value
-                        MktTradeEmpAdicional += dtgVendas.Item("vMktTrade", dtgVendas.RowCount - 1).Value
-                        MktMidiaEmpAdicional += dtgVendas.Item("vMktMidia", dtgVendas.RowCount - 1).Value
-                        MktFranquiaEmpAdicional += dtgVendas.Item("vMktFranquia", dtgVendas.RowCount - 1).Value
-                        pisEmpAdicional += Ultis.mCDec(rsVendas("Pis"))
-                        cofinsEmpAdicional += Ultis.mCDec(rsVendas("Cofins"))
-                        descontoEmpAdicional += Ultis.mCDec(rsVendas("Desconto"))
-                        stEmpAdicional += Ultis.mCDec(rsVendas("St"))
-                        ipiEmpAdicional += Ultis.mCDec(rsVendas("Ipi"))
-                        freteEmpAdicional += Ultis.mCDec(rsVendas("Frete"))
-                        icmsEmpAdicional += Ultis.mCDec(rsVendas("Icms"))
+                        baseExportacao += Ultis.mCDec(rsVendas("Base"))
+                        qtdeExportacao += Ultis.mCDec(rsVendas("Qtde"))
+                        royaltiesExportacao += valorRoyaltis
+                        royaltiesAdcExportacao += Ultis.mCDec(rsVendas("RoyaltiesAdicional"))
+                        marketingExportacao += dtgVendas.Item("vMarketing", dtgVendas.RowCount - 1).Value
+                        MktTradeExportacao += dtgVendas.Item("vMktTrade", dtgVendas.RowCount - 1).Value
+                        MktMidiaExportacao += dtgVendas.Item("vMktMidia", dtgVendas.RowCount - 1).Value
+                        MktFranquiaExportacao += dtgVendas.Item("vMktFranquia", dtgVendas.RowCount - 1).Value
+                        pisExportacao += Ultis.mCDec(rsVendas("Pis"))
+                        cofinsExportacao += Ultis.mCDec(rsVendas("Cofins"))
+                        descontoExportacao += Ultis.mCDec(rsVendas("Desconto"))
+                        stExportacao += Ultis.mCDec(rsVendas("St"))
+                        ipiExportacao += Ultis.mCDec(rsVendas("Ipi"))
+                        freteExportacao += Ultis.mCDec(rsVendas("Frete"))
+                        icmsExportacao += Ultis.mCDec(rsVendas("Icms"))
                     Else
-                        faturadoFranquia += Ultis.mCDec(rsVendas("Faturado"))
+                        faturadoMultimarcas += Ultis.mCDec(rsVendas("Faturado"))
                         If notaRepetida = True Then
-                            faturadoFranquia -= Ultis.mCDec(rsVendas("Frete"))
+                            faturadoMultimarcas -= Ultis.mCDec(rsVendas("Frete"))
                         End If
-                        baseFranquia += Ultis.mCDec(rsVendas("Base"))
-                        qtdeFranquia += Ultis.mCDec(rsVendas("Qtde"))
-                        royaltiesFranquia += valorRoyaltis
-                        royaltiesAdcFranquia += Ultis.mCDec(rsVendas("RoyaltiesAdicional"))
-                        marketingFran += dtgVendas.Item("vMarketing", dtgVendas.RowCount - 1).Value
-                        MktTradeFran += dtgVendas.Item("vMktTrade", dtgVendas.RowCount - 1).Value
-                        MktMidiaFran += dtgVendas.Item("vMktMidia", dtgVendas.RowCount - 1).Value
-                        MktFranquiaFran += dtgVendas.Item("vMktFranquia", dtgVendas.RowCount - 1).Value
-                        pisFran += Ultis.mCDec(rsVendas("Pis"))
-                        cofinsFran += Ultis.mCDec(rsVendas("Cofins"))
-                        descontoFran += Ultis.mCDec(rsVendas("Desconto"))
-                        stFran += Ultis.mCDec(rsVendas("St"))
-                        ipiFran += Ultis.mCDec(rsVendas("Ipi"))
-                        freteFran += Ultis.mCDec(rsVendas("Frete"))
-                        icmsFran += Ultis.mCDec(rsVendas("Icms"))
+                        baseMultimarcas += Ultis.mCDec(rsVendas("Base"))
+                        qtdeMultimarcas += Ultis.mCDec(rsVendas("Qtde"))
+                        royaltiesMultimarcas += valorRoyaltis
+                        royaltiesAdcMultimarcas += Ultis.mCDec(rsVendas("RoyaltiesAdicional"))
+                        marketingMultimarcas += dtgVendas.Item("vMarketing", dtgVendas.RowCount - 1).Value
+                        MktTradeMultimarcas += dtgVendas.Item("vMktTrade", dtgVendas.RowCount - 1).Value
+                        MktMidiaMultimarcas += dtgVendas.Item("vMktMidia", dtgVendas.RowCount - 1).Value
+                        MktFranquiaMultimarcas += dtgVendas.Item("vMktFranquia", dtgVendas.RowCount - 1).Value
+                        pisMultimarcas += Ultis.mCDec(rsVendas("Pis"))
+                        cofinsMultimarcas += Ultis.mCDec(rsVendas("Cofins"))
+                        descontoMultimarcas += Ultis.mCDec(rsVendas("Desconto"))
+                        stMultimarcas += Ultis.mCDec(rsVendas("St"))
+                        ipiMultimarcas += Ultis.mCDec(rsVendas("Ipi"))
+                        freteMultimarcas += Ultis.mCDec(rsVendas("Frete"))
+                        icmsMultimarcas += Ultis.mCDec(rsVendas("Icms"))
                     End If
                 Loop
                 rsVendas.Close()
@@ -348,34 +348,32 @@ Partial Public Class frmFechamentoLicenciado
             dtgResumo.Item("tipo", 2).Value = "EXPORTAÇÃO:"
             dtgResumo.Item("tipo", 3).Value = "TOTAL:"
 
-            ' Variable names and labels differ: the Franquia sums go to MULTIMARCAS, Empresa to
-            ' FRANQUIAS, EmpresaAdicional to EXPORTAÇÃO.
-            dtgResumo.Item("faturado", 0).Value = faturadoFranquia
-            dtgResumo.Item("faturado", 1).Value = faturadoEmpresa
-            dtgResumo.Item("faturado", 2).Value = faturadoEmpresaAdicional
-            dtgResumo.Item("faturado", 3).Value = faturadoFranquia + faturadoEmpresa + faturadoEmpresaAdicional
+            dtgResumo.Item("faturado", 0).Value = faturadoMultimarcas
+            dtgResumo.Item("faturado", 1).Value = faturadoFranquias
+            dtgResumo.Item("faturado", 2).Value = faturadoExportacao
+            dtgResumo.Item("faturado", 3).Value = faturadoMultimarcas + faturadoFranquias + faturadoExportacao
 
-            dtgResumo.Item("qtdeFat", 0).Value = qtdeFranquia
-            dtgResumo.Item("qtdeFat", 1).Value = qtdeEmpresa
-            dtgResumo.Item("qtdeFat", 2).Value = qtdeEmpresaAdicional
-            dtgResumo.Item("qtdeFat", 3).Value = qtdeFranquia + qtdeEmpresa + qtdeEmpresaAdicional
+            dtgResumo.Item("qtdeFat", 0).Value = qtdeMultimarcas
+            dtgResumo.Item("qtdeFat", 1).Value = qtdeFranquias
+            dtgResumo.Item("qtdeFat", 2).Value = qtdeExportacao
+            dtgResumo.Item("qtdeFat", 3).Value = qtdeMultimarcas + qtdeFranquias + qtdeExportacao
 
-            dtgResumo.Item("base", 0).Value = baseFranquia
-            dtgResumo.Item("base", 1).Value = baseEmpresa
-            dtgResumo.Item("base", 2).Value = baseEmpresaAdicional
-            dtgResumo.Item("base", 3).Value = baseFranquia + baseEmpresa + baseEmpresaAdicional
+            dtgResumo.Item("base", 0).Value = baseMultimarcas
+            dtgResumo.Item("base", 1).Value = baseFranquias
+            dtgResumo.Item("base", 2).Value = baseExportacao
+            dtgResumo.Item("base", 3).Value = baseMultimarcas + baseFranquias + baseExportacao
 
-            dtgResumo.Item("royaltiesFat", 0).Value = royaltiesFranquia
-            dtgResumo.Item("royaltiesFat", 1).Value = royaltiesEmpresa
-            dtgResumo.Item("royaltiesFat", 2).Value = royaltiesEmpresaAdicional
-            dtgResumo.Item("royaltiesFat", 3).Value = royaltiesFranquia + royaltiesEmpresa + royaltiesEmpresaAdicional
+            dtgResumo.Item("royaltiesFat", 0).Value = royaltiesMultimarcas
+            dtgResumo.Item("royaltiesFat", 1).Value = royaltiesFranquias
+            dtgResumo.Item("royaltiesFat", 2).Value = royaltiesExportacao
+            dtgResumo.Item("royaltiesFat", 3).Value = royaltiesMultimarcas + royaltiesFranquias + royaltiesExportacao
 
             ' royaltiesCob and the marketing columns use += and keep whatever the cells already
             ' held. The other columns are overwritten.
-            dtgResumo.Item("royaltiesCob", 0).Value += royaltiesAdcFranquia
-            dtgResumo.Item("royaltiesCob", 1).Value += royaltiesAdcEmpresa
-            dtgResumo.Item("royaltiesCob", 2).Value += royaltiesAdcEmpresaAdicional
-            dtgResumo.Item("royaltiesCob", 3).Value += royaltiesAdcFranquia + royaltiesAdcEmpresa + royaltiesAdcEmpresaAdicional
+            dtgResumo.Item("royaltiesCob", 0).Value += royaltiesAdcMultimarcas
+            dtgResumo.Item("royaltiesCob", 1).Value += royaltiesAdcFranquias
+            dtgResumo.Item("royaltiesCob", 2).Value += royaltiesAdcExportacao
+            dtgResumo.Item("royaltiesCob", 3).Value += royaltiesAdcMultimarcas + royaltiesAdcFranquias + royaltiesAdcExportacao
 
             ' The balance must be computed after royaltiesCob is updated above. royaltiesDev is
             ' read as it stands in the grid and is not set here.
@@ -384,26 +382,26 @@ Partial Public Class frmFechamentoLicenciado
             dtgResumo.Item("royaltiesSaldo", 2).Value = Ultis.mCDec(dtgResumo.Item("royaltiesFat", 2).Value) - Ultis.mCDec(dtgResumo.Item("royaltiesDev", 2).Value) + Ultis.mCDec(dtgResumo.Item("royaltiesCob", 2).Value)
             dtgResumo.Item("royaltiesSaldo", 3).Value = Ultis.mCDec(dtgResumo.Item("royaltiesFat", 3).Value) - Ultis.mCDec(dtgResumo.Item("royaltiesDev", 3).Value) + Ultis.mCDec(dtgResumo.Item("royaltiesCob", 3).Value)
 
-            dtgResumo.Item("cValorMarketing", 0).Value += marketingFran
-            dtgResumo.Item("cValorMarketing", 1).Value += marketingEmp
-            dtgResumo.Item("cValorMarketing", 2).Value += marketingEmpAdicional
-            dtgResumo.Item("cValorMarketing", 3).Value += marketingFran + marketingEmp + marketingEmpAdicional
+            dtgResumo.Item("cValorMarketing", 0).Value += marketingMultimarcas
+            dtgResumo.Item("cValorMarketing", 1).Value += marketingFranquias
+            dtgResumo.Item("cValorMarketing", 2).Value += marketingExportacao
+            dtgResumo.Item("cValorMarketing", 3).Value += marketingMultimarcas + marketingFranquias + marketingExportacao
 
-            dtgResumo.Item("cMktTrade", 0).Value += MktTradeFran
-            dtgResumo.Item("cMktTrade", 1).Value += MktTradeEmp
-            dtgResumo.Item("cMktTrade", 2).Value += MktTradeEmpAdicional
-            dtgResumo.Item("cMktTrade", 3).Value += MktTradeFran + MktTradeEmp + MktTradeEmpAdicional
+            dtgResumo.Item("cMktTrade", 0).Value += MktTradeMultimarcas
+            dtgResumo.Item("cMktTrade", 1).Value += MktTradeFranquias
+            dtgResumo.Item("cMktTrade", 2).Value += MktTradeExportacao
+            dtgResumo.Item("cMktTrade", 3).Value += MktTradeMultimarcas + MktTradeFranquias + MktTradeExportacao
 
-            dtgResumo.Item("cMktMidia", 0).Value += MktMidiaFran
-            dtgResumo.Item("cMktMidia", 1).Value += MktMidiaEmp
-            dtgResumo.Item("cMktMidia", 2).Value += MktMidiaEmpAdicional
-            dtgResumo.Item("cMktMidia", 3).Value += MktMidiaFran + MktMidiaEmp + MktMidiaEmpAdicional
+            dtgResumo.Item("cMktMidia", 0).Value += MktMidiaMultimarcas
+            dtgResumo.Item("cMktMidia", 1).Value += MktMidiaFranquias
+            dtgResumo.Item("cMktMidia", 2).Value += MktMidiaExportacao
+            dtgResumo.Item("cMktMidia", 3).Value += MktMidiaMultimarcas + MktMidiaFranquias + MktMidiaExportacao
 
 
-            dtgResumo.Item("cMktFranquia", 0).Value += MktFranquiaFran
-            dtgResumo.Item("cMktFranquia", 1).Value += MktFranquiaEmp
-            dtgResumo.Item("cMktFranquia", 2).Value += MktFranquiaEmpAdicional
-            dtgResumo.Item("cMktFranquia", 3).Value += MktFranquiaFran + MktFranquiaEmp + MktFranquiaEmpAdicional
+            dtgResumo.Item("cMktFranquia", 0).Value += MktFranquiaMultimarcas
+            dtgResumo.Item("cMktFranquia", 1).Value += MktFranquiaFranquias
+            dtgResumo.Item("cMktFranquia", 2).Value += MktFranquiaExportacao
+            dtgResumo.Item("cMktFranquia", 3).Value += MktFranquiaMultimarcas + MktFranquiaFranquias + MktFranquiaExportacao
 
             ' The percentage is royalties over base, rounded to 2 places; e.g. 1,250 over 25,000
             ' gives 5. A zero or negative base leaves the previous value untouched rather than
@@ -421,44 +419,44 @@ Partial Public Class frmFechamentoLicenciado
                 dtgResumo.Item("media", 3).Value = Math.Round(100 * Ultis.mCDec(dtgResumo.Item("royaltiesFat", 3).Value) / Ultis.mCDec(dtgResumo.Item("base", 3).Value), 2)
             End If
 
-            dtgResumo.Item("desconto", 0).Value = descontoFran
-            dtgResumo.Item("desconto", 1).Value = descontoEmp
-            dtgResumo.Item("desconto", 2).Value = descontoEmpAdicional
-            dtgResumo.Item("desconto", 3).Value = descontoFran + descontoEmp + descontoEmpAdicional
+            dtgResumo.Item("desconto", 0).Value = descontoMultimarcas
+            dtgResumo.Item("desconto", 1).Value = descontoFranquias
+            dtgResumo.Item("desconto", 2).Value = descontoExportacao
+            dtgResumo.Item("desconto", 3).Value = descontoMultimarcas + descontoFranquias + descontoExportacao
 
-            dtgResumo.Item("cofins", 0).Value = cofinsFran
-            dtgResumo.Item("cofins", 1).Value = cofinsEmp
-            dtgResumo.Item("cofins", 2).Value = cofinsEmpAdicional
-            dtgResumo.Item("cofins", 3).Value = cofinsFran + cofinsEmp + cofinsEmpAdicional
+            dtgResumo.Item("cofins", 0).Value = cofinsMultimarcas
+            dtgResumo.Item("cofins", 1).Value = cofinsFranquias
+            dtgResumo.Item("cofins", 2).Value = cofinsExportacao
+            dtgResumo.Item("cofins", 3).Value = cofinsMultimarcas + cofinsFranquias + cofinsExportacao
 
-            dtgResumo.Item("icms", 0).Value = icmsFran
-            dtgResumo.Item("icms", 1).Value = icmsEmp
-            dtgResumo.Item("icms", 2).Value = icmsEmpAdicional
-            dtgResumo.Item("icms", 3).Value = icmsFran + icmsEmp + icmsEmpAdicional
+            dtgResumo.Item("icms", 0).Value = icmsMultimarcas
+            dtgResumo.Item("icms", 1).Value = icmsFranquias
+            dtgResumo.Item("icms", 2).Value = icmsExportacao
+            dtgResumo.Item("icms", 3).Value = icmsMultimarcas + icmsFranquias + icmsExportacao
 
-            dtgResumo.Item("st", 0).Value = stFran
-            dtgResumo.Item("st", 1).Value = stEmp
-            dtgResumo.Item("st", 2).Value = stEmpAdicional
-            dtgResumo.Item("st", 3).Value = stFran + stEmp + stEmpAdicional
+            dtgResumo.Item("st", 0).Value = stMultimarcas
+            dtgResumo.Item("st", 1).Value = stFranquias
+            dtgResumo.Item("st", 2).Value = stExportacao
+            dtgResumo.Item("st", 3).Value = stMultimarcas + stFranquias + stExportacao
 
-            dtgResumo.Item("ipi", 0).Value = ipiFran
-            dtgResumo.Item("ipi", 1).Value = ipiEmp
-            dtgResumo.Item("ipi", 2).Value = ipiEmpAdicional
-            dtgResumo.Item("ipi", 3).Value = ipiFran + ipiEmp + ipiEmpAdicional
+            dtgResumo.Item("ipi", 0).Value = ipiMultimarcas
+            dtgResumo.Item("ipi", 1).Value = ipiFranquias
+            dtgResumo.Item("ipi", 2).Value = ipiExportacao
+            dtgResumo.Item("ipi", 3).Value = ipiMultimarcas + ipiFranquias + ipiExportacao
 
-            dtgResumo.Item("pis", 0).Value = pisFran
-            dtgResumo.Item("pis", 1).Value = pisEmp
-            dtgResumo.Item("pis", 2).Value = pisEmpAdicional
-            dtgResumo.Item("pis", 3).Value = pisFran + pisEmp + pisEmpAdicional
+            dtgResumo.Item("pis", 0).Value = pisMultimarcas
+            dtgResumo.Item("pis", 1).Value = pisFranquias
+            dtgResumo.Item("pis", 2).Value = pisExportacao
+            dtgResumo.Item("pis", 3).Value = pisMultimarcas + pisFranquias + pisExportacao
 
-            dtgResumo.Item("frete", 0).Value = freteFran
-            dtgResumo.Item("frete", 1).Value = freteEmp
-            dtgResumo.Item("frete", 2).Value = freteEmpAdicional
-            dtgResumo.Item("frete", 3).Value = freteFran + freteEmp + freteEmpAdicional
+            dtgResumo.Item("frete", 0).Value = freteMultimarcas
+            dtgResumo.Item("frete", 1).Value = freteFranquias
+            dtgResumo.Item("frete", 2).Value = freteExportacao
+            dtgResumo.Item("frete", 3).Value = freteMultimarcas + freteFranquias + freteExportacao
 
-            dtgResumo.Item("frete", 3).Value = freteFran + freteEmp + freteEmpAdicional
+            dtgResumo.Item("frete", 3).Value = freteMultimarcas + freteFranquias + freteExportacao
             ' The base total is not affected by client credit, unlike the royalty totals.
-            baseFaturamento = baseEmpresa + baseFranquia + baseEmpresaAdicional
+            baseFaturamento = baseFranquias + baseMultimarcas + baseExportacao
         End Using
     End Sub
 
