@@ -10,42 +10,42 @@ Partial Public Class frmFechamentoLicenciado
         dtgDevolucao.AllowUserToAddRows = False
         dtgDevolucao.AllowUserToResizeRows = False
 
-        Dim totalValorVenda As Double = 0
-        Dim totalQtdeVenda As Double = 0
-        Dim totalRoyaltiesVenda As Double = 0
-        Dim totalBaseVenda As Double = 0
+        Dim totalValorDevFranquias As Double = 0
+        Dim totalQtdeDevFranquias As Double = 0
+        Dim totalRoyaltiesDevFranquias As Double = 0
+        Dim totalBaseDevFranquias As Double = 0
 
-        Dim totalValorDev As Double = 0
-        Dim totalQtdeDev As Double = 0
-        Dim totalRoyaltiesDev As Double = 0
-        Dim totalBaseDev As Double = 0
+        Dim totalValorDevMultimarcas As Double = 0
+        Dim totalQtdeDevMultimarcas As Double = 0
+        Dim totalRoyaltiesDevMultimarcas As Double = 0
+        Dim totalBaseDevMultimarcas As Double = 0
 
-        Dim totalMarketingVenda As Double = 0
-        Dim totalMarketingTradeVenda As Double = 0
-        Dim totalMarketingMidiaVenda As Double = 0
-        Dim totalMarketingFranquiaVenda As Double = 0
+        Dim totalMarketingDevFranquias As Double = 0
+        Dim totalMarketingTradeDevFranquias As Double = 0
+        Dim totalMarketingMidiaDevFranquias As Double = 0
+        Dim totalMarketingFranquiaDevFranquias As Double = 0
 
-        Dim totalMarketingDev As Double = 0
-        Dim totalMarketingTradeDev As Double = 0
-        Dim totalMarketingMidiaDev As Double = 0
-        Dim totalMarketingFranquiaDev As Double = 0
+        Dim totalMarketingDevMultimarcas As Double = 0
+        Dim totalMarketingTradeDevMultimarcas As Double = 0
+        Dim totalMarketingMidiaDevMultimarcas As Double = 0
+        Dim totalMarketingFranquiaDevMultimarcas As Double = 0
 
-        Dim totalRoyCobranca As Double = 0
-        Dim totalRoyCobrancaDev As Double = 0
+        Dim totalRoyCobrancaDevFranquias As Double = 0
+        Dim totalRoyCobrancaDevMultimarcas As Double = 0
 
         Dim royaltiesDevolucao As Double
 
-        Dim totalValorDevGrat As Double = 0
-        Dim totalQtdeDevGrat As Double = 0
-        Dim totalRoyaltiesDevGrat As Double = 0
-        Dim totalBaseDevGrat As Double = 0
+        Dim totalValorDevExportacao As Double = 0
+        Dim totalQtdeDevExportacao As Double = 0
+        Dim totalRoyaltiesDevExportacao As Double = 0
+        Dim totalBaseDevExportacao As Double = 0
 
-        Dim totalMarketingDevGrat As Double = 0
-        Dim totalMarketingTradeDevGrat As Double = 0
-        Dim totalMarketingMidiaDevGrat As Double = 0
-        Dim totalMarketingFranquiaDevGrat As Double = 0
+        Dim totalMarketingDevExportacao As Double = 0
+        Dim totalMarketingTradeDevExportacao As Double = 0
+        Dim totalMarketingMidiaDevExportacao As Double = 0
+        Dim totalMarketingFranquiaDevExportacao As Double = 0
 
-        Dim totalRoyCobrancaDevGrat As Double = 0
+        Dim totalRoyCobrancaDevExportacao As Double = 0
 
         Using conn As NpgsqlConnection = ConexaoDB.GetConnection("")
             conn.Open()
@@ -208,37 +208,37 @@ Partial Public Class frmFechamentoLicenciado
                         ' classification_id: 6 feeds summary row 1, 47 feeds row 2, and any other
                         ' value feeds row 0. Row 3 is their sum.
                         If mCInt(read("classification_id")) = 6 Then
-                            totalValorVenda += mCDec(read("Faturado"))
-                            totalBaseVenda += mCDec(read("Base"))
-                            totalQtdeVenda += mCDec(read("Qtde"))
-                            totalRoyaltiesVenda += mCDec(dtgDevolucao.Item("dRoyalties", dtgDevolucao.RowCount - 1).Value)
-                            totalRoyCobranca += mCDec(dtgDevolucao.Item("dRoyCOB", dtgDevolucao.RowCount - 1).Value)
-                            totalMarketingVenda += dtgDevolucao.Item("dMarketing", dtgDevolucao.RowCount - 1).Value
-                            totalMarketingTradeVenda += dtgDevolucao.Item("dMktTrade", dtgDevolucao.RowCount - 1).Value
-                            totalMarketingMidiaVenda += dtgDevolucao.Item("dMktMidia", dtgDevolucao.RowCount - 1).Value
-                            totalMarketingFranquiaVenda += dtgDevolucao.Item("dMktFranquia", dtgDevolucao.RowCount - 1).Value
+                            totalValorDevFranquias += mCDec(read("Faturado"))
+                            totalBaseDevFranquias += mCDec(read("Base"))
+                            totalQtdeDevFranquias += mCDec(read("Qtde"))
+                            totalRoyaltiesDevFranquias += mCDec(dtgDevolucao.Item("dRoyalties", dtgDevolucao.RowCount - 1).Value)
+                            totalRoyCobrancaDevFranquias += mCDec(dtgDevolucao.Item("dRoyCOB", dtgDevolucao.RowCount - 1).Value)
+                            totalMarketingDevFranquias += dtgDevolucao.Item("dMarketing", dtgDevolucao.RowCount - 1).Value
+                            totalMarketingTradeDevFranquias += dtgDevolucao.Item("dMktTrade", dtgDevolucao.RowCount - 1).Value
+                            totalMarketingMidiaDevFranquias += dtgDevolucao.Item("dMktMidia", dtgDevolucao.RowCount - 1).Value
+                            totalMarketingFranquiaDevFranquias += dtgDevolucao.Item("dMktFranquia", dtgDevolucao.RowCount - 1).Value
                         ElseIf mCInt(read("classification_id")) = 47 Then
-                            totalValorDevGrat += mCDec(read("Faturado"))
-                            totalBaseDevGrat += mCDec(read("Base"))
-                            totalQtdeDevGrat += mCDec(read("Qtde"))
-                            totalRoyaltiesDevGrat += mCDec(dtgDevolucao.Item("dRoyalties", dtgDevolucao.RowCount - 1).Value)
-                            totalRoyCobrancaDevGrat += mCDec(dtgDevolucao.Item("dRoyCOB", dtgDevolucao.RowCount - 1).Value)
+                            totalValorDevExportacao += mCDec(read("Faturado"))
+                            totalBaseDevExportacao += mCDec(read("Base"))
+                            totalQtdeDevExportacao += mCDec(read("Qtde"))
+                            totalRoyaltiesDevExportacao += mCDec(dtgDevolucao.Item("dRoyalties", dtgDevolucao.RowCount - 1).Value)
+                            totalRoyCobrancaDevExportacao += mCDec(dtgDevolucao.Item("dRoyCOB", dtgDevolucao.RowCount - 1).Value)
 
-                            totalMarketingDevGrat += dtgDevolucao.Item("dMarketing", dtgDevolucao.RowCount - 1).Value
-                            totalMarketingTradeDevGrat += dtgDevolucao.Item("dMktTrade", dtgDevolucao.RowCount - 1).Value
-                            totalMarketingMidiaDevGrat += dtgDevolucao.Item("dMktMidia", dtgDevolucao.RowCount - 1).Value
-                            totalMarketingFranquiaDevGrat += dtgDevolucao.Item("dMktFranquia", dtgDevolucao.RowCount - 1).Value
+                            totalMarketingDevExportacao += dtgDevolucao.Item("dMarketing", dtgDevolucao.RowCount - 1).Value
+                            totalMarketingTradeDevExportacao += dtgDevolucao.Item("dMktTrade", dtgDevolucao.RowCount - 1).Value
+                            totalMarketingMidiaDevExportacao += dtgDevolucao.Item("dMktMidia", dtgDevolucao.RowCount - 1).Value
+                            totalMarketingFranquiaDevExportacao += dtgDevolucao.Item("dMktFranquia", dtgDevolucao.RowCount - 1).Value
                         Else
-                            totalValorDev += mCDec(read("Faturado"))
-                            totalBaseDev += mCDec(read("Base"))
-                            totalQtdeDev += mCDec(read("Qtde"))
-                            totalRoyaltiesDev += mCDec(dtgDevolucao.Item("dRoyalties", dtgDevolucao.RowCount - 1).Value)
-                            totalRoyCobrancaDev += mCDec(dtgDevolucao.Item("dRoyCOB", dtgDevolucao.RowCount - 1).Value)
+                            totalValorDevMultimarcas += mCDec(read("Faturado"))
+                            totalBaseDevMultimarcas += mCDec(read("Base"))
+                            totalQtdeDevMultimarcas += mCDec(read("Qtde"))
+                            totalRoyaltiesDevMultimarcas += mCDec(dtgDevolucao.Item("dRoyalties", dtgDevolucao.RowCount - 1).Value)
+                            totalRoyCobrancaDevMultimarcas += mCDec(dtgDevolucao.Item("dRoyCOB", dtgDevolucao.RowCount - 1).Value)
 
-                            totalMarketingDev += dtgDevolucao.Item("dMarketing", dtgDevolucao.RowCount - 1).Value
-                            totalMarketingTradeDev += dtgDevolucao.Item("dMktTrade", dtgDevolucao.RowCount - 1).Value
-                            totalMarketingMidiaDev += dtgDevolucao.Item("dMktMidia", dtgDevolucao.RowCount - 1).Value
-                            totalMarketingFranquiaDev += dtgDevolucao.Item("dMktFranquia", dtgDevolucao.RowCount - 1).Value
+                            totalMarketingDevMultimarcas += dtgDevolucao.Item("dMarketing", dtgDevolucao.RowCount - 1).Value
+                            totalMarketingTradeDevMultimarcas += dtgDevolucao.Item("dMktTrade", dtgDevolucao.RowCount - 1).Value
+                            totalMarketingMidiaDevMultimarcas += dtgDevolucao.Item("dMktMidia", dtgDevolucao.RowCount - 1).Value
+                            totalMarketingFranquiaDevMultimarcas += dtgDevolucao.Item("dMktFranquia", dtgDevolucao.RowCount - 1).Value
                         End If
 
                     End If
@@ -252,56 +252,56 @@ Partial Public Class frmFechamentoLicenciado
                 read.Close()
             End Using
 
-            dtgResumo.Item("devolvido", 0).Value = totalValorDev
-            dtgResumo.Item("devolvido", 1).Value = totalValorVenda
-            dtgResumo.Item("devolvido", 2).Value = totalValorDevGrat
-            dtgResumo.Item("devolvido", 3).Value = totalValorDev + totalValorVenda + totalValorDevGrat
+            dtgResumo.Item("devolvido", 0).Value = totalValorDevMultimarcas
+            dtgResumo.Item("devolvido", 1).Value = totalValorDevFranquias
+            dtgResumo.Item("devolvido", 2).Value = totalValorDevExportacao
+            dtgResumo.Item("devolvido", 3).Value = totalValorDevMultimarcas + totalValorDevFranquias + totalValorDevExportacao
 
-            dtgResumo.Item("qtdeDev", 0).Value = totalQtdeDev
-            dtgResumo.Item("qtdeDev", 1).Value = totalQtdeVenda
-            dtgResumo.Item("qtdeDev", 2).Value = totalQtdeDevGrat
-            dtgResumo.Item("qtdeDev", 3).Value = totalQtdeDev + totalQtdeVenda + totalQtdeDevGrat
+            dtgResumo.Item("qtdeDev", 0).Value = totalQtdeDevMultimarcas
+            dtgResumo.Item("qtdeDev", 1).Value = totalQtdeDevFranquias
+            dtgResumo.Item("qtdeDev", 2).Value = totalQtdeDevExportacao
+            dtgResumo.Item("qtdeDev", 3).Value = totalQtdeDevMultimarcas + totalQtdeDevFranquias + totalQtdeDevExportacao
 
-            dtgResumo.Item("baseDev", 0).Value = totalBaseDev
-            dtgResumo.Item("baseDev", 1).Value = totalBaseVenda
-            dtgResumo.Item("baseDev", 2).Value = totalBaseDevGrat
-            dtgResumo.Item("baseDev", 3).Value = totalBaseDev + totalBaseVenda + totalBaseDevGrat
+            dtgResumo.Item("baseDev", 0).Value = totalBaseDevMultimarcas
+            dtgResumo.Item("baseDev", 1).Value = totalBaseDevFranquias
+            dtgResumo.Item("baseDev", 2).Value = totalBaseDevExportacao
+            dtgResumo.Item("baseDev", 3).Value = totalBaseDevMultimarcas + totalBaseDevFranquias + totalBaseDevExportacao
 
-            dtgResumo.Item("royaltiesDev", 0).Value = totalRoyaltiesDev
-            dtgResumo.Item("royaltiesDev", 1).Value = totalRoyaltiesVenda
-            dtgResumo.Item("royaltiesDev", 2).Value = totalRoyaltiesDevGrat
-            dtgResumo.Item("royaltiesDev", 3).Value = totalRoyaltiesDev + totalRoyaltiesVenda + totalRoyaltiesDevGrat
+            dtgResumo.Item("royaltiesDev", 0).Value = totalRoyaltiesDevMultimarcas
+            dtgResumo.Item("royaltiesDev", 1).Value = totalRoyaltiesDevFranquias
+            dtgResumo.Item("royaltiesDev", 2).Value = totalRoyaltiesDevExportacao
+            dtgResumo.Item("royaltiesDev", 3).Value = totalRoyaltiesDevMultimarcas + totalRoyaltiesDevFranquias + totalRoyaltiesDevExportacao
 
             ' Unlike the assignments above, these columns are reduced from whatever they already
             ' hold. The summary must already carry the month's sales figures before this runs, and
             ' each further call deducts the returns again.
-            dtgResumo.Item("cValorMarketing", 0).Value -= totalMarketingDev
-            dtgResumo.Item("cValorMarketing", 1).Value -= totalMarketingVenda
-            dtgResumo.Item("cValorMarketing", 2).Value -= totalMarketingDevGrat
-            dtgResumo.Item("cValorMarketing", 3).Value -= (totalMarketingDev + totalMarketingVenda + totalMarketingDevGrat)
+            dtgResumo.Item("cValorMarketing", 0).Value -= totalMarketingDevMultimarcas
+            dtgResumo.Item("cValorMarketing", 1).Value -= totalMarketingDevFranquias
+            dtgResumo.Item("cValorMarketing", 2).Value -= totalMarketingDevExportacao
+            dtgResumo.Item("cValorMarketing", 3).Value -= (totalMarketingDevMultimarcas + totalMarketingDevFranquias + totalMarketingDevExportacao)
 
-            dtgResumo.Item("cMktTrade", 0).Value -= totalMarketingTradeDev
-            dtgResumo.Item("cMktTrade", 1).Value -= totalMarketingTradeVenda
-            dtgResumo.Item("cMktTrade", 2).Value -= totalMarketingTradeDevGrat
-            dtgResumo.Item("cMktTrade", 3).Value -= (totalMarketingTradeDev + totalMarketingTradeVenda + totalMarketingTradeDevGrat)
+            dtgResumo.Item("cMktTrade", 0).Value -= totalMarketingTradeDevMultimarcas
+            dtgResumo.Item("cMktTrade", 1).Value -= totalMarketingTradeDevFranquias
+            dtgResumo.Item("cMktTrade", 2).Value -= totalMarketingTradeDevExportacao
+            dtgResumo.Item("cMktTrade", 3).Value -= (totalMarketingTradeDevMultimarcas + totalMarketingTradeDevFranquias + totalMarketingTradeDevExportacao)
 
-            dtgResumo.Item("cMktMidia", 0).Value -= totalMarketingMidiaDev
-            dtgResumo.Item("cMktMidia", 1).Value -= totalMarketingMidiaVenda
-            dtgResumo.Item("cMktMidia", 2).Value -= totalMarketingMidiaDevGrat
-            dtgResumo.Item("cMktMidia", 3).Value -= (totalMarketingMidiaDev + totalMarketingMidiaVenda + totalMarketingMidiaDevGrat)
+            dtgResumo.Item("cMktMidia", 0).Value -= totalMarketingMidiaDevMultimarcas
+            dtgResumo.Item("cMktMidia", 1).Value -= totalMarketingMidiaDevFranquias
+            dtgResumo.Item("cMktMidia", 2).Value -= totalMarketingMidiaDevExportacao
+            dtgResumo.Item("cMktMidia", 3).Value -= (totalMarketingMidiaDevMultimarcas + totalMarketingMidiaDevFranquias + totalMarketingMidiaDevExportacao)
 
-            dtgResumo.Item("cMktFranquia", 0).Value -= totalMarketingFranquiaDev
-            dtgResumo.Item("cMktFranquia", 1).Value -= totalMarketingFranquiaVenda
-            dtgResumo.Item("cMktFranquia", 2).Value -= totalMarketingFranquiaDevGrat
-            dtgResumo.Item("cMktFranquia", 3).Value -= (totalMarketingFranquiaDev + totalMarketingFranquiaVenda + totalMarketingFranquiaDevGrat)
+            dtgResumo.Item("cMktFranquia", 0).Value -= totalMarketingFranquiaDevMultimarcas
+            dtgResumo.Item("cMktFranquia", 1).Value -= totalMarketingFranquiaDevFranquias
+            dtgResumo.Item("cMktFranquia", 2).Value -= totalMarketingFranquiaDevExportacao
+            dtgResumo.Item("cMktFranquia", 3).Value -= (totalMarketingFranquiaDevMultimarcas + totalMarketingFranquiaDevFranquias + totalMarketingFranquiaDevExportacao)
 
-            dtgResumo.Item("royaltiesCob", 0).Value -= totalRoyCobrancaDev
-            dtgResumo.Item("royaltiesCob", 1).Value -= totalRoyCobranca
-            dtgResumo.Item("royaltiesCob", 2).Value -= totalRoyCobrancaDevGrat
-            dtgResumo.Item("royaltiesCob", 3).Value -= (totalRoyCobrancaDev + totalRoyCobranca + totalRoyCobrancaDevGrat)
+            dtgResumo.Item("royaltiesCob", 0).Value -= totalRoyCobrancaDevMultimarcas
+            dtgResumo.Item("royaltiesCob", 1).Value -= totalRoyCobrancaDevFranquias
+            dtgResumo.Item("royaltiesCob", 2).Value -= totalRoyCobrancaDevExportacao
+            dtgResumo.Item("royaltiesCob", 3).Value -= (totalRoyCobrancaDevMultimarcas + totalRoyCobrancaDevFranquias + totalRoyCobrancaDevExportacao)
 
             ' baseDevolucao leaves out late and credited returns.
-            baseDevolucao = totalBaseDev + totalBaseVenda + totalBaseDevGrat
+            baseDevolucao = totalBaseDevMultimarcas + totalBaseDevFranquias + totalBaseDevExportacao
 
         End Using
 
