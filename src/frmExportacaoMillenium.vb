@@ -697,30 +697,30 @@ Public Class frmExportacaoMillenium
                     Dim alguemAchado As Boolean = False
                     Me.dtgProdutos.Item("PRODUTO", ii).Tag = False
                     strSQL = "SELECT pro.galroviocode, pro.reference, pro.ean, color_id, tam.name, trim(coalesce(cor.description,'')) as description FROM product pro LEFT JOIN size tam ON pro.size_id=tam.id LEFT JOIN color cor ON cor.id=pro.color_id WHERE licensed_id=" & Ultis.mCInt(Split(Me.cbxLicenciado.Text, "-")(0)) & " AND reference='" & Replace(CType(Me.dtgProdutos.Item("REFERENCIA", ii).Value, String), "'", "''") & "'"
-                    Dim ttt As IDataReader = GalrovioMod.getReader(conexaoPostgres, Me.strSQL)
-                    While ttt.Read
+                    Dim rsProdutos As IDataReader = GalrovioMod.getReader(conexaoPostgres, Me.strSQL)
+                    While rsProdutos.Read
                         alguemAchado = True
-                        Dim mEAN = ttt.Item("ean")
+                        Dim mEAN = rsProdutos.Item("ean")
                         ' verifica a lista de eans, e aproveita para testar a passagem por cada ean
-                        strSQL = "SELECT COUNT(BARRA) FROM CODIGO_BARRAS WHERE BARRA=" & GalrovioMod.cSQLString(ttt.Item("ean"))
-                        Dim tttt As IDataReader = GalrovioMod.getReaderFB(Me.conexaoMillenium, strSQL)
-                        While tttt.Read
-                            If CType(tttt.Item(0), Integer) > 0 Then
+                        strSQL = "SELECT COUNT(BARRA) FROM CODIGO_BARRAS WHERE BARRA=" & GalrovioMod.cSQLString(rsProdutos.Item("ean"))
+                        Dim rsCodBarras As IDataReader = GalrovioMod.getReaderFB(Me.conexaoMillenium, strSQL)
+                        While rsCodBarras.Read
+                            If CType(rsCodBarras.Item(0), Integer) > 0 Then
                                 alguemAchado = False
                             End If
                         End While
-                        tttt.Close()
+                        rsCodBarras.Close()
 
-                        strSQL = "SELECT COUNT(REFERENCIA) FROM PRODUTOS WHERE REFERENCIA=" & GalrovioMod.cSQLString(ttt.Item("reference"))
-                        Dim ttttt As IDataReader = GalrovioMod.getReaderFB(Me.conexaoMillenium, strSQL)
-                        While ttttt.Read
-                            If CType(ttttt.Item(0), Integer) > 0 Then
+                        strSQL = "SELECT COUNT(REFERENCIA) FROM PRODUTOS WHERE REFERENCIA=" & GalrovioMod.cSQLString(rsProdutos.Item("reference"))
+                        Dim rsReferencia As IDataReader = GalrovioMod.getReaderFB(Me.conexaoMillenium, strSQL)
+                        While rsReferencia.Read
+                            If CType(rsReferencia.Item(0), Integer) > 0 Then
                             End If
                         End While
-                        ttttt.Close()
+                        rsReferencia.Close()
 
 
-                        tttt.Close()
+                        rsCodBarras.Close()
 
                         ' Aqui cria ou completa uma lista de EANs
                         ' Também verifica se a cor do produto está no millennium
@@ -732,10 +732,10 @@ Public Class frmExportacaoMillenium
                             Me.dtgEan.Item("CODIGO_BARRA", Me.dtgEan.RowCount - 1).Value = ""
                             Me.dtgEan.Item("PRODUTO", Me.dtgEan.RowCount - 1).Value = Me.dtgProdutos.Item("PRODUTO", ii).Value
                             Me.dtgEan.Item("ESTAMPA", Me.dtgEan.RowCount - 1).Value = "0000"
-                            Me.dtgEan.Item("TAMANHO", Me.dtgEan.RowCount - 1).Value = "" & ttt.Item("name")
-                            Me.dtgEan.Item("BARRA", Me.dtgEan.RowCount - 1).Value = "" & ttt.Item("ean")
+                            Me.dtgEan.Item("TAMANHO", Me.dtgEan.RowCount - 1).Value = "" & rsProdutos.Item("name")
+                            Me.dtgEan.Item("BARRA", Me.dtgEan.RowCount - 1).Value = "" & rsProdutos.Item("ean")
 
-                            strSQL = "SELECT COR FROM CORES WHERE  UPPER(TRIM(descricao))=" & GalrovioMod.cSQLString(UCase(ttt.Item("description")))
+                            strSQL = "SELECT COR FROM CORES WHERE  UPPER(TRIM(descricao))=" & GalrovioMod.cSQLString(UCase(rsProdutos.Item("description")))
                             Dim drCor As IDataReader = GalrovioMod.getReaderFB(Me.conexaoMillenium, strSQL)
                             While drCor.Read
                                 Me.dtgEan.Item("COR", Me.dtgEan.RowCount - 1).Value = drCor.Item("COR")
@@ -745,7 +745,7 @@ Public Class frmExportacaoMillenium
                                 strSQL = "INSERT INTO CORES (COR, cod_COR, descricao) VALUES " & _
                                             "(" & codCor & "," & _
                                              GalrovioMod.cSQLString(TransformaCodCorMillennium(codCor)) & ", " & _
-                                             GalrovioMod.cSQLString(Trim(UCase(ttt.Item("description")))) & ")"
+                                             GalrovioMod.cSQLString(Trim(UCase(rsProdutos.Item("description")))) & ")"
                                 ctrl.CommandText = strSQL
                                 ctrl.ExecuteNonQuery()
                                 Me.dtgEan.Item("COR", Me.dtgEan.RowCount - 1).Value = codCor
@@ -756,12 +756,12 @@ Public Class frmExportacaoMillenium
                                 listaEAN &= ","
                             End If
 
-                            listaEAN = listaEAN & "'" & ttt.Item("ean") & "'"
+                            listaEAN = listaEAN & "'" & rsProdutos.Item("ean") & "'"
 
                         End If
 
                     End While
-                    ttt.Close()
+                    rsProdutos.Close()
 
                     If listaEAN <> "" Then
 
@@ -771,33 +771,33 @@ Public Class frmExportacaoMillenium
                         " AND reference='" & Replace(CType(Me.dtgProdutos.Item("REFERENCIA", ii).Value, String), "'", "''") & "' " & _
                         "AND ean in ( " & listaEAN & " )" & _
                         "GROUP BY tam.name, tam.ordem order by tam.ordem"
-                        Dim tttt As IDataReader = GalrovioMod.getReader(conexaoPostgres, Me.strSQL)
-                        While tttt.Read
+                        Dim rsTamanhos As IDataReader = GalrovioMod.getReader(conexaoPostgres, Me.strSQL)
+                        While rsTamanhos.Read
                             Me.dtgTamanho.Rows.Add()
                             Me.dtgTamanho.Item("TAM_PROD", Me.dtgTamanho.RowCount - 1).Value = ""
                             Me.dtgTamanho.Item("PRODUTO", Me.dtgTamanho.RowCount - 1).Value = Me.dtgProdutos.Item("PRODUTO", ii).Value
-                            Me.dtgTamanho.Item("TAMANHO", Me.dtgTamanho.RowCount - 1).Value = "" & tttt.Item("name")
-                            Me.dtgTamanho.Item("DESC_TAMANHO", Me.dtgTamanho.RowCount - 1).Value = "" & tttt.Item("name")
+                            Me.dtgTamanho.Item("TAMANHO", Me.dtgTamanho.RowCount - 1).Value = "" & rsTamanhos.Item("name")
+                            Me.dtgTamanho.Item("DESC_TAMANHO", Me.dtgTamanho.RowCount - 1).Value = "" & rsTamanhos.Item("name")
                         End While
-                        tttt.Close()
+                        rsTamanhos.Close()
                     End If
 
 
                     ' Verifica a lista de Cor X Tamanho Na tabela Cor_Prod
                     strSQL = "SELECT pro.reference, pro.galroviocode, color_id, trim(coalesce(cor.description,'')) as description, pro.ean FROM product pro LEFT JOIN color cor ON cor.id=pro.color_id WHERE licensed_id=" & Ultis.mCInt(Split(Me.cbxLicenciado.Text, "-")(0)) & " AND reference='" & Replace(CType(Me.dtgProdutos.Item("REFERENCIA", ii).Value, String), "'", "''") & "' GROUP BY pro.reference, pro.galroviocode, color_id, trim(coalesce(cor.description,'')), pro.ean"
 
-                    Dim tttt2 As IDataReader = GalrovioMod.getReader(conexaoPostgres, Me.strSQL)
-                    While tttt2.Read
+                    Dim rsCorProd As IDataReader = GalrovioMod.getReader(conexaoPostgres, Me.strSQL)
+                    While rsCorProd.Read
                         alguemAchado = True
                         ' verifica a lista de eans, e aproveita para testar a passagem por cada ean
-                        strSQL = "SELECT COUNT(BARRA) FROM CODIGO_BARRAS WHERE BARRA=" & GalrovioMod.cSQLString(tttt2.Item("ean"))
-                        Dim tttt As IDataReader = GalrovioMod.getReaderFB(Me.conexaoMillenium, strSQL)
-                        While tttt.Read
-                            If CType(tttt.Item(0), Integer) > 0 Then
+                        strSQL = "SELECT COUNT(BARRA) FROM CODIGO_BARRAS WHERE BARRA=" & GalrovioMod.cSQLString(rsCorProd.Item("ean"))
+                        Dim rsCodBarras As IDataReader = GalrovioMod.getReaderFB(Me.conexaoMillenium, strSQL)
+                        While rsCodBarras.Read
+                            If CType(rsCodBarras.Item(0), Integer) > 0 Then
                                 alguemAchado = False
                             End If
                         End While
-                        tttt.Close()
+                        rsCodBarras.Close()
 
                         If alguemAchado = True Then
                             Me.dtgCor.Rows.Add()
@@ -808,18 +808,18 @@ Public Class frmExportacaoMillenium
 
                             'Se não existe gera uma nova cor.
                             'Procura a cor convencional
-                            strSQL = "SELECT UPPER(COR) As COR FROM CORES WHERE UPPER(TRIM(descricao))=" & GalrovioMod.cSQLString(UCase(tttt2.Item("description")))
-                            Dim ttttt As IDataReader = GalrovioMod.getReaderFB(Me.conexaoMillenium, strSQL)
-                            While ttttt.Read
-                                Me.dtgCor.Item("COR", Me.dtgCor.RowCount - 1).Value = ttttt.Item("COR")
+                            strSQL = "SELECT UPPER(COR) As COR FROM CORES WHERE UPPER(TRIM(descricao))=" & GalrovioMod.cSQLString(UCase(rsCorProd.Item("description")))
+                            Dim rsCores As IDataReader = GalrovioMod.getReaderFB(Me.conexaoMillenium, strSQL)
+                            While rsCores.Read
+                                Me.dtgCor.Item("COR", Me.dtgCor.RowCount - 1).Value = rsCores.Item("COR")
                             End While
-                            ttttt.Close()
+                            rsCores.Close()
 
                             If (Me.dtgCor.Item("COR", Me.dtgCor.RowCount - 1).Value & "") = "" Then
                                 strSQL = "INSERT INTO CORES (COR, cod_COR, descricao) VALUES " & _
                                             "(" & codCor & "," & _
                                              GalrovioMod.cSQLString(TransformaCodCorMillennium(codCor)) & ", " & _
-                                             GalrovioMod.cSQLString(Trim(UCase(tttt2.Item("description")))) & ")"
+                                             GalrovioMod.cSQLString(Trim(UCase(rsCorProd.Item("description")))) & ")"
                                 ctrl.CommandText = strSQL
                                 ctrl.ExecuteNonQuery()
                                 Me.dtgCor.Item("COR", Me.dtgCor.RowCount - 1).Value = codCor
@@ -828,7 +828,7 @@ Public Class frmExportacaoMillenium
                         End If
 
                     End While
-                    tttt2.Close()
+                    rsCorProd.Close()
 
 
                     ' Cria estampas, impostos e tamanhos apenas se existe EAN no millennium
