@@ -59,7 +59,7 @@ Public Class frmCadastrarComissoesFranquias
         Dim dicTabelaChavesSql As New Dictionary(Of String, String)
         Dim dicTabelaCamposSql As New Dictionary(Of String, String)
         Dim mensagemErro As String
-        Dim novoRegistro As Boolean
+        Dim existe As Boolean
 
         ' Appending "" makes a Nothing text compare equal to an empty string.
         If txtNome.Text & "" = "" Then
@@ -77,13 +77,13 @@ Public Class frmCadastrarComissoesFranquias
 
         Using conn As NpgsqlConnection = ConexaoDB.GetConnection("")
             conn.Open()
-            novoRegistro = True
+            existe = True
 
             ' The new id is taken before the transaction starts.
             If Me.comissionadoId = 0 Then
                 Me.comissionadoId = Me.getNewID(conn)
                 lblId.Text = Ultis.mCInt(Me.comissionadoId)
-                novoRegistro = False
+                existe = False
             End If
 
             Dim transacao As NpgsqlTransaction = Nothing
@@ -103,7 +103,7 @@ Public Class frmCadastrarComissoesFranquias
                     dicTabelaCamposSql.Add("ativo", "'f'")
                 End If
 
-                mensagemErro = GalrovioMod.SalvarSql(conn, dicTabelaChavesSql, dicTabelaCamposSql, strTabela, novoRegistro)
+                mensagemErro = GalrovioMod.SalvarSql(conn, dicTabelaChavesSql, dicTabelaCamposSql, strTabela, existe)
                 ' SalvarSql reports failure through a non-empty message instead of an exception,
                 ' so both paths roll back.
                 If mensagemErro <> "" Then

@@ -771,7 +771,7 @@ Public Class frmCadastrarExclusividadeVendas
             End Using
         End If
 
-        'PASSO 3: Entrando com as categorias no TreeView
+        'Entrando com as categorias no TreeView
 
         'Declara as variáveis
         Dim nRootNode, nNode, nCategoryNode, nSubCategoryNode, nTypeNode As TreeNode
@@ -856,42 +856,42 @@ Public Class frmCadastrarExclusividadeVendas
             Return False
         End If
 
-        Dim existeAlgumaConfiguracaoNoStep2 As Boolean = False
+        Dim existeAlgumFiltro As Boolean = False
 
         ' Verifica se alguma classificação afetada foi marcada
         For Each row As DataGridViewRow In Me.dtgClassificacoes.Rows
             If row.Cells(Me.cSelecioneClassificacao.Index).Value = "True" Then
-                existeAlgumaConfiguracaoNoStep2 = True
+                existeAlgumFiltro = True
             End If
         Next
 
         ' Verifica se algum produto afetado foi marcado
         For Each row As DataGridViewRow In Me.dtgProdutos.Rows
             If row.Cells(Me.cSelecioneProduto.Index).Value = "True" Then
-                existeAlgumaConfiguracaoNoStep2 = True
+                existeAlgumFiltro = True
             End If
         Next
 
         ' Verifica se alguma categoria foi adicionada à regra
         If Me.dicCategoriasRegras.Count > 0 Then
-            existeAlgumaConfiguracaoNoStep2 = True
+            existeAlgumFiltro = True
         End If
 
         ' Caso exista algum CNPJ afetado no campo manuscrito, então marca que existe alguma configuração
         If Me.txtCnpj.Text.Length > 0 Then
-            existeAlgumaConfiguracaoNoStep2 = True
+            existeAlgumFiltro = True
         End If
 
         ' Verifica se algum CNPJ afetado foi marcado na lista
         For Each row As DataGridViewRow In Me.dtgCnpjAfetado.Rows
             If row.Cells(Me.cSelecioneCnpjAfetado.Index).Value = True Then
-                existeAlgumaConfiguracaoNoStep2 = True
+                existeAlgumFiltro = True
             End If
         Next
 
         ' Caso não exista nenhuma outra configuração, não há como validar e protege o sistema nesse ponto,
         ' forçando a necessidade do usuário vincular alguma configuração, já que a regra não terá efeito
-        If existeAlgumaConfiguracaoNoStep2 = False Then
+        If existeAlgumFiltro = False Then
             MsgBox("Você precisa informar no mínimo um CNPJ, uma classificação, uma categoria ou um produto.", vbExclamation, avisoCadastro)
             Return False
         End If
@@ -1152,7 +1152,7 @@ Public Class frmCadastrarExclusividadeVendas
         referenciaPesquisada = ""
 
         ' Carrega os licenciados permitidos dentro do pop Up de busca de produto
-        ' Passo 1: Itera sobre todos os licenciados da regra
+        ' Itera sobre todos os licenciados da regra
         For Each row In Me.dtgLicenciados.Rows
 
             ' Caso o licensed esteja marcado, então adiciona aos IDs a serem validados na regra

@@ -110,8 +110,8 @@ Public Class frmCadastrarPlanejamento
                 ' The stored month is the first three letters of the column name. For example,
                 ' "marco" becomes "mar".
                 mes = dtgPlanejamento.Columns.Item(i).Name.Substring(0, 3)
-                Dim dckey As New Dictionary(Of String, String)
-                Dim dcval As New Dictionary(Of String, String)
+                Dim dcCampos As New Dictionary(Of String, String)
+                Dim dcChaves As New Dictionary(Of String, String)
 
 
                 Dim tabela As String = "planejamento"
@@ -119,21 +119,21 @@ Public Class frmCadastrarPlanejamento
                 If acao <> "editar" Then
                     ' planejamentoID holds the licensee id taken from the combo in
                     ' cbxLicenciado_Leave. It is 0 when the blank item is selected.
-                    dcval.Add("licensed_id", cSQLNumber(planejamentoID))
-                    dcval.Add("ano", cSQLString(cbxAno.Text))
-                    dcval.Add("mes", cSQLString(mes))
+                    dcChaves.Add("licensed_id", cSQLNumber(planejamentoID))
+                    dcChaves.Add("ano", cSQLString(cbxAno.Text))
+                    dcChaves.Add("mes", cSQLString(mes))
                     ' seqmes runs from 1 to 12 in column order, so the month columns must stay in
                     ' calendar order.
-                    dckey.Add("seqmes", i + 1)
-                    dckey.Add("valor", valor)
-                    strOutMSG = SalvarSql(conn, dcval, dckey, tabela, False)
+                    dcCampos.Add("seqmes", i + 1)
+                    dcCampos.Add("valor", valor)
+                    strOutMSG = SalvarSql(conn, dcChaves, dcCampos, tabela, False)
                 Else
-                    dcval.Add("licensed_id", cSQLNumber(planejamentoID))
-                    dcval.Add("ano", cSQLString(cbxAno.Text))
-                    dcval.Add("mes", cSQLString(mes))
-                    dckey.Add("valor", valor)
-                    dckey.Add("seqmes", i + 1)
-                    strOutMSG = SalvarSql(conn, dcval, dckey, tabela, True)
+                    dcChaves.Add("licensed_id", cSQLNumber(planejamentoID))
+                    dcChaves.Add("ano", cSQLString(cbxAno.Text))
+                    dcChaves.Add("mes", cSQLString(mes))
+                    dcCampos.Add("valor", valor)
+                    dcCampos.Add("seqmes", i + 1)
+                    strOutMSG = SalvarSql(conn, dcChaves, dcCampos, tabela, True)
 
                 End If
 

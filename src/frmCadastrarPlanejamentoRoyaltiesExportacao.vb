@@ -113,29 +113,29 @@ Public Class frmCadastrarPlanejamentoRoyaltiesExportacao
                 mes = mes.Substring(0, 3)
 
 
-                Dim arrFieldsChave As New Dictionary(Of String, String)
-                Dim arrFieldsCampo As New Dictionary(Of String, String)
+                Dim camposValor As New Dictionary(Of String, String)
+                Dim camposChave As New Dictionary(Of String, String)
                 Dim tabela As String
                 tabela = "planejamento_royalties_exportacao"
 
                 If acao <> "editar" Then
-                    arrFieldsCampo.Add("licensed_id", cSQLNumber(planejamentoID))
-                    arrFieldsCampo.Add("ano", cSQLString(cbxAno.Text))
-                    arrFieldsCampo.Add("mes", cSQLString(mes))
+                    camposChave.Add("licensed_id", cSQLNumber(planejamentoID))
+                    camposChave.Add("ano", cSQLString(cbxAno.Text))
+                    camposChave.Add("mes", cSQLString(mes))
 
-                    arrFieldsChave.Add("seqmes", c + 1)
-                    arrFieldsChave.Add("valor", saved)
+                    camposValor.Add("seqmes", c + 1)
+                    camposValor.Add("valor", saved)
 
-                    msg = SalvarSql(conn, arrFieldsCampo, arrFieldsChave, tabela, False)
+                    msg = SalvarSql(conn, camposChave, camposValor, tabela, False)
                 Else
 
-                    arrFieldsCampo.Add("licensed_id", cSQLNumber(planejamentoID))
-                    arrFieldsCampo.Add("ano", cSQLString(cbxAno.Text))
-                    arrFieldsCampo.Add("mes", cSQLString(mes))
+                    camposChave.Add("licensed_id", cSQLNumber(planejamentoID))
+                    camposChave.Add("ano", cSQLString(cbxAno.Text))
+                    camposChave.Add("mes", cSQLString(mes))
 
-                    arrFieldsChave.Add("valor", saved)
-                    arrFieldsChave.Add("seqmes", c + 1)
-                    msg = SalvarSql(conn, arrFieldsCampo, arrFieldsChave, tabela, True)
+                    camposValor.Add("valor", saved)
+                    camposValor.Add("seqmes", c + 1)
+                    msg = SalvarSql(conn, camposChave, camposValor, tabela, True)
                 End If
 
                 If msg <> "" Then

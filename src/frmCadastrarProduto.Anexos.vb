@@ -91,15 +91,15 @@ Partial Public Class frmCadastrarProduto
                                     If dtgAnexos.Item("fonte", e.RowIndex).Value = "MANUAL" Then
 
                                         Dim tabela As String = "produto_img_manual"
-                                        Dim dctCampos As New Dictionary(Of String, String)
                                         Dim dctCriterios As New Dictionary(Of String, String)
+                                        Dim dctCampos As New Dictionary(Of String, String)
 
                                         ' The row id comes from the fonte cell's Tag, set when the
                                         ' row was added.
-                                        dctCampos.Add("id", Ultis.mCInt(dtgAnexos.Item("fonte", e.RowIndex).Tag))
-                                        dctCriterios.Add("nomearquivo", cSQLString(UCase(nomeArquivo)))
+                                        dctCriterios.Add("id", Ultis.mCInt(dtgAnexos.Item("fonte", e.RowIndex).Tag))
+                                        dctCampos.Add("nomearquivo", cSQLString(UCase(nomeArquivo)))
 
-                                        Dim retorno As String = SalvarSql(conn, dctCampos, dctCriterios, tabela, True)
+                                        Dim retorno As String = SalvarSql(conn, dctCriterios, dctCampos, tabela, True)
 
                                         ' The grid shows the upper-cased name, matching what was
                                         ' sent to the database.
@@ -112,13 +112,13 @@ Partial Public Class frmCadastrarProduto
                                             Case "JPG"
 
                                                 Dim tabela As String = "sim_fpa02_anexos"
-                                                Dim dctCampos As New Dictionary(Of String, String)
                                                 Dim dctCriterios As New Dictionary(Of String, String)
+                                                Dim dctCampos As New Dictionary(Of String, String)
 
-                                                dctCampos.Add("id", Ultis.mCInt(dtgAnexos.Item("fonte", e.RowIndex).Tag))
-                                                dctCriterios.Add("nomearquivo", cSQLString(UCase(nomeArquivo)))
+                                                dctCriterios.Add("id", Ultis.mCInt(dtgAnexos.Item("fonte", e.RowIndex).Tag))
+                                                dctCampos.Add("nomearquivo", cSQLString(UCase(nomeArquivo)))
 
-                                                Dim retorno As String = SalvarSql(conn, dctCampos, dctCriterios, tabela, True)
+                                                Dim retorno As String = SalvarSql(conn, dctCriterios, dctCampos, tabela, True)
 
                                                 dtgAnexos.Item("nomeArquivo", e.RowIndex).Value = UCase(nomeArquivo)
 

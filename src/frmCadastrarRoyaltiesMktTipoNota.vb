@@ -451,7 +451,7 @@ Public Class frmCadastrarRoyaltiesMktTipoNota
             End If
 
             Dim Campos As New Dictionary(Of String, String)
-            Dim Valor As New Dictionary(Of String, String)
+            Dim Chaves As New Dictionary(Of String, String)
             Dim strTabela As String
 
             strTabela = "sim_regra_mkt_royalties_tipo_nota"
@@ -469,8 +469,8 @@ Public Class frmCadastrarRoyaltiesMktTipoNota
             Call Campos.Add("sim_data_validade_inicial", cDateSQL(txtDataValidadeInicial.Text))
             Call Campos.Add("sim_data_validade_final", cDateSQL(txtDataValidadeFinal.Text))
             Call Campos.Add("sim_tipo_pessoa", cSQLString(cbxTipoPessoa.Text))
-            ' Valor carries the key column and Campos the data columns passed to SalvarSql.
-            Call Valor.Add("id", regraID)
+            ' Chaves carries the key column and Campos the data columns passed to SalvarSql.
+            Call Chaves.Add("id", regraID)
 
             If chkAtivo.Checked = True Then
                 Call Campos.Add("sim_active", "'True'")
@@ -529,7 +529,7 @@ Public Class frmCadastrarRoyaltiesMktTipoNota
             Using cn As NpgsqlConnection = ConexaoDB.GetConnection("")
                 cn.Open()
                 Dim ret As String
-                ret = SalvarSql(cn, Valor, Campos, strTabela, blnUpdate)
+                ret = SalvarSql(cn, Chaves, Campos, strTabela, blnUpdate)
                 If Not ret = "" Then
                     MsgBox("Erro ao salvar regra.", MsgBoxStyle.Critical, "Erro")
                     Exit Sub
@@ -539,12 +539,12 @@ Public Class frmCadastrarRoyaltiesMktTipoNota
 
                     For x As Integer = 0 To dtgRegraCadastro.RowCount - 1
 
-                        Valor.Clear()
+                        Chaves.Clear()
                         Campos.Clear()
 
                         ' Each grid row is keyed by the pair of rule id and type id.
-                        Call Valor.Add("sim_regra_mkt_tipo_nota_id", regraID)
-                        Call Valor.Add("sim_tipo_nota_id", mCInt(dtgRegraCadastro.Item("id", x).Value))
+                        Call Chaves.Add("sim_regra_mkt_tipo_nota_id", regraID)
+                        Call Chaves.Add("sim_tipo_nota_id", mCInt(dtgRegraCadastro.Item("id", x).Value))
                         Call Campos.Add("sim_royalties", cSQLNumber(mCDec(dtgRegraCadastro.Item("royalties", x).Value)))
                         ' Anything other than a true cell, including null, is saved as inactive.
                         If dtgRegraCadastro.Item("ativo", x).Value = "True" Then
@@ -555,14 +555,14 @@ Public Class frmCadastrarRoyaltiesMktTipoNota
 
                         blnUpdate = False
                         ret = ""
-                        ret = SalvarSql(cn, Valor, Campos, strTabela, False)
+                        ret = SalvarSql(cn, Chaves, Campos, strTabela, False)
 
                         ' The row is inserted first. If the error text reports a duplicate key, in
                         ' Portuguese or English wording, the same key and fields are saved again
                         ' as an update.
                         If ret.ToLower.Contains("duplicar") Or ret.ToLower.Contains("duplicate") Then
                             ret = ""
-                            ret = SalvarSql(cn, Valor, Campos, strTabela, True)
+                            ret = SalvarSql(cn, Chaves, Campos, strTabela, True)
                         End If
                         If Not ret = "" Then
                             MsgBox("Erro ao salvar regra.", MsgBoxStyle.Critical, "Erro")

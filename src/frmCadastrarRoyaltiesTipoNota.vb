@@ -438,8 +438,8 @@ Public Class frmCadastrarRoyaltiesTipoNota
             End Using
         End Using
 
-        Dim NOVO As Boolean = False
-        ' NOVO ends up True when a row with this id already exists. That value goes to SalvarSql
+        Dim existe As Boolean = False
+        ' existe ends up True when a row with this id already exists. That value goes to SalvarSql
         ' for the rule header.
         strSQL = "SELECT COUNT(id) FROM sim_regra_royalties_tipo_nota where id=" & Me.regraID
 
@@ -449,7 +449,7 @@ Public Class frmCadastrarRoyaltiesTipoNota
             Using dr = getReader(consulta, strSQL)
                 While dr.Read
                     If CType(dr(0), Integer) > 0 Then
-                        NOVO = True
+                        existe = True
                     End If
                 End While
             End Using
@@ -457,7 +457,7 @@ Public Class frmCadastrarRoyaltiesTipoNota
 
         ' The start date must be after today only for a rule not yet stored. Stored rules keep
         ' their past start dates.
-        If NOVO = False Then
+        If existe = False Then
             If Date.Compare(CType(txtDataValidadeInicial.Text, DateTime), Today) <= 0 Then
                 MsgBox("A Data Inicial de Validade deve ser maior que a data de hoje.", MsgBoxStyle.OkOnly, "Impossível salvar")
                 Exit Sub
@@ -473,7 +473,7 @@ Public Class frmCadastrarRoyaltiesTipoNota
         camposn.Add("sim_nome", cSQLString(txtNome.Text))
         camposn.Add("modificationdate", cTimeStampSQL(Now))
 
-        If NOVO = False Then
+        If existe = False Then
             camposn.Add("registrationdate", cTimeStampSQL(Now))
         End If
 
@@ -545,7 +545,7 @@ Public Class frmCadastrarRoyaltiesTipoNota
         Using consulta As NpgsqlConnection = ConexaoDB.GetConnection("")
             Dim retorno As String
             consulta.Open()
-            retorno = SalvarSql(consulta, camposc, camposn, nomeTabela, NOVO)
+            retorno = SalvarSql(consulta, camposc, camposn, nomeTabela, existe)
 
             If retorno <> "" Then
                 MsgBox("Erro ao salvar regra.", MsgBoxStyle.Critical, "Erro")
@@ -567,7 +567,7 @@ Public Class frmCadastrarRoyaltiesTipoNota
                 Else
                     camposn.Add("sim_active", "'False'")
                 End If
-                NOVO = False
+                existe = False
 
                 retorno = ""
                 ' The first attempt passes the flag used for a row not yet stored. If the returned

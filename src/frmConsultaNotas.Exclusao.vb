@@ -251,7 +251,7 @@ Partial Public Class frmConsultaNotas
         If cbxLicenciado.Text <> "" Then
 
             Dim licensed_id As Integer = CType(cbxLicenciado.SelectedItem, MeuItemData).Valor
-            Dim licensedIdAtualizadoBanco As Integer = 0
+            Dim idComando As Integer = 0
             Using conn As NpgsqlConnection = GetConnection("")
                 conn.Open()
                 ' Moves last.invoice.update.on.client.system back to the earliest selected invoice
@@ -265,26 +265,26 @@ Partial Public Class frmConsultaNotas
                 ' last. Each id is MAX(id)+1, read just before its insert, so ids rise in that
                 ' same order.
                 For Each execComand In listaComando1
-                    licensedIdAtualizadoBanco = buscaSequenciaCommandProxima()
+                    idComando = buscaSequenciaCommandProxima()
                     sql = "INSERT INTO command(id,  versionnumber, command, executed,  licensed_id)"
                     sql += " VALUES ( @id,0,@command, 'f',@licensed_id)"
-                    executaComParametros(conn, sql, "id", licensedIdAtualizadoBanco, "command", execComand, "licensed_id", licensed_id)
+                    executaComParametros(conn, sql, "id", idComando, "command", execComand, "licensed_id", licensed_id)
                 Next
                 sql = String.Empty
                 For Each execComand2 In listacomando2
-                    licensedIdAtualizadoBanco = buscaSequenciaCommandProxima()
+                    idComando = buscaSequenciaCommandProxima()
                     sql = "INSERT INTO command(id,  versionnumber, command, executed,  licensed_id)"
                     sql += " VALUES ( @id,0,@command, 'f',@licensed_id)"
-                    executaComParametros(conn, sql, "id", licensedIdAtualizadoBanco, "command", execComand2, "licensed_id", licensed_id)
+                    executaComParametros(conn, sql, "id", idComando, "command", execComand2, "licensed_id", licensed_id)
                 Next
                 ' The configuration update is queued only when at least one item delete was
                 ' queued.
                 If listaComando1.Count > 0 Then
                     sql = String.Empty
-                    licensedIdAtualizadoBanco = buscaSequenciaCommandProxima()
+                    idComando = buscaSequenciaCommandProxima()
                     sql = "INSERT INTO command(id,  versionnumber, command, executed,  licensed_id)"
                     sql += " VALUES ( @id,0,@command,'f',@licensed_id)"
-                    executaComParametros(conn, sql, "id", licensedIdAtualizadoBanco, "command", sqlUpdate, "licensed_id", licensed_id)
+                    executaComParametros(conn, sql, "id", idComando, "command", sqlUpdate, "licensed_id", licensed_id)
                 End If
             End Using
 
