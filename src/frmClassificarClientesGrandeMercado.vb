@@ -62,7 +62,7 @@ Public Class frmClassificarClientesGrandeMercado
             Using rst = getReader(cn, strSQL)
                 cbxClassificacao.Items.Add("")
                 While rst.Read
-                    cbxClassificacao.Items.Add(New MeuItemData(CType(rst, IDataRecord)("id"), CType(rst, IDataRecord)("name")))
+                    cbxClassificacao.Items.Add(New MeuItemData(rst("id"), rst("name")))
                 End While
 
                 rst.Close()
@@ -108,21 +108,21 @@ Public Class frmClassificarClientesGrandeMercado
             Using rst = getReader(cn, strSQL)
                 While rst.Read
                     dtgDados.Rows.Add()
-                    dtgDados(cCnpj.Index, dtgDados.RowCount - 1).Value = CType(rst, IDataRecord)("inscription") & ""
-                    dtgDados(cCnpj.Index, dtgDados.RowCount - 1).Tag = mCInt(CType(rst, IDataRecord)("id"))
-                    dtgDados(cRazaoSocial.Index, dtgDados.RowCount - 1).Value = CType(rst, IDataRecord)("corporatename") & ""
-                    dtgDados(cFantasia.Index, dtgDados.RowCount - 1).Value = CType(rst, IDataRecord)("tradename") & ""
-                    dtgDados(cCidade.Index, dtgDados.RowCount - 1).Value = CType(rst, IDataRecord)("city") & ""
-                    dtgDados(cClassificacao.Index, dtgDados.RowCount - 1).Value = CType(rst, IDataRecord)("name") & ""
-                    dtgDados(cEstado.Index, dtgDados.RowCount - 1).Value = CType(rst, IDataRecord)("state") & ""
-                    dtgDados(cBairro.Index, dtgDados.RowCount - 1).Value = CType(rst, IDataRecord)("neighborhood") & ""
-                    dtgDados(cDataEmissao.Index, dtgDados.RowCount - 1).Value = CDate(CType(rst, IDataRecord)("emissao"))
-                    If IsDBNull(CType(rst, IDataRecord)(campoBloqueio)) Then
+                    dtgDados(cCnpj.Index, dtgDados.RowCount - 1).Value = rst("inscription") & ""
+                    dtgDados(cCnpj.Index, dtgDados.RowCount - 1).Tag = mCInt(rst("id"))
+                    dtgDados(cRazaoSocial.Index, dtgDados.RowCount - 1).Value = rst("corporatename") & ""
+                    dtgDados(cFantasia.Index, dtgDados.RowCount - 1).Value = rst("tradename") & ""
+                    dtgDados(cCidade.Index, dtgDados.RowCount - 1).Value = rst("city") & ""
+                    dtgDados(cClassificacao.Index, dtgDados.RowCount - 1).Value = rst("name") & ""
+                    dtgDados(cEstado.Index, dtgDados.RowCount - 1).Value = rst("state") & ""
+                    dtgDados(cBairro.Index, dtgDados.RowCount - 1).Value = rst("neighborhood") & ""
+                    dtgDados(cDataEmissao.Index, dtgDados.RowCount - 1).Value = CDate(rst("emissao"))
+                    If IsDBNull(rst(campoBloqueio)) Then
                         dtgDados(cBloqueio.Index, dtgDados.RowCount - 1).Value = ""
-                    ElseIf CType(rst, IDataRecord)(campoBloqueio) = "True" Then
+                    ElseIf rst(campoBloqueio) = "True" Then
                         dtgDados(cBloqueio.Index, dtgDados.RowCount - 1).Value = "SIM"
                         dtgDados(cBloqueio.Index, dtgDados.RowCount - 1).Style.ForeColor = Color.Red
-                    ElseIf CType(rst, IDataRecord)(campoBloqueio) = "False" Then
+                    ElseIf rst(campoBloqueio) = "False" Then
                         dtgDados(cBloqueio.Index, dtgDados.RowCount - 1).Value = "NÃO"
                     End If
                 End While
@@ -151,7 +151,7 @@ Public Class frmClassificarClientesGrandeMercado
                          " WHERE inscription=" & cSQLString(dtgDados(cCnpj.Index, e.RowIndex).Value)
                 Using rst = getReader(cn, strSQL)
                     While rst.Read
-                        dtgDados(cClassificacao.Index, e.RowIndex).Value = CType(rst, IDataRecord)("name") & ""
+                        dtgDados(cClassificacao.Index, e.RowIndex).Value = rst("name") & ""
                     End While
 
                     rst.Close()

@@ -158,18 +158,18 @@ Partial Public Class frmConsultaNotas
             cms2.Items.Add("Incluir Chave Eletrônica")
             ' Count - 1 is the item just added, so each AddHandler must directly follow its Add.
             AddHandler cms2.Items(cms2.Items.Count - 1).Click, Sub(a, b) incluirChave()
-            CType(dtgDados.Columns("chaveEletronica"), DataGridViewColumn).ContextMenuStrip = cms2
+            dtgDados.Columns("chaveEletronica").ContextMenuStrip = cms2
         End If
 
         Dim cms = New ContextMenuStrip()
         cms.Items.Add("Selecionar Todos")
         AddHandler cms.Items(cms.Items.Count - 1).Click, Sub(a, b) selecionarTodos()
-        CType(dtgDados.Columns("chkDeletarNotaInvalida"), DataGridViewColumn).ContextMenuStrip = cms
+        dtgDados.Columns("chkDeletarNotaInvalida").ContextMenuStrip = cms
         cms.Items.Add("Deselecionar Todos")
         AddHandler cms.Items(cms.Items.Count - 1).Click, Sub(a, b) deselecionarTodos()
         ' This is the same strip object, so the item added after the first assignment also
         ' appears.
-        CType(dtgDados.Columns("chkDeletarNotaInvalida"), DataGridViewColumn).ContextMenuStrip = cms
+        dtgDados.Columns("chkDeletarNotaInvalida").ContextMenuStrip = cms
 
         Dim cms1 = New ContextMenuStrip()
         cms1.Items.Add("Pesquisar esta célula.")

@@ -129,7 +129,7 @@ where
                     dtgAjuste.Item(aValor.Index, dtgAjuste.RowCount - 1).Value = mCDec(Dr("valor"))
                     dtgAjuste.Item(aObservacao.Index, dtgAjuste.RowCount - 1).Value = Dr("observacao") & ""
 
-                    vTotalAjuste = vTotalAjuste + mCDec(mCDec(Dr("valor")))
+                    vTotalAjuste = vTotalAjuste + mCDec(Dr("valor"))
                 End While
                 Dr.Close()
             End Using

@@ -372,7 +372,7 @@ where
                     dtgAjuste.Item(aRemover.Index, dtgAjuste.RowCount - 1).Tag = dreader("id")
                     dtgAjuste.Item(aValor.Index, dtgAjuste.RowCount - 1).Value = mCDec(dreader("valor"))
                     dtgAjuste.Item(aObservacao.Index, dtgAjuste.RowCount - 1).Value = dreader("observacao") & ""
-                    totalAjustesFinanceiros += mCDec(mCDec(dreader("valor")))
+                    totalAjustesFinanceiros += mCDec(dreader("valor"))
                 End While
                 dreader.Close()
             End Using

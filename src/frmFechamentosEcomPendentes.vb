@@ -32,8 +32,8 @@ Public Class frmFechamentosEcomPendentes
         "on" & vbCrLf &
         "	p.cnpj_loja = l.cnpj" & vbCrLf &
         "where " & vbCrLf &
-        "	data_emissao_nf >= " & cDateSQL(firstDayOfMonth(CDate(dtpInicial.Value))) & vbCrLf &
-        "	and data_emissao_nf <= " & cDateSQL(lastDayOfMonth(CDate(dtpInicial.Value))) & ""
+        "	data_emissao_nf >= " & cDateSQL(firstDayOfMonth(dtpInicial.Value)) & vbCrLf &
+        "	and data_emissao_nf <= " & cDateSQL(lastDayOfMonth(dtpInicial.Value)) & ""
 
         Using mConn = ConexaoDB.GetConnectionFechamentoEcommerce("")
             mConn.Open()
