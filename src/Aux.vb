@@ -82,7 +82,7 @@ Public Class NotaXML
     Public Property cnpjTransp As String
 
     Public Property enderecoTransp As String
-    Public Property municiopioTransp As String
+    Public Property municipioTransp As String
     Public Property inscricaoEstadualTransp As String
     Public Property quantidade As String
     Public Property especie As String

@@ -561,7 +561,7 @@ Module GalrovioMod
     ''' it is never negative, and a licenciadoID of 0 or less returns 0.
     ''' </summary>
     Public Function validaRoyalties(conexao As NpgsqlConnection, licenciadoID As Integer) As Decimal
-        Dim siteRoyalties As Decimal = 0
+        Dim maiorRoyalties As Decimal = 0
         Dim clienteRoyalties As Decimal = 0
         Dim produtoRoyalties As Decimal = 0
         Dim pxcRoyalties As Decimal = 0
@@ -608,18 +608,18 @@ Module GalrovioMod
                 End Using
             End Using
 
-            If clienteRoyalties > siteRoyalties Then
-                siteRoyalties = clienteRoyalties
+            If clienteRoyalties > maiorRoyalties Then
+                maiorRoyalties = clienteRoyalties
             End If
-            If produtoRoyalties > siteRoyalties Then
-                siteRoyalties = produtoRoyalties
+            If produtoRoyalties > maiorRoyalties Then
+                maiorRoyalties = produtoRoyalties
             End If
-            If pxcRoyalties > siteRoyalties Then
-                siteRoyalties = pxcRoyalties
+            If pxcRoyalties > maiorRoyalties Then
+                maiorRoyalties = pxcRoyalties
             End If
 
         End If
-        Return siteRoyalties
+        Return maiorRoyalties
 
     End Function
     ''' <summary>
@@ -656,7 +656,6 @@ Module GalrovioMod
     ''' </summary>
     Public Function validaRevisaoTabelaPrecoAud(conexao As NpgsqlConnection, tabelaID As Integer, produtoID As String) As String
         Dim revisao As Integer = 0
-        Dim retorno As String = ""
         strSQL = "SELECT MAX(revisao) as revisao FROM (" &
                  "SELECT MAX(rev) As revisao FROM sim_tabela_preco_itens_aud " & vbCrLf &
                  "WHERE sim_tabela_id=" & tabelaID & vbCrLf &
@@ -825,7 +824,7 @@ Module GalrovioMod
                 worksheet.Cells.Item("BJ25").Value = dadosDanfe.cnpjTransp
 
                 worksheet.Cells.Item("A27").Value = dadosDanfe.enderecoTransp
-                worksheet.Cells.Item("AI27").Value = dadosDanfe.municiopioTransp
+                worksheet.Cells.Item("AI27").Value = dadosDanfe.municipioTransp
                 worksheet.Cells.Item("BH27").Value = dadosDanfe.UfTransp
                 worksheet.Cells.Item("BJ27").Value = dadosDanfe.inscricaoEstadualTransp
                 worksheet.Cells.Item("A30").Value = dadosDanfe.dadosAdicionais
@@ -833,26 +832,25 @@ Module GalrovioMod
                 ' Items are written one per row, starting at row 37 of the template, and each row
                 ' is unhidden with height 20 as it is filled.
                 Dim linhaAtual As Integer = 37
-                For Each nota In dadosDanfe.listaItens
-                    worksheet.Cells.Item("A" & linhaAtual).Value = nota.codigo
-                    worksheet.Cells.Item("H" & linhaAtual).Value = nota.descricao
-                    worksheet.Cells.Item("AB" & linhaAtual).Value = nota.ncm
-                    worksheet.Cells.Item("AG" & linhaAtual).Value = nota.cst
-                    worksheet.Cells.Item("AJ" & linhaAtual).Value = nota.cfop
-                    worksheet.Cells.Item("AM" & linhaAtual).Value = nota.un
-                    worksheet.Cells.Item("AO" & linhaAtual).Value = Format(mCDec(nota.qtde), "N2")
-                    worksheet.Cells.Item("AS" & linhaAtual).Value = Format(mCDec(nota.valorUnit), "N2")
-                    worksheet.Cells.Item("AX" & linhaAtual).Value = Format(mCDec(nota.valorTotal), "N2")
-                    worksheet.Cells.Item("BC" & linhaAtual).Value = Format(mCDec(nota.baseCalcIcms), "N2")
-                    worksheet.Cells.Item("BH" & linhaAtual).Value = Format(mCDec(nota.valorIcms), "N2")
-                    worksheet.Cells.Item("BM" & linhaAtual).Value = Format(mCDec(nota.valorIpi), "N2")
-                    worksheet.Cells.Item("BR" & linhaAtual).Value = nota.aliqIcms
-                    worksheet.Cells.Item("BW" & linhaAtual).Value = nota.aliqIpi
+                For Each itemNota In dadosDanfe.listaItens
+                    worksheet.Cells.Item("A" & linhaAtual).Value = itemNota.codigo
+                    worksheet.Cells.Item("H" & linhaAtual).Value = itemNota.descricao
+                    worksheet.Cells.Item("AB" & linhaAtual).Value = itemNota.ncm
+                    worksheet.Cells.Item("AG" & linhaAtual).Value = itemNota.cst
+                    worksheet.Cells.Item("AJ" & linhaAtual).Value = itemNota.cfop
+                    worksheet.Cells.Item("AM" & linhaAtual).Value = itemNota.un
+                    worksheet.Cells.Item("AO" & linhaAtual).Value = Format(mCDec(itemNota.qtde), "N2")
+                    worksheet.Cells.Item("AS" & linhaAtual).Value = Format(mCDec(itemNota.valorUnit), "N2")
+                    worksheet.Cells.Item("AX" & linhaAtual).Value = Format(mCDec(itemNota.valorTotal), "N2")
+                    worksheet.Cells.Item("BC" & linhaAtual).Value = Format(mCDec(itemNota.baseCalcIcms), "N2")
+                    worksheet.Cells.Item("BH" & linhaAtual).Value = Format(mCDec(itemNota.valorIcms), "N2")
+                    worksheet.Cells.Item("BM" & linhaAtual).Value = Format(mCDec(itemNota.valorIpi), "N2")
+                    worksheet.Cells.Item("BR" & linhaAtual).Value = itemNota.aliqIcms
+                    worksheet.Cells.Item("BW" & linhaAtual).Value = itemNota.aliqIpi
                     worksheet.Cells.UnhideRow(linhaAtual, 20)
                     linhaAtual += 1
                 Next
 
-                Dim t As String = System.IO.Path.GetTempPath
                 Try
                     workbook.Save(xml & ".xlsx")
                 Catch ex As Exception
@@ -908,7 +906,7 @@ Module GalrovioMod
         Dim chaveNsmgr As New XmlNamespaceManager(xmlDoc.NameTable)
         chaveNsmgr.AddNamespace("nfeProc", "http://www.portalfiscal.inf.br/nfe")
         chaveNav = xmlNavigator.SelectSingleNode("//nfeProc:protNFe/nfeProc:infProt/nfeProc:chNFe", chaveNsmgr)
-        dados.chave = chaveNav.InnerXml.ToString
+        dados.chave = chaveNav.InnerXml
 
         Dim nsmgr As New XmlNamespaceManager(xmlDoc.NameTable)
         nsmgr.AddNamespace("nfe", "http://www.portalfiscal.inf.br/nfe")
@@ -918,141 +916,141 @@ Module GalrovioMod
         ' unset when absent.
         Dim itensnav As XPath.XPathNavigator
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:ide/nfe:nNF", nsmgr)
-        dados.numero = itensnav.InnerXml.ToString
+        dados.numero = itensnav.InnerXml
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:ide/nfe:serie", nsmgr)
-        dados.serie = itensnav.InnerXml.ToString
+        dados.serie = itensnav.InnerXml
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:ide/nfe:natOp", nsmgr)
-        dados.naturezaOperacao = itensnav.InnerXml.ToString
+        dados.naturezaOperacao = itensnav.InnerXml
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:ide/nfe:dhEmi", nsmgr)
         ' dhEmi carries date and time. When it is absent, dEmi (date only) is tried, and if
         ' neither exists dataEmissao stays unset.
         If itensnav IsNot Nothing Then
-            dados.dataEmissao = CDate(itensnav.InnerXml.ToString).ToShortDateString
+            dados.dataEmissao = CDate(itensnav.InnerXml).ToShortDateString
         Else
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:ide/nfe:dEmi", nsmgr)
             If itensnav IsNot Nothing Then
-                dados.dataEmissao = CDate(itensnav.InnerXml.ToString).ToShortDateString
+                dados.dataEmissao = CDate(itensnav.InnerXml).ToShortDateString
             End If
         End If
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:ide/nfe:dhSaiEnt", nsmgr)
         If itensnav IsNot Nothing Then
-            dados.dataSaidaEntrada = CDate(itensnav.InnerXml.ToString).ToShortDateString
+            dados.dataSaidaEntrada = CDate(itensnav.InnerXml).ToShortDateString
         End If
 
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:ide/nfe:tpNF", nsmgr)
-        dados.tipoEntradaSaida = itensnav.InnerXml.ToString
+        dados.tipoEntradaSaida = itensnav.InnerXml
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:emit/nfe:CNPJ", nsmgr)
-        dados.cnpjEmitente = itensnav.InnerXml.ToString
+        dados.cnpjEmitente = itensnav.InnerXml
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:emit/nfe:xNome", nsmgr)
-        dados.nomeEmitente = itensnav.InnerXml.ToString
+        dados.nomeEmitente = itensnav.InnerXml
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:emit/nfe:enderEmit/nfe:xLgr", nsmgr)
-        dados.enderecoEmitente = itensnav.InnerXml.ToString
+        dados.enderecoEmitente = itensnav.InnerXml
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:emit/nfe:enderEmit/nfe:xBairro", nsmgr)
-        dados.bairroEmitente = itensnav.InnerXml.ToString
+        dados.bairroEmitente = itensnav.InnerXml
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:emit/nfe:enderEmit/nfe:xMun", nsmgr)
-        dados.municipioEmitente = itensnav.InnerXml.ToString
+        dados.municipioEmitente = itensnav.InnerXml
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:emit/nfe:enderEmit/nfe:UF", nsmgr)
-        dados.ufEmitente = itensnav.InnerXml.ToString
+        dados.ufEmitente = itensnav.InnerXml
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:emit/nfe:enderEmit/nfe:CEP", nsmgr)
-        dados.cepEmitente = itensnav.InnerXml.ToString
+        dados.cepEmitente = itensnav.InnerXml
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:emit/nfe:IE", nsmgr)
-        dados.inscricaoEstadualEmitente = itensnav.InnerXml.ToString
+        dados.inscricaoEstadualEmitente = itensnav.InnerXml
 
         ' An individual recipient has CPF instead of CNPJ. Either one ends up in cnpjDestinatario.
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:dest/nfe:CNPJ", nsmgr)
         If itensnav IsNot Nothing Then
-            dados.cnpjDestinatario = itensnav.InnerXml.ToString
+            dados.cnpjDestinatario = itensnav.InnerXml
         Else
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:dest/nfe:CPF", nsmgr)
             If itensnav IsNot Nothing Then
-                dados.cnpjDestinatario = itensnav.InnerXml.ToString
+                dados.cnpjDestinatario = itensnav.InnerXml
             End If
         End If
 
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:dest/nfe:xNome", nsmgr)
-        dados.nomeDestinatario = itensnav.InnerXml.ToString
+        dados.nomeDestinatario = itensnav.InnerXml
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:dest/nfe:enderDest/nfe:xLgr", nsmgr)
-        dados.enderecoDestinatario = itensnav.InnerXml.ToString
+        dados.enderecoDestinatario = itensnav.InnerXml
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:dest/nfe:enderDest/nfe:xBairro", nsmgr)
-        dados.bairroDestinatario = itensnav.InnerXml.ToString
+        dados.bairroDestinatario = itensnav.InnerXml
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:dest/nfe:enderDest/nfe:xMun", nsmgr)
-        dados.municipioDestinatario = itensnav.InnerXml.ToString
+        dados.municipioDestinatario = itensnav.InnerXml
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:dest/nfe:enderDest/nfe:UF", nsmgr)
-        dados.ufDestinatario = itensnav.InnerXml.ToString
+        dados.ufDestinatario = itensnav.InnerXml
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:dest/nfe:enderDest/nfe:CEP", nsmgr)
         If itensnav IsNot Nothing Then
-            dados.cepDestinatario = itensnav.InnerXml.ToString
+            dados.cepDestinatario = itensnav.InnerXml
         End If
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:dest/nfe:IE", nsmgr)
         If itensnav IsNot Nothing Then
-            dados.inscricaoEstadualDestinatario = itensnav.InnerXml.ToString
+            dados.inscricaoEstadualDestinatario = itensnav.InnerXml
         End If
 
         ' All carrier fields are read only when the carrier has a CNPJ. A carrier without one
         ' leaves every carrier field blank.
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:transp/nfe:transporta/nfe:CNPJ", nsmgr)
         If itensnav IsNot Nothing Then
-            dados.cnpjTransp = itensnav.InnerXml.ToString
+            dados.cnpjTransp = itensnav.InnerXml
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:transp/nfe:transporta/nfe:xNome", nsmgr)
-            dados.nomeTransp = itensnav.InnerXml.ToString
+            dados.nomeTransp = itensnav.InnerXml
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:transp/nfe:transporta/nfe:IE", nsmgr)
             If itensnav IsNot Nothing Then
-                dados.inscricaoEstadualTransp = itensnav.InnerXml.ToString
+                dados.inscricaoEstadualTransp = itensnav.InnerXml
             End If
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:transp/nfe:transporta/nfe:xEnder", nsmgr)
             If itensnav IsNot Nothing Then
-                dados.enderecoTransp = itensnav.InnerXml.ToString
+                dados.enderecoTransp = itensnav.InnerXml
             End If
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:transp/nfe:transporta/nfe:xMun", nsmgr)
             If itensnav IsNot Nothing Then
-                dados.municiopioTransp = itensnav.InnerXml.ToString
+                dados.municipioTransp = itensnav.InnerXml
             End If
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:transp/nfe:transporta/nfe:UF", nsmgr)
             If itensnav IsNot Nothing Then
-                dados.UfTransp = itensnav.InnerXml.ToString
+                dados.UfTransp = itensnav.InnerXml
             End If
         End If
 
         ' The XML uses '.' as the decimal separator. It is swapped for ',' before mCDec, so
         ' "1234.56" is passed as "1234,56".
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:total/nfe:ICMSTot/nfe:vBC", nsmgr)
-        dados.baseIcms = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+        dados.baseIcms = mCDec(Replace(itensnav.InnerXml, ".", ","))
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:total/nfe:ICMSTot/nfe:vICMS", nsmgr)
-        dados.valorIcms = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+        dados.valorIcms = mCDec(Replace(itensnav.InnerXml, ".", ","))
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:total/nfe:ICMSTot/nfe:vBCST", nsmgr)
-        dados.baseSt = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+        dados.baseSt = mCDec(Replace(itensnav.InnerXml, ".", ","))
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:total/nfe:ICMSTot/nfe:vST", nsmgr)
-        dados.valorSt = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+        dados.valorSt = mCDec(Replace(itensnav.InnerXml, ".", ","))
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:total/nfe:ICMSTot/nfe:vII", nsmgr)
-        dados.valorImportacao = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+        dados.valorImportacao = mCDec(Replace(itensnav.InnerXml, ".", ","))
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:total/nfe:ICMSTot/nfe:vPIS", nsmgr)
-        dados.valorPis = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+        dados.valorPis = mCDec(Replace(itensnav.InnerXml, ".", ","))
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:total/nfe:ICMSTot/nfe:vProd", nsmgr)
-        dados.valorTotalProdutos = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+        dados.valorTotalProdutos = mCDec(Replace(itensnav.InnerXml, ".", ","))
 
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:total/nfe:ICMSTot/nfe:vFrete", nsmgr)
-        dados.valorFrete = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+        dados.valorFrete = mCDec(Replace(itensnav.InnerXml, ".", ","))
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:total/nfe:ICMSTot/nfe:vSeg", nsmgr)
-        dados.valorSeguro = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+        dados.valorSeguro = mCDec(Replace(itensnav.InnerXml, ".", ","))
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:total/nfe:ICMSTot/nfe:vDesc", nsmgr)
-        dados.valorDesconto = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+        dados.valorDesconto = mCDec(Replace(itensnav.InnerXml, ".", ","))
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:total/nfe:ICMSTot/nfe:vOutro", nsmgr)
-        dados.outrasDespesas = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+        dados.outrasDespesas = mCDec(Replace(itensnav.InnerXml, ".", ","))
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:total/nfe:ICMSTot/nfe:vIPI", nsmgr)
-        dados.valorIpi = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+        dados.valorIpi = mCDec(Replace(itensnav.InnerXml, ".", ","))
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:total/nfe:ICMSTot/nfe:vCOFINS", nsmgr)
-        dados.valorCofins = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+        dados.valorCofins = mCDec(Replace(itensnav.InnerXml, ".", ","))
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:total/nfe:ICMSTot/nfe:vNF", nsmgr)
-        dados.valorTotalNota = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+        dados.valorTotalNota = mCDec(Replace(itensnav.InnerXml, ".", ","))
 
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:infAdic/nfe:infCpl", nsmgr)
         If itensnav IsNot Nothing Then
-            dados.dadosAdicionais = itensnav.InnerXml.ToString & vbCrLf
+            dados.dadosAdicionais = itensnav.InnerXml & vbCrLf
         End If
 
         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:infAdic/nfe:infAdFisco", nsmgr)
         If itensnav IsNot Nothing Then
-            dados.dadosAdicionais += itensnav.InnerXml.ToString & vbCrLf
+            dados.dadosAdicionais += itensnav.InnerXml & vbCrLf
         End If
 
         ' A missing refNF makes the dereference throw, and the catch leaves dadosAdicionais
@@ -1060,9 +1058,9 @@ Module GalrovioMod
         ' without a series.
         Try
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:ide/nfe:NFref/nfe:refNF/nfe:nNF", nsmgr)
-            dados.dadosAdicionais += "NF Ref: " & itensnav.InnerXml.ToString & vbCrLf
+            dados.dadosAdicionais += "NF Ref: " & itensnav.InnerXml & vbCrLf
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:ide/nfe:NFref/nfe:refNF/nfe:serie", nsmgr)
-            dados.dadosAdicionais += "Série: " & itensnav.InnerXml.ToString & vbCrLf
+            dados.dadosAdicionais += "Série: " & itensnav.InnerXml & vbCrLf
         Catch ex As Exception
 
         End Try
@@ -1071,77 +1069,77 @@ Module GalrovioMod
         ' positions start at 1. With 3 items, det[4] is the first miss and i ends at 3. With no
         ' items, i ends at 0 and the loop below does not run.
         Dim i As Integer = 0
-        Dim achou As Boolean = False
-        While Not achou
+        Dim fimDosItens As Boolean = False
+        While Not fimDosItens
             i += 1
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & i & "]/nfe:prod/nfe:xProd", nsmgr)
             If itensnav Is Nothing Then
-                achou = True
+                fimDosItens = True
                 i -= 1
             End If
         End While
         For controlei As Integer = 1 To i
             Dim item As New NotaItemXML
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:prod/nfe:cProd", nsmgr)
-            item.codigo = itensnav.InnerXml.ToString
+            item.codigo = itensnav.InnerXml
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:prod/nfe:xProd", nsmgr)
-            item.descricao = itensnav.InnerXml.ToString
+            item.descricao = itensnav.InnerXml
 
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:prod/nfe:NCM", nsmgr)
-            item.ncm = itensnav.InnerXml.ToString
+            item.ncm = itensnav.InnerXml
 
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:prod/nfe:CFOP", nsmgr)
-            item.cfop = itensnav.InnerXml.ToString
+            item.cfop = itensnav.InnerXml
 
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:prod/nfe:uCom", nsmgr)
-            item.un = itensnav.InnerXml.ToString
+            item.un = itensnav.InnerXml
 
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:prod/nfe:qCom", nsmgr)
-            item.qtde = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+            item.qtde = mCDec(Replace(itensnav.InnerXml, ".", ","))
 
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:prod/nfe:vUnCom", nsmgr)
-            item.valorUnit = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+            item.valorUnit = mCDec(Replace(itensnav.InnerXml, ".", ","))
 
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:prod/nfe:vProd", nsmgr)
-            item.valorTotal = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+            item.valorTotal = mCDec(Replace(itensnav.InnerXml, ".", ","))
 
             ' ICMS rate, value and base are taken from the first of the ICMS00, ICMS10 or ICMS20
             ' groups present. Any other ICMS group leaves these three fields unset for the item.
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:imposto/nfe:ICMS/nfe:ICMS00/nfe:pICMS", nsmgr)
             If itensnav IsNot Nothing Then
-                item.aliqIcms = itensnav.InnerXml.ToString
+                item.aliqIcms = itensnav.InnerXml
                 itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:imposto/nfe:ICMS/nfe:ICMS00/nfe:vICMS", nsmgr)
-                item.valorIcms = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+                item.valorIcms = mCDec(Replace(itensnav.InnerXml, ".", ","))
                 itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:imposto/nfe:ICMS/nfe:ICMS00/nfe:vBC", nsmgr)
-                item.baseCalcIcms = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+                item.baseCalcIcms = mCDec(Replace(itensnav.InnerXml, ".", ","))
             Else
                 itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:imposto/nfe:ICMS/nfe:ICMS10/nfe:pICMS", nsmgr)
                 If itensnav IsNot Nothing Then
-                    item.aliqIcms = itensnav.InnerXml.ToString
+                    item.aliqIcms = itensnav.InnerXml
                     itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:imposto/nfe:ICMS/nfe:ICMS10/nfe:vICMS", nsmgr)
-                    item.valorIcms = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+                    item.valorIcms = mCDec(Replace(itensnav.InnerXml, ".", ","))
                     itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:imposto/nfe:ICMS/nfe:ICMS10/nfe:vBC", nsmgr)
-                    item.baseCalcIcms = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+                    item.baseCalcIcms = mCDec(Replace(itensnav.InnerXml, ".", ","))
                 Else
                     itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:imposto/nfe:ICMS/nfe:ICMS20/nfe:pICMS", nsmgr)
                     If itensnav IsNot Nothing Then
-                        item.aliqIcms = itensnav.InnerXml.ToString
+                        item.aliqIcms = itensnav.InnerXml
                         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:imposto/nfe:ICMS/nfe:ICMS20/nfe:vICMS", nsmgr)
-                        item.valorIcms = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+                        item.valorIcms = mCDec(Replace(itensnav.InnerXml, ".", ","))
                         itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:imposto/nfe:ICMS/nfe:ICMS20/nfe:vBC", nsmgr)
-                        item.baseCalcIcms = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+                        item.baseCalcIcms = mCDec(Replace(itensnav.InnerXml, ".", ","))
                     End If
                 End If
             End If
 
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:imposto/nfe:IPI/nfe:IPITrib/nfe:pIPI", nsmgr)
             If itensnav IsNot Nothing Then
-                item.aliqIpi = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+                item.aliqIpi = mCDec(Replace(itensnav.InnerXml, ".", ","))
             End If
 
             itensnav = xmlNavigator.SelectSingleNode("//nfe:infNFe/nfe:det[" & controlei & "]/nfe:imposto/nfe:IPI/nfe:IPITrib/nfe:vIPI", nsmgr)
             If itensnav IsNot Nothing Then
-                item.valorIpi = mCDec(Replace(itensnav.InnerXml.ToString, ".", ","))
+                item.valorIpi = mCDec(Replace(itensnav.InnerXml, ".", ","))
             End If
 
             dados.listaItens.Add(item)
@@ -1378,12 +1376,8 @@ Module GalrovioMod
     ''' Returns an empty string when the dialog is cancelled.
     ''' </summary>
     Public Function RetornaCaminhoArquivo() As String
-        Dim arquivoCaminho As String
         Dim dialogo As New OpenFileDialog
         dialogo.ShowDialog()
-        If dialogo.FileName <> "" Then
-            arquivoCaminho = dialogo.FileName
-        End If
         Return dialogo.FileName
     End Function
     ''' <summary>

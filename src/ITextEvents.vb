@@ -10,7 +10,7 @@ Imports System.Reflection
 ''' </summary>
 Public Class ITextEvents
     Inherits PdfPageEventHelper
-    Private msMachineInfo As String
+    Private msTitulo As String
     Private msShiftInfo As String
 
     Dim moTemplate As PdfTemplate
@@ -25,8 +25,8 @@ Public Class ITextEvents
     Dim PrintTime As DateTime = DateTime.Now
     Public Header As String
 
-    Public Sub New(ByVal sMachineInfo As String, ByVal sShiftInfo As String)
-        msMachineInfo = sMachineInfo
+    Public Sub New(ByVal sTitulo As String, ByVal sShiftInfo As String)
+        msTitulo = sTitulo
         msShiftInfo = sShiftInfo
     End Sub
 
@@ -66,7 +66,7 @@ Public Class ITextEvents
         Dim oTable As PdfPTable = New PdfPTable(3)
         With oTable
             .AddCell(ImageCell("SIM_Galrovio.logo.bmp", 30, PdfPCell.ALIGN_LEFT))
-            Dim oCell As PdfPCell = New PdfPCell(New Phrase(msMachineInfo, FontFactory.GetFont("Arial", 15, Font.BOLD)))
+            Dim oCell As PdfPCell = New PdfPCell(New Phrase(msTitulo, FontFactory.GetFont("Arial", 15, Font.BOLD)))
             oCell.Border = 0 : oCell.HorizontalAlignment = PdfPCell.ALIGN_LEFT : .AddCell(oCell)
             ' Now is read on every page, so the time shown can differ from page to page.
             oCell = New PdfPCell(New Phrase(Now.ToString(), FontFactory.GetFont("Arial", 10, Font.NORMAL)))
@@ -87,7 +87,7 @@ Public Class ITextEvents
 
         ' All three footer texts share the baseline y=30, below the rule at y=45 and inside the
         ' 50-point bottom margin the report sets.
-        Dim sTxt As String = msMachineInfo
+        Dim sTxt As String = msTitulo
         Dim iLen As Single = moBF.GetWidthPoint(sTxt, 8)
         moCB.BeginText()
         moCB.SetFontAndSize(moBF, 8)
@@ -146,17 +146,17 @@ Public Class ITextEvents
     End Sub
     Public Sub OnEndPage2(writer As PdfWriter, document As Document)
 
-        Dim font18 As iTextSharp.text.Font = New iTextSharp.text.Font(Font.HELVETICA, 6, Font.NORMAL, BaseColor.BLACK)
+        Dim fonteNormal As iTextSharp.text.Font = New iTextSharp.text.Font(Font.HELVETICA, 6, Font.NORMAL, BaseColor.BLACK)
 
-        Dim font8 As iTextSharp.text.Font = New iTextSharp.text.Font(Font.HELVETICA, 6, Font.BOLD, BaseColor.BLACK)
+        Dim fonteNegrito As iTextSharp.text.Font = New iTextSharp.text.Font(Font.HELVETICA, 6, Font.BOLD, BaseColor.BLACK)
 
-        Dim PrintHeader__1 As New iTextSharp.text.Phrase(Header, font18)
+        Dim fraseCabecalho As New iTextSharp.text.Phrase(Header, fonteNormal)
 
         Dim headerTable As New iTextSharp.text.pdf.PdfPTable(3)
 
         Dim headerCell3 As New iTextSharp.text.pdf.PdfPCell()
 
-        Dim headerCell2 As New iTextSharp.text.pdf.PdfPCell(PrintHeader__1)
+        Dim headerCell2 As New iTextSharp.text.pdf.PdfPCell(fraseCabecalho)
 
         Dim headerCell1 As New iTextSharp.text.pdf.PdfPCell()
 
@@ -170,10 +170,10 @@ Public Class ITextEvents
         cb.SetTextMatrix(document.PageSize.GetRight(200), document.PageSize.GetTop(45))
         cb.ShowText(headerText)
         cb.EndText()
-        Dim len As Single = 6
+        Dim tamanhoFonte As Single = 6
         ' The template is placed right after the label text, so the total written by
         ' OnCloseDocument2 follows the current page number.
-        Dim textWidth As Single = bf.GetWidthPoint(headerText, len)
+        Dim textWidth As Single = bf.GetWidthPoint(headerText, tamanhoFonte)
         'add placeholder
         cb.AddTemplate(headerTemplate, document.PageSize.GetRight(200) + textWidth, document.PageSize.GetTop(45))
         '----------------------------------------------------------------------------------------------------------
@@ -195,7 +195,7 @@ Public Class ITextEvents
         Dim headerCellLogo As PdfPCell = ImageCell("SIM_Galrovio.logo.bmp", 30, PdfPCell.ALIGN_CENTER)
         ' The date comes from PrintTime, fixed when OnOpenDocument2 ran, but the time part is read
         ' again on every page.
-        Dim headerCell5 As New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Phrase("Date:" & PrintTime.ToShortDateString() & String.Format(" {0:t}", DateTime.Now), font8))
+        Dim headerCell5 As New iTextSharp.text.pdf.PdfPCell(New iTextSharp.text.Phrase("Date:" & PrintTime.ToShortDateString() & String.Format(" {0:t}", DateTime.Now), fonteNegrito))
 
         headerCell3.HorizontalAlignment = PdfPCell.ALIGN_CENTER
         headerCell2.HorizontalAlignment = PdfPCell.ALIGN_CENTER

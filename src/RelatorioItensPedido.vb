@@ -57,10 +57,8 @@ Public Class RelatorioItensPedido
             ' The handler has to be attached before Open, since its OnOpenDocument creates the
             ' font and template used on every page.
             oWriter.PageEvent = oPageEventListener
-            Dim unPhrase As Phrase = Nothing
             Dim unCell As PdfPCell = Nothing
             Dim unTable As PdfPTable = Nothing
-            Dim colors As BaseColor = Nothing
 
             'Open document
             oDocument.Open()
@@ -185,20 +183,20 @@ Public Class RelatorioItensPedido
                     ' the cells never shift into the wrong column.
                     If cell.Visible Then
                         If cell.Value IsNot Nothing Then
-                            Dim _pdfCelll As PdfPCell = New PdfPCell(New Phrase(cell.Value.ToString, fonteCorpo))
+                            Dim celulaPdf As PdfPCell = New PdfPCell(New Phrase(cell.Value.ToString, fonteCorpo))
 
                             ' Only MiddleRight maps to right alignment. TopRight, BottomRight and
                             ' every other style print left-aligned.
                             If dtgDados.Columns(cell.ColumnIndex).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight Then
-                                _pdfCelll.HorizontalAlignment = PdfPCell.ALIGN_RIGHT
+                                celulaPdf.HorizontalAlignment = PdfPCell.ALIGN_RIGHT
                             Else
-                                _pdfCelll.HorizontalAlignment = PdfPCell.ALIGN_LEFT
+                                celulaPdf.HorizontalAlignment = PdfPCell.ALIGN_LEFT
                             End If
-                            table.AddCell(_pdfCelll)
+                            table.AddCell(celulaPdf)
 
                         Else
-                            Dim _pdfCelll As PdfPCell = New PdfPCell(New Phrase("", fonteCorpo))
-                            table.AddCell(_pdfCelll)
+                            Dim celulaPdf As PdfPCell = New PdfPCell(New Phrase("", fonteCorpo))
+                            table.AddCell(celulaPdf)
                         End If
                     End If
                 Next
@@ -211,24 +209,24 @@ Public Class RelatorioItensPedido
                 For Each cell As DataGridViewCell In row.Cells
                     If cell.Visible Then
                         If cell.Value IsNot Nothing Then
-                            Dim _pdfCelll As PdfPCell = New PdfPCell(New Phrase(cell.Value.ToString, fontHead))
-                            _pdfCelll.BackgroundColor = New BaseColor(240, 240, 240)
+                            Dim celulaPdf As PdfPCell = New PdfPCell(New Phrase(cell.Value.ToString, fontHead))
+                            celulaPdf.BackgroundColor = New BaseColor(240, 240, 240)
                             ' cont_ counts only non-empty cells. The first value present is
                             ' left-aligned as the label and later values are right-aligned, even
                             ' when leading cells are empty.
                             If cont_ > 0 Then
-                                _pdfCelll.HorizontalAlignment = PdfPCell.ALIGN_RIGHT
+                                celulaPdf.HorizontalAlignment = PdfPCell.ALIGN_RIGHT
                             Else
-                                _pdfCelll.HorizontalAlignment = PdfPCell.ALIGN_LEFT
+                                celulaPdf.HorizontalAlignment = PdfPCell.ALIGN_LEFT
                             End If
                             cont_ += 1
-                            table.AddCell(_pdfCelll)
+                            table.AddCell(celulaPdf)
                         Else
 
-                            Dim _pdfCelll As PdfPCell = New PdfPCell(New Phrase("", fonteCorpo))
-                            _pdfCelll.BackgroundColor = New BaseColor(240, 240, 240)
+                            Dim celulaPdf As PdfPCell = New PdfPCell(New Phrase("", fonteCorpo))
+                            celulaPdf.BackgroundColor = New BaseColor(240, 240, 240)
 
-                            table.AddCell(_pdfCelll)
+                            table.AddCell(celulaPdf)
                         End If
 
                     End If

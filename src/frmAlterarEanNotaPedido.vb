@@ -335,7 +335,7 @@ Public Class frmAlterarEanNotaPedido
 
     Private Sub btnVerLog_Click(sender As Object, e As EventArgs) Handles btnVerLog.Click
         ' Closing the default instance makes Show open a fresh form, so the log is loaded again.
-        frnLogAlteracaoEan.Close()
-        frnLogAlteracaoEan.Show()
+        frmLogAlteracaoEan.Close()
+        frmLogAlteracaoEan.Show()
     End Sub
 End Class

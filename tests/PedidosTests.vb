@@ -356,7 +356,7 @@ Public Class PedidosTests
         Dim tela = AbrirPeloMenu(Of frmAlterarEanNotaPedido)(Function(m) m.AlterarEANPedidoNotaToolStripMenuItem)
         tela.btnVerLog.PerformClick()
 
-        Dim linha = Forms.frnLogAlteracaoEan.dtgDados.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("eanNovo").Value = eanNovo)
+        Dim linha = Forms.frmLogAlteracaoEan.dtgDados.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("eanNovo").Value = eanNovo)
         Assert.Equal("Administrador", linha.Cells("usuario").Value)
         Assert.Equal("7890000000000", linha.Cells("eanAnterior").Value)
     End Sub

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Partial Class frnLogAlteracaoEan
+Partial Class frmLogAlteracaoEan
     Inherits System.Windows.Forms.Form
 
     Private Sub InitializeComponent()
@@ -21,7 +21,7 @@ Partial Class frnLogAlteracaoEan
         Me.ClientSize = New System.Drawing.Size(900, 450)
         Me.Controls.Add(Me.dtgDados)
         Me.KeyPreview = True
-        Me.Name = "frnLogAlteracaoEan"
+        Me.Name = "frmLogAlteracaoEan"
         Me.Text = "Log de Alteração de EAN"
         CType(Me.dtgDados, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)

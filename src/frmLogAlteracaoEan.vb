@@ -1,8 +1,8 @@
 Imports Npgsql
 
 ''' <summary>The EAN changes frmAlterarEanNotaPedido logs in log_alteracao_ean, newest first.</summary>
-Public Class frnLogAlteracaoEan
-    Private Sub frnLogAlteracaoEan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+Public Class frmLogAlteracaoEan
+    Private Sub frmLogAlteracaoEan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         dtgDados.Rows.Clear()
         Using conn As NpgsqlConnection = ConexaoDB.GetConnection("")
             conn.Open()
@@ -17,7 +17,7 @@ Public Class frnLogAlteracaoEan
         End Using
     End Sub
 
-    Private Sub frnLogAlteracaoEan_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmLogAlteracaoEan_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 End Class
