@@ -410,8 +410,8 @@ Public Class frmCadastrarGrupoLoja
                 Exit Sub
             End If
 
-            ' The thread culture is en-US while the sheet is read: TryParse below reads "12.5" as
-            ' 12.5, while "12,5" reads as 125 because the comma is taken as a thousands separator.
+            ' The thread culture is en-US while the sheet is read, so a number cell comes as "12.5";
+            ' TryParse below turns a decimal comma typed as text ("12,5") into a point first.
             Dim cultura = System.Threading.Thread.CurrentThread.CurrentCulture
             System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
 
@@ -505,7 +505,7 @@ Public Class frmCadastrarGrupoLoja
 
                     strDesconto = Trim(work.Application.Cells(contaLinhas, 2).Value)
 
-                    If Double.TryParse(strDesconto, desconto) Then
+                    If Double.TryParse(strDesconto.Replace(",", "."), desconto) Then
                     Else
                         ' Decimal.MinValue marks an unreadable discount. The cell is left blank,
                         ' so the save is refused until a discount is entered.

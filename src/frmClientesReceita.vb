@@ -150,7 +150,8 @@ Public Class frmClientesReceita
                 strSQL &= " OR c.data_ultima_consulta IS NULL" & vbCrLf
             End If
             strSQL &= ")" & vbCrLf
-            If cbxCidade.Text <> "" Then strSQL &= " And UPPER(c.city) Like '%" & UCase(cbxCidade.Text).Replace("'", "''") & "%'" & vbCrLf
+            If cbxCidade.Text <> "" And ObterCondicaoValidado() = "" Then strSQL &= " And UPPER(c.city) Like '%" & UCase(cbxCidade.Text).Replace("'", "''") & "%'" & vbCrLf
+            If ObterCondicaoValidado() <> "" Then strSQL &= "AND c.validated = " & ObterCondicaoValidado() & vbCrLf
             If cbxEstado.Text <> "" Then strSQL &= "AND UPPER(c.state) LIKE '%" & UCase(cbxEstado.Text).Replace("'", "''") & "%'" & vbCrLf
             If txtCnpjCpf.Text <> "" Then
                 Dim tIns = txtCnpjCpf.Text.ToString()
@@ -228,9 +229,10 @@ Public Class frmClientesReceita
 
     ''' <summary>
     ''' The city list is cleared first and reloaded only when a state is selected, so with no state
-    ''' the list stays empty.
+    ''' the list stays empty. A user without client_add keeps the "Válidos" that Load left there.
     ''' </summary>
     Private Sub CarregarFiltroCidades()
+        If cbxCidade.Text = "Válidos" Then Exit Sub
         cbxCidade.Items.Clear()
 
         If cbxEstado.Text <> "" Then
@@ -411,7 +413,7 @@ Public Class frmClientesReceita
     End Function
 
     Private Sub dtgDados_KeyDown(sender As Object, e As KeyEventArgs) Handles dtgDados.KeyDown
-        If (dtgDados.RowCount = 0 Or dtgDados.CurrentCell.RowIndex < 0) Then
+        If (dtgDados.RowCount = 0 OrElse dtgDados.CurrentCell.RowIndex < 0) Then
             Return
         End If
         If e.KeyCode = Keys.Enter Then

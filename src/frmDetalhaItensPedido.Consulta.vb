@@ -28,12 +28,12 @@ Partial Public Class frmDetalhaItensPedido
             strSQL += "     pro.galroviocode," & vbCrLf
             strSQL += "     pro.description," & vbCrLf
             strSQL += "     MAX(item.orderitemidentifier) as orderitemidentifier," & vbCrLf
-            ' Cancelled lines are left out of the IPI sum, and the TotalItensIPI value is
-            ' subtracted once per product.
-            strSQL += "     sum(case when item.cancelationreason is null then item.ipi end) - max(TotalItensIPI(item.order_id,pro.id)) As ipi," & vbCrLf
+            ' Cancelled lines (those with a reason) are left out of the IPI sum, and the
+            ' TotalItensIPI value is subtracted once per product.
+            strSQL += "     sum(case when COALESCE(item.cancelationreason, '') = '' then item.ipi end) - max(TotalItensIPI(item.order_id,pro.id)) As ipi," & vbCrLf
             strSQL += "     MAX(item.deliverydate) As deliverydate," & vbCrLf
             strSQL += "     SUM(case when item.cancelationreason is null OR COALESCE(item.cancelationreason, '') = ''  then item.amount else 0 end) As Quantidade," & vbCrLf
-            strSQL += "     SUM(case when item.cancelationreason is not null OR COALESCE(item.cancelationreason, '') <> '' then item.amount else 0 end) As QtdeCancelada," & vbCrLf
+            strSQL += "     SUM(case when item.cancelationreason is not null AND COALESCE(item.cancelationreason, '') <> '' then item.amount else 0 end) As QtdeCancelada," & vbCrLf
             strSQL += "     MAX(item.cancelationreason) As MotivoCancel," & vbCrLf
             strSQL += "     avg(item.discount) As Desconto," & vbCrLf
             strSQL += "     (case when pro.reference is null then obterQuantidade(max(ped.id)) else 0 end) As SemReferencia," & vbCrLf

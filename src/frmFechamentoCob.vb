@@ -119,6 +119,7 @@ Public Class frmFechamentoCob
                 Else
                     linhasInseridas += 1
                     rowTotalAnalitico += 1
+                    LinhaRodapeAnalitico += 1
                     'Inserir nova linha
                     sheetAnalitico.Rows(linhasInseridas + 1).Insert(Excel.XlInsertShiftDirection.xlShiftDown)
                     gruposInseridos(dadoFechamentoAnalitico.grupo) = linhasInseridas
@@ -271,13 +272,20 @@ Public Class frmFechamentoCob
                 '##### fim rodapes
             Next
             ' The higher row is deleted first so that row 8 still points at the same row
-            ' afterwards. Both deletes use the fixed numbers 14 and 8 as they stand after every
-            ' group row has been inserted.
+            ' afterwards. The template's row 14 has moved down one row for each group inserted,
+            ' while row 8 lies above every insert.
             sheetAnalitico.Rows(LinhaRodapeAnalitico).Delete()
             sheetAnalitico.Rows(ultimoGrupo).Delete()
 
-            pastaTrabalho.SaveAs(IO.Path.GetTempPath() & "COB" & ".xlsx")
-            pastaTrabalho.Close()
+            Try
+                ' The previous report is deleted first so SaveAs does not stop on an existing file.
+                IO.File.Delete(IO.Path.GetTempPath() & "COB" & ".xlsx")
+                pastaTrabalho.SaveAs(IO.Path.GetTempPath() & "COB" & ".xlsx")
+            Catch ex As Exception
+                MsgBox("Erro ao criar o arquivo do excel." & vbCrLf & vbCrLf &
+                       "O sistema gera um único arquivo temporário por vez. Verifique se já não existe outro arquivo em aberto.", MsgBoxStyle.Critical, "Erro ao gerar arquivo")
+            End Try
+            pastaTrabalho.Close(False)
 
             AppExcel.Quit()
 

@@ -70,7 +70,7 @@ from fechamento_pedido fp
 left Join pedidos p
 on p.id=fp.id_pedido and p.cod_pedido=fp.cod_pedido
 left Join marketplace m 
-on fp.cod_pedido like m.cod ||'%'
+on m.id_mkt = (select id_mkt from marketplace where fp.cod_pedido like cod ||'%' order by length(cod) desc limit 1)
 where fp.id_fechamento=" & id_fechamento
 
         Using Conn As NpgsqlConnection = ConexaoDB.GetConnectionFechamentoEcommerce("")

@@ -58,9 +58,9 @@ Public Class frmFechamentoPrevia
     Public Sub carregaPedidos()
         dtgVendas.Rows.Clear()
 
-        ' Faturado is the sum of preco*qty over the order's items. The marketplace is found by
-        ' matching its cod as a prefix of cod_pedido. The query returns one row per order for each
-        ' matching marketplace and commission-value combination.
+        ' Faturado is the sum of preco*qty over the order's items. The marketplace is the one whose
+        ' cod is the longest prefix of cod_pedido, and the extra commission values of the store's
+        ' marketplace are added up, so each order gives one row.
         strSQL = "select
 	p.id,
 	p.cod_pedido,
@@ -93,14 +93,14 @@ from
 	left join sistemas_pagamento sp  
 	on sp.id=p.id_sistema_pagamento 
     left join marketplace m 
-	on p.cod_pedido like m.cod ||'%'
+	on m.id_mkt = (select id_mkt from marketplace where p.cod_pedido like cod ||'%' order by length(cod) desc limit 1)
 	left join lojas_marketplace lm 
 	on	lm.fk_lojas = l.id
 	and lm.fk_marketplace = m.id_mkt
-    left join relacoes_lojas_marketplace_comissoes lmc
-    on lmc.id_loja_marketplace=lm.id
-    left join lojas_marketplace_comissoes_valores lmv
-    on lmv.id=lmc.id_comissao
+    left join (select lmc.id_loja_marketplace, sum(lmv.valor_percentual) as valor_percentual
+    from relacoes_lojas_marketplace_comissoes lmc join lojas_marketplace_comissoes_valores lmv on lmv.id=lmc.id_comissao
+    group by lmc.id_loja_marketplace) lmv
+    on lmv.id_loja_marketplace=lm.id
 where 
     data_emissao_nf >= " & cDateSQL(firstDayOfMonth(data)) & "
 	and data_emissao_nf <= " & cDateSQL(lastDayOfMonth(data)) & "
@@ -260,7 +260,7 @@ from
 	left join lojas l 
 	on	l.id = p.id_loja
     left join marketplace m 
-	on p.cod_pedido like m.cod ||'%'
+	on m.id_mkt = (select id_mkt from marketplace where p.cod_pedido like cod ||'%' order by length(cod) desc limit 1)
 	left join lojas_marketplace lm 
 	on	lm.fk_lojas = l.id
 	and lm.fk_marketplace = m.id_mkt

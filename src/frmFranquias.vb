@@ -50,6 +50,8 @@ Public Class frmFranquias
 
         ' Sorting puts the leading "" first, so the blank choice stays at the top as "no filter".
         cidades.Sort()
+        ' carregaFiltros already filled both lists; they now take the loaded rows' names instead.
+        cbxCidade.Items.Clear()
         For Each nomeCidade As Object In cidades
             cbxCidade.Items.Add(nomeCidade)
         Next
@@ -65,6 +67,7 @@ Public Class frmFranquias
         Next
 
         estados.Sort()
+        cbxEstado.Items.Clear()
         For Each nomeEstado As Object In estados
             cbxEstado.Items.Add(nomeEstado)
         Next

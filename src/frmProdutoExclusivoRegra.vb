@@ -190,8 +190,9 @@ Public Class frmProdutoExclusivoRegra
         Dim SubCat As String = ""
 
         ' Builds a comma-separated list of the checked subcategory ids. For example, checking ids
-        ' 4 and 9 gives "4,9", and checking nothing gives "".
+        ' 4 and 9 gives "4,9", and checking nothing or only the blank entry gives "".
         For Each itemSelecionado In chkSubCategoria.CheckedItems
+            If Not TypeOf itemSelecionado Is MeuItemData Then Continue For
             If SubCat <> "" Then SubCat = SubCat & ","
             SubCat = SubCat & itemSelecionado.valor
 
@@ -316,7 +317,7 @@ Public Class frmProdutoExclusivoRegra
             ' the city shown.
             carregaBairros()
 
-            My.Forms.frmSelecionaCidade.listaCidades = bairros.Item(Me.cbxCidade.Text)
+            My.Forms.frmSelecionaCidade.listaCidades = bairros.Item(UCase(Trim(Me.cbxCidade.Text)))
 
             ' The selection form separates names with ";" and the text box uses ",". For example,
             ' "CENTRO,VILA NOVA" goes in as "CENTRO;VILA NOVA" and comes back with commas.
@@ -371,7 +372,8 @@ Public Class frmProdutoExclusivoRegra
 
         ' Names already in the text box are added to the list when the query did not return them,
         ' so earlier picks stay selectable. Empty pieces are skipped; splitting an empty box
-        ' yields one "".
+        ' yields one "". A city with no clients gets an empty list of its own.
+        If Not bairros.ContainsKey(UCase(Trim(cbxCidade.Text))) Then bairros.Add(UCase(Trim(cbxCidade.Text)), New List(Of String))
         For Each strTmp As String In Split(txtBairros.Text, ",")
             If strTmp <> "" Then
                 If Not bairros.Item(UCase(Trim(cbxCidade.Text))).Contains(strTmp) Then

@@ -214,6 +214,8 @@ Public Class ClientesTests
         Dim regra = Forms.frmProdutoExclusivoRegra
         Assert.Equal(licenciado, regra.cbxLicenciado.Text)
         regra.cbxEstado.SelectedItem = "SP"
+        regra.cbxCategoria.SelectedIndex = 0
+        regra.chkSubCategoria.SetItemChecked(0, True) ' the blank entry
         regra.txtDescricao.Text = "Exclusivo litoral"
         Using r As New Respostas
             regra.btnSalvar.PerformClick()
@@ -282,6 +284,8 @@ Public Class ClientesTests
         Dim consulta = AbrirPeloMenu(Of frmClientes)(Function(m) m.ConsultaToolStripMenuItem)
         Dim receita = AbrirPeloMenu(Of frmClientesReceita)(Function(m) m.AtualizarReceitaToolStripMenuItem)
         Dim franquias = AbrirPeloMenu(Of frmFranquias)(Function(m) m.FranquiasToolStripMenuItem)
+        Assert.Equal(franquias.cbxEstado.Items.Count, franquias.cbxEstado.Items.Cast(Of Object).Distinct().Count())
+        TestDb.Evento(receita.dtgDados, "OnKeyDown", New KeyEventArgs(Keys.Enter)) ' on the still empty list
         receita.cbxCidade.SelectedIndex = -1 ' Load leaves "Todos" there, which Consultar takes for a city.
         For Each tela In {(consulta.txtCnpjCpf, consulta.btnConsultar, consulta.dtgDados), (receita.txtCnpjCpf, receita.btnConsultar, receita.dtgDados),
                           (franquias.txtCnpjCpf, franquias.btnConsultar, franquias.dtgDados)}
@@ -328,6 +332,7 @@ Public Class ClientesTests
             planilha.Cell(1, 1).Value = "CNPJ" : planilha.Cell(1, 2).Value = "Desconto"
             planilha.Cell(2, 1).Value = "11222333000181" : planilha.Cell(2, 2).Value = 5.5
             planilha.Cell(3, 1).Value = "45678901000175" : planilha.Cell(3, 2).Value = 1
+            planilha.Cell(4, 1).Value = "20212223000120" : planilha.Cell(4, 2).Value = "3,5" ' typed as text
             livro.SaveAs(arquivo)
         End Using
         Dim nome = "DESCONTOS " & Unico()
@@ -345,7 +350,7 @@ Public Class ClientesTests
         Using r As New Respostas
             editor.btnSalvar.PerformClick()
         End Using
-        Assert.Equal("5.5|2.5", Sql("SELECT string_agg(c.sim_desconto::text, '|' ORDER BY c.inscription) FROM sim_grupo_loja g JOIN sim_grupo_loja_clientes c ON c.sim_grupo_loja_id=g.id WHERE g.sim_nome=@p0", nome))
+        Assert.Equal("5.5|3.5|2.5", Sql("SELECT string_agg(c.sim_desconto::text, '|' ORDER BY c.inscription) FROM sim_grupo_loja g JOIN sim_grupo_loja_clientes c ON c.sim_grupo_loja_id=g.id WHERE g.sim_nome=@p0", nome))
     End Sub
 
     <Fact>
@@ -372,6 +377,32 @@ Public Class ClientesTests
         End Using
         Assert.Equal({"JARDIM SAO JOSE"}, bairros)
         Assert.Equal("JARDIM SAO JOSE,", regra.txtBairros.Text)
+        ' A typed city with no clients still lists the neighbourhood already chosen.
+        regra.cbxCidade.Text = "cidade sem clientes " & sufixo
+        TestDb.Evento(regra.cbxCidade, "OnLeave", EventArgs.Empty)
+        Using r As New Respostas
+            r.Quando(Of frmSelecionaCidade)(Sub(f)
+                                                bairros = f.chkCidades.Items.Cast(Of String).ToArray()
+                                                f.Button1.PerformClick()
+                                            End Sub)
+            TestDb.Evento(regra.txtBairros, "OnClick", EventArgs.Empty)
+        End Using
+        Assert.Equal({"JARDIM SAO JOSE"}, bairros)
+    End Sub
+
+    <Fact>
+    Public Sub AtualizarReceitaDeQuemNaoIncluiClientesListaSoOsValidos()
+        Dim raiz = NovaInscricao().Substring(0, 12)
+        Sql("INSERT INTO client (inscription, corporatename, validated) VALUES (@p0, 'Valido', TRUE), (@p1, 'Invalido', FALSE)", raiz & "01", raiz & "02")
+        Menu().usuarioLogadoID = 0
+        Try
+            Dim receita = AbrirPeloMenu(Of frmClientesReceita)(Function(m) m.AtualizarReceitaToolStripMenuItem)
+            receita.txtCnpjCpf.Text = raiz
+            receita.btnConsultar.PerformClick()
+            Assert.Equal({"Valido"}, receita.dtgDados.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("razaoSocial").Value))
+        Finally
+            Menu().usuarioLogadoID = 1
+        End Try
     End Sub
 
     ''' <summary>Atualizar Receita > Consulta RF Lote: one store, a client of two licensees (a row each), fills both rows.</summary>

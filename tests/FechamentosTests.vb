@@ -378,7 +378,7 @@ Public Class FechamentosTests
             id, lic, Mes, Mes.AddDays(4), cliente)
         ' The program reads the template from its own folder, which under the test runner is the runner's.
         Dim modelo = IO.Path.Combine(Application.StartupPath, "COB.xlsx")
-        If Not IO.File.Exists(modelo) Then IO.File.Copy(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(FechamentosTests).Assembly.Location), "COB.xlsx"), modelo)
+        IO.File.Copy(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(FechamentosTests).Assembly.Location), "COB.xlsx"), modelo, True)
         Dim arquivo = IO.Path.Combine(IO.Path.GetTempPath(), "COB.xlsx")
         IO.File.Delete(arquivo)
         Using msgs As New Mensagens
@@ -392,6 +392,8 @@ Public Class FechamentosTests
             Dim planilha = livro.Worksheet("Analítico")
             Assert.Equal(Format(Mes, "MM/yyyy") & " - " & Format(Mes, "MM/yyyy"), planilha.Cell(4, 14).GetString())
             Dim detalhe = planilha.CellsUsed(Function(c) c.GetString() = "REF-COB").Single()
+            ' The template's blank row below the column titles is the one removed, not the titles.
+            Assert.Equal("Referência", planilha.Cell(detalhe.Address.RowNumber - 1, detalhe.Address.ColumnNumber).GetString())
             Assert.Equal(20.0, planilha.Cell(detalhe.Address.RowNumber, 12).GetDouble())
             Assert.Equal(40.0, planilha.Cell(detalhe.Address.RowNumber, 15).GetDouble())
         End Using

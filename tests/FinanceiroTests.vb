@@ -219,7 +219,10 @@ Public Class FinanceiroTests
         Dim loja = CInt(SqlEcom("INSERT INTO lojas (ativo, cnpj, descricao, data_fechamento) VALUES ('t', @p0, @p1, 10) RETURNING id", cnpj, "Doca " & cnpj))
         Dim marketplace = CInt(SqlEcom("INSERT INTO marketplace (ativo, cod, descricao) VALUES ('t', @p0, @p1) RETURNING id_mkt", prefixo, "Marketplace " & prefixo))
         ' "repassa" as the relation screen stores it.
-        SqlEcom("INSERT INTO lojas_marketplace (ativo, fk_lojas, fk_marketplace, percentual, base_comissao, retem_repassa) VALUES (TRUE, @p0, @p1, 10, 'produtos', 'repassa')", loja, marketplace)
+        Dim relacao = SqlEcom("INSERT INTO lojas_marketplace (ativo, fk_lojas, fk_marketplace, percentual, base_comissao, retem_repassa) VALUES (TRUE, @p0, @p1, 10, 'produtos', 'repassa') RETURNING id", loja, marketplace)
+        ' Two extra commissions of the relation, 1% and 2%, and a marketplace whose shorter code also starts the order codes.
+        SqlEcom("WITH v AS (INSERT INTO lojas_marketplace_comissoes_valores (valor_percentual) VALUES (1), (2) RETURNING id) INSERT INTO relacoes_lojas_marketplace_comissoes (id_comissao, id_loja_marketplace) SELECT id, @p0 FROM v", relacao)
+        SqlEcom("INSERT INTO marketplace (ativo, cod, descricao) VALUES ('t', @p0, 'Marketplace curto')", prefixo.Remove(prefixo.Length - 1))
         Dim pedido = CInt(SqlEcom("INSERT INTO pedidos (cnpj_loja, cod_pedido, cpf, cliente, data_emissao_nf, desconto, frete, id_tipo, nota) " &
                                   "VALUES (@p0, @p1, '12345678901', 'Cliente Ecom', @p2, 0, 20, 2, '1001') RETURNING id", cnpj, prefixo & "001", mes.AddDays(9)))
         SqlEcom("INSERT INTO item_pedido (id_pedido, preco, qty) VALUES (@p0, 100, 2)", pedido)
@@ -256,10 +259,10 @@ Public Class FinanceiroTests
             End Using
             Assert.Equal("Reembolso de frete", previa.dtgAjuste.Item(previa.aObservacao.Index, 0).Value)
             Assert.Equal(2, previa.dtgVendas.RowCount)
-            ' Order: 200 - 10% commission + 20 freight passed on = 200; manual order: 100 - 10% = 90; adjustment 15.
-            Assert.Equal(305D, CDec(previa.dtgResumo.Item(previa.rValor.Index, previa.dtgResumo.RowCount - 1).Value))
+            ' Order: 200 - 10% commission - 3% of 220 in extra commissions + 20 freight passed on = 193.40; manual order: 100 - 10% = 90; adjustment 15.
+            Assert.Equal(298.4D, CDec(previa.dtgResumo.Item(previa.rValor.Index, previa.dtgResumo.RowCount - 1).Value))
             previa.btnSalvar.PerformClick()
-            Assert.Equal(305D, CDec(SqlEcom("SELECT valor_final_repasse FROM fechamento WHERE id_loja=@p0", loja)))
+            Assert.Equal(298.4D, CDec(SqlEcom("SELECT valor_final_repasse FROM fechamento WHERE id_loja=@p0", loja)))
 
             Menu.FechamentosRealizadosToolStripMenuItem.PerformClick()
             Dim realizados = Forms.frmConsultaFechamentosEcomRealizados
@@ -267,7 +270,7 @@ Public Class FinanceiroTests
             realizados.dtpFinal.Value = mes.AddMonths(1).AddDays(-1)
             realizados.cbxDoca.SelectedItem = realizados.cbxDoca.Items.Cast(Of MeuItemData).Single(Function(i) i.Valor = CStr(loja))
             realizados.btnConsultar.PerformClick()
-            Assert.Equal(305D, Linha(realizados.dtgDados, "cCnpj", cnpj).Cells("cValorFinalRepasse").Value)
+            Assert.Equal(298.4D, Linha(realizados.dtgDados, "cCnpj", cnpj).Cells("cValorFinalRepasse").Value)
             DuploClique(realizados.dtgDados, Linha(realizados.dtgDados, "cCnpj", cnpj).Index)
             Using detalhe = Forms.frmFechamentoEcomRealizado
                 Assert.Equal({prefixo & "001", prefixo & "M01"}, Coluna(detalhe.dtgVendas, "vPedido"))

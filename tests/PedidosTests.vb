@@ -65,13 +65,16 @@ Public Class PedidosTests
         Dim referencia = Unico("REF")
         Dim codigo = Unico("P")
         Dim pedido = NovoPedido(lic, codigo, tipoAntigo)
-        NovoItem(pedido, NovoProduto(lic, referencia), 10, 12.5D)
+        Dim produto = NovoProduto(lic, referencia)
+        NovoItem(pedido, produto, 10, 12.5D)
+        ' A line whose reason was left blank is not cancelled.
+        NovoItem(pedido, produto, 2, 12.5D, motivo:="")
 
         Dim detalhe = AbrirPedido(codigo)
         Assert.Equal("CNPJ" & codigo, detalhe.txtCnpj.Text)
         Assert.Equal(1, detalhe.dtgDados.RowCount)
         Assert.Equal(referencia, detalhe.dtgDados.Item("referencia", 0).Value)
-        Assert.Equal("125,00", detalhe.dtgDados.Item("valorTotal", 0).Value)
+        Assert.Equal("150,00", detalhe.dtgDados.Item("valorTotal", 0).Value)
 
         detalhe.cbxTipoPedido.SelectedIndex = detalhe.cbxTipoPedido.FindString(tipoNovo & "-")
         detalhe.ckConferido.Checked = True
