@@ -150,8 +150,9 @@ Public Class frmClientesReceita
                 strSQL &= " OR c.data_ultima_consulta IS NULL" & vbCrLf
             End If
             strSQL &= ")" & vbCrLf
-            If cbxCidade.Text <> "" And ObterCondicaoValidado() = "" Then strSQL &= " And UPPER(c.city) Like '%" & UCase(cbxCidade.Text).Replace("'", "''") & "%'" & vbCrLf
-            If ObterCondicaoValidado() <> "" Then strSQL &= "AND c.validated = " & ObterCondicaoValidado() & vbCrLf
+            Dim validado As String = ObterCondicaoValidado()
+            If cbxCidade.Text <> "" And validado = "" Then strSQL &= " And UPPER(c.city) Like '%" & UCase(cbxCidade.Text).Replace("'", "''") & "%'" & vbCrLf
+            If validado <> "" Then strSQL &= "AND c.validated = " & validado & vbCrLf
             If cbxEstado.Text <> "" Then strSQL &= "AND UPPER(c.state) LIKE '%" & UCase(cbxEstado.Text).Replace("'", "''") & "%'" & vbCrLf
             If txtCnpjCpf.Text <> "" Then
                 Dim tIns = txtCnpjCpf.Text.ToString()
